@@ -1,0 +1,50 @@
+Partial Class MDIParentFormNew
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents MainSizer As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents FirstTab As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents FirstGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents FirstButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents FirstSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents SecondButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents SecondSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents ThirdButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents SecondTab As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents SecondGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents FourthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents FifthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents ThirdGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents SixthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents SeventhButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents ThirdTab As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents FourthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents EighthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents FifthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents NinthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents SixthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents TenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents FourthTab As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents SeventhGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents EleventhButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents EighthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents TwelfthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents ThirdSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents ThirteenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents FourthSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents SearchTextBox As C1.Win.C1Ribbon.RibbonTextBox
+    Friend WithEvents FifthSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents FourteenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents SixthSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents FifteenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents NinthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents SixteenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents FifthTab As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents TenthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents SeventeenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents EleventhGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents EighteenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents TwelfthGroup As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents NineteenthButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents SeventhSeparator As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents TwentiethButton As C1.Win.C1Ribbon.RibbonButton
+End Class

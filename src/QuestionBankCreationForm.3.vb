@@ -1,0 +1,218 @@
+Imports App
+
+Partial Public Class QuestionBankCreationForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Start state: Create, Edit and Delete begin disabled because no input section is open until
+    ''' Proceed succeeds.
+    ''' </summary>
+    Private Sub OnFormLoadSetup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        BindUniversities()
+        PopulateComboBoxes()
+        MultipleChoiceGroupBox.Left = 10
+        MultipleChoiceGroupBox.Top = 150
+        AddButton.Enabled = True
+        CopyButton.Enabled = True
+        ClearButton.Enabled = True
+        EditButton.Enabled = False
+        DeleteButton.Enabled = False
+        CreateButton.Enabled = False
+        ' ChapterComboBox2 is the first selection checked on Proceed and the control focus returns
+        ' to when a selection is missing.
+        ChapterComboBox2.Focus()
+    End Sub
+
+    Private Sub ProceedButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' This runs before the selection check, so the grid and the clipboard are emptied even
+        ' when the check below stops the proceed.
+        QuestionsGrid.Rows.Clear()
+        Clipboard.Clear()
+        ' All five selections are required; SelectedIndex is -1 when nothing is chosen. The other
+        ' lookup combos on the form are not part of this check.
+        If ChapterComboBox2.SelectedIndex < 0 Or SectionComboBox.SelectedIndex < 0 Or ChapterComboBox.SelectedIndex < 0 Or LessonComboBox.SelectedIndex < 0 Or QuestionTypeComboBox.SelectedIndex < 0 Then
+            MsgBox(StringTable.ReadString(108083), MsgBoxStyle.Exclamation, Database.DialogTitle)
+            ChapterComboBox2.Focus()
+            Exit Sub
+        End If
+        ' Maps the displayed question type to the tag that picks the input section below. The
+        ' match is on trimmed text and there is no Case Else, so an unlisted type leaves Me.Tag
+        ' unchanged and whichever section that earlier value selects is opened again, or none.
+        Select Case QuestionTypeComboBox.Text.Trim
+            Case StringTable.ReadString(73811)
+                Me.Tag = StringTable.ReadString(108164)
+            Case StringTable.ReadString(73842)
+                Me.Tag = StringTable.ReadString(108215)
+            Case StringTable.ReadString(107933)
+                Me.Tag = StringTable.ReadString(108256)
+            Case StringTable.ReadString(73863)
+                Me.Tag = StringTable.ReadString(108309)
+            Case StringTable.ReadString(73929)
+                Me.Tag = StringTable.ReadString(108360)
+        End Select
+        ' Each branch opens one section: its controls are enabled, made editable and emptied, then
+        ' focus goes to its first field. Only the chosen section is touched, so the others keep
+        ' whatever state they had.
+        If Me.Tag = StringTable.ReadString(108164) Then
+            Database.EnableControl(FirstKeywordTextBox)
+            Database.EnableControl(FirstSectionAnswerTextBox)
+            Database.EnableControl(FirstSectionQuestionTextBox)
+            Database.EnableControl(FirstSectionHintTextBox)
+            Database.EnableControl(ChoicesTextBox)
+            Database.EnableControl(ExplanationTextBox)
+            Database.EnableControl(DifficultyComboBox)
+            Database.EnableControl(AnswerComboBox)
+            FirstSectionEnabledCheckBox.Enabled = True
+            FirstSectionDeleteButton.Enabled = True
+            FirstKeywordTextBox.ReadOnly = False
+            FirstSectionAnswerTextBox.ReadOnly = False
+            FirstSectionQuestionTextBox.ReadOnly = False
+            FirstSectionHintTextBox.ReadOnly = False
+            ChoicesTextBox.ReadOnly = False
+            ExplanationTextBox.ReadOnly = False
+            FirstKeywordTextBox.Text = Nothing
+            FirstSectionAnswerTextBox.Text = Nothing
+            FirstSectionQuestionTextBox.Text = Nothing
+            FirstSectionHintTextBox.Text = Nothing
+            ChoicesTextBox.Text = Nothing
+            ExplanationTextBox.Text = Nothing
+            ' Focus returns False when the control cannot take focus, for example when it is
+            ' disabled or hidden.
+            Dim focused As Boolean = FirstKeywordTextBox.Focus
+        ElseIf Me.Tag = StringTable.ReadString(108215) Then
+            Database.EnableControl(SecondSectionQuestionTextBox)
+            Database.EnableControl(MatchingTypeComboBox)
+            Database.EnableControl(SecondSectionAnswerTextBox)
+            Database.EnableControl(DifficultyLevelComboBox2)
+            SecondSectionEnabledCheckBox.Enabled = True
+            SecondSectionDeleteButton.Enabled = True
+            SecondSectionQuestionTextBox.ReadOnly = False
+            SecondSectionAnswerTextBox.ReadOnly = False
+            SecondSectionQuestionTextBox.Text = Nothing
+            SecondSectionAnswerTextBox.Text = Nothing
+            SecondSectionQuestionTextBox.Focus()
+        ElseIf Me.Tag = StringTable.ReadString(108256) Then
+            Database.EnableControl(FourthSectionQuestionTextBox)
+            Database.EnableControl(FourthSectionAnswerTextBox)
+            Database.EnableControl(FourthSectionHintTextBox)
+            Database.EnableControl(DifficultyLevelComboBox3)
+            FourthSectionEnabledCheckBox.Enabled = True
+            FourthSectionQuestionTextBox.ReadOnly = False
+            FourthSectionAnswerTextBox.ReadOnly = False
+            FourthSectionHintTextBox.ReadOnly = False
+            FourthSectionDeleteButton.Enabled = True
+            FourthSectionQuestionTextBox.Text = Nothing
+            FourthSectionAnswerTextBox.Text = Nothing
+            FourthSectionHintTextBox.Text = Nothing
+            FourthSectionQuestionTextBox.Focus()
+        ElseIf Me.Tag = StringTable.ReadString(108309) Then
+            Database.EnableControl(ThirdSectionNumberTextBox)
+            Database.EnableControl(ThirdSectionQuestionTextBox)
+            Database.EnableControl(FillInTheBlanksTextBox)
+            Database.EnableControl(DifficultyLevelComboBox4)
+            FillInTheBlanksCheckBox.Enabled = True
+            ThirdSectionDeleteButton.Enabled = True
+            ThirdSectionNumberTextBox.ReadOnly = False
+            ThirdSectionQuestionTextBox.ReadOnly = False
+            FillInTheBlanksTextBox.ReadOnly = False
+            ThirdSectionNumberTextBox.Text = Nothing
+            ThirdSectionQuestionTextBox.Text = Nothing
+            FillInTheBlanksTextBox.Text = Nothing
+            ThirdSectionNumberTextBox.Focus()
+        ElseIf Me.Tag = StringTable.ReadString(108360) Then
+            Database.EnableControl(FifthSectionQuestionTextBox)
+            Database.EnableControl(FifthSectionAnswerTextBox)
+            Database.EnableControl(DescriptiveTypeComboBox)
+            DescriptiveCheckBox.Enabled = True
+            FifthSectionDeleteButton.Enabled = True
+            ' Set after the EnableControl call above, so this is the Enabled value the descriptive
+            ' answer box ends with; it has to stay after that call for the box to end disabled.
+            FifthSectionAnswerTextBox.Enabled = False
+            FifthSectionQuestionTextBox.Text = Nothing
+            FifthSectionAnswerTextBox.Text = Nothing
+            Dim focused As Boolean = FifthSectionQuestionTextBox.Focus
+        End If
+        ' Reverses the load-time state once a section is open: Create is on and Add is off, while
+        ' Edit and Delete stay off as they were on load.
+        AddButton.Enabled = False
+        CreateButton.Enabled = True
+        EditButton.Enabled = False
+        DeleteButton.Enabled = False
+        CopyButton.Enabled = True
+        ClearButton.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Binds each lookup combo to a table of the shared DataSet, with column 0 as the stored value
+    ''' and column 1 as the display text.
+    ''' </summary>
+    Private Sub PopulateComboBoxes()
+        Dim x As Boolean = _languageMaster.selectLanguageNames()
+        ' Members are set before DataSource so the list binds once with the right columns. A table
+        ' name missing from the DataSet gives Nothing and the first access throws; a table with
+        ' fewer than two columns throws on Columns(1).
+        ModuleComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9281)).Columns(1).ToString.Trim
+        ModuleComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9281)).Columns(0).ToString
+        ModuleComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9281))
+
+        CategoryComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9320)).Columns(1).ToString.Trim
+        CategoryComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9320)).Columns(0).ToString
+        CategoryComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9320))
+
+        LevelComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9359)).Columns(1).ToString.Trim
+        LevelComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9359)).Columns(0).ToString
+        LevelComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9359))
+
+        StatusComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9398)).Columns(1).ToString.Trim
+        StatusComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9398)).Columns(0).ToString
+        StatusComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9398))
+
+        ChoicesFontSizeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9437)).Columns(1).ToString.Trim
+        ChoicesFontSizeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9437)).Columns(0).ToString
+        ChoicesFontSizeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9437))
+
+        HintFontSizeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9476)).Columns(1).ToString.Trim
+        HintFontSizeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9476)).Columns(0).ToString
+        HintFontSizeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9476))
+
+        TobcLevelComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9515)).Columns(1).ToString.Trim
+        TobcLevelComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9515)).Columns(0).ToString
+        TobcLevelComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9515))
+
+        TobcAreaComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9554)).Columns(1).ToString.Trim
+        TobcAreaComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9554)).Columns(0).ToString
+        TobcAreaComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9554))
+
+        TypeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9593)).Columns(1).ToString.Trim
+        TypeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9593)).Columns(0).ToString
+        TypeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9593))
+
+        ComponentComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9632)).Columns(1).ToString.Trim
+        ComponentComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9632)).Columns(0).ToString
+        ComponentComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9632))
+
+        DifficultyLevelComboBox1.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9673)).Columns(1).ToString.Trim
+        DifficultyLevelComboBox1.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9673)).Columns(0).ToString
+        DifficultyLevelComboBox1.DataSource = Database.DataSet.Tables(StringTable.ReadString(9673))
+
+        HintsComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9714)).Columns(1).ToString.Trim
+        HintsComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9714)).Columns(0).ToString
+        HintsComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9714))
+
+        CommandWordComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9755)).Columns(1).ToString.Trim
+        CommandWordComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9755)).Columns(0).ToString
+        CommandWordComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9755))
+
+        SkillComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9796)).Columns(1).ToString.Trim
+        SkillComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9796)).Columns(0).ToString
+        SkillComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9796))
+
+        QuestionDifficultyLevelComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9837)).Columns(1).ToString.Trim
+        QuestionDifficultyLevelComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9837)).Columns(0).ToString
+        QuestionDifficultyLevelComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9837))
+
+        QuestionSkillComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9878)).Columns(1).ToString.Trim
+        QuestionSkillComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9878)).Columns(0).ToString
+        QuestionSkillComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9878))
+    End Sub
+End Class

@@ -1,0 +1,122 @@
+Partial Public Class QuestionBankCreationForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents EditButton As System.Windows.Forms.Button
+    Friend WithEvents DeleteButton As System.Windows.Forms.Button
+    Friend WithEvents CreateButton As System.Windows.Forms.Button
+    Friend WithEvents AddButton As System.Windows.Forms.Button
+    Friend WithEvents DifficultyComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MatchingTypeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents FirstSectionQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstSectionAnswerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstKeywordTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ChoicesTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstSectionHintTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondSectionQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ThirdSectionQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ThirdSectionNumberTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FourthSectionQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FourthSectionAnswerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FifthSectionAnswerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstSectionEnabledCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SecondSectionEnabledCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FillInTheBlanksCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FourthSectionEnabledCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents DescriptiveCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FifthSectionQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FirstSectionDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents SecondSectionDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents ThirdSectionDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents FourthSectionDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents FifthSectionDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents ExplanationTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondSectionAnswerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FillInTheBlanksTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FourthSectionHintTextBox As System.Windows.Forms.TextBox
+
+#Region " CODES FOR THE QUESTION BANK CREATION MODULE "
+
+    ''' <summary>
+    ''' Closing the form also ends this screen's entry session. No save happens on this path.
+    ''' </summary>
+    Private Sub OnCancelClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+    ''' <summary>
+    ''' This resets all five question sections the same way. In each one it clears the values,
+    ''' unticks and disables the section's check box, disables its delete button, and then passes
+    ''' the entry controls to DisableControl.
+    ''' </summary>
+    Private Sub ClearAllFields(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Setting Text to Nothing on a TextBox leaves it holding an empty string, not Nothing.
+        FirstKeywordTextBox.Text = Nothing : FirstSectionAnswerTextBox.Text = Nothing
+        FirstSectionQuestionTextBox.Text = Nothing : FirstSectionHintTextBox.Text = Nothing
+        ChoicesTextBox.Text = Nothing : ExplanationTextBox.Text = Nothing
+        ' An index of -1 removes the current selection without removing any items from the list.
+        DifficultyComboBox.SelectedIndex = -1 : AnswerComboBox.SelectedIndex = -1
+        ' The box is disabled before it is unticked. If it was ticked, unticking raises
+        ' CheckedChanged, so any handler runs while the box is already disabled.
+        FirstSectionEnabledCheckBox.Enabled = False : FirstSectionEnabledCheckBox.Checked = False
+        FirstSectionDeleteButton.Enabled = False
+
+        Call App.Database.DisableControl(FirstKeywordTextBox) : Call App.Database.DisableControl(FirstSectionAnswerTextBox)
+        Call App.Database.DisableControl(FirstSectionQuestionTextBox) : Call App.Database.DisableControl(FirstSectionHintTextBox)
+        Call App.Database.DisableControl(ChoicesTextBox) : Call App.Database.DisableControl(ExplanationTextBox)
+        Call App.Database.DisableControl(DifficultyComboBox) : Call App.Database.DisableControl(AnswerComboBox)
+        ' This combo box is only passed to DisableControl. Its selection is not reset here.
+        Call App.Database.DisableControl(FirstSectionLevelComboBox)
+
+        ' Second section follows the same pattern as the first: clear, untick and disable, then
+        ' lock.
+        SecondSectionQuestionTextBox.Text = Nothing : MatchingTypeComboBox.SelectedIndex = -1
+        SecondSectionAnswerTextBox.Text = Nothing : DifficultyLevelComboBox2.SelectedIndex = -1
+        SecondSectionEnabledCheckBox.Enabled = False : SecondSectionEnabledCheckBox.Checked = False
+        SecondSectionDeleteButton.Enabled = False
+
+        Call App.Database.DisableControl(SecondSectionQuestionTextBox) : Call App.Database.DisableControl(MatchingTypeComboBox)
+        Call App.Database.DisableControl(SecondSectionAnswerTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox2)
+        Call App.Database.DisableControl(SecondSectionSubjectComboBox)
+
+        ' Third section follows the same pattern.
+        ThirdSectionNumberTextBox.Text = Nothing : ThirdSectionQuestionTextBox.Text = Nothing
+        FillInTheBlanksTextBox.Text = Nothing : DifficultyLevelComboBox4.SelectedIndex = -1
+        FillInTheBlanksCheckBox.Enabled = False : FillInTheBlanksCheckBox.Checked = False
+        ThirdSectionDeleteButton.Enabled = False
+
+        Call App.Database.DisableControl(ThirdSectionNumberTextBox) : Call App.Database.DisableControl(ThirdSectionQuestionTextBox)
+        Call App.Database.DisableControl(FillInTheBlanksTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox4)
+        Call App.Database.DisableControl(FillInTheBlanksCountComboBox)
+
+        ' Fourth section follows the same pattern.
+        FourthSectionQuestionTextBox.Text = Nothing : FourthSectionAnswerTextBox.Text = Nothing
+        FourthSectionHintTextBox.Text = Nothing : DifficultyLevelComboBox3.SelectedIndex = -1
+        FourthSectionEnabledCheckBox.Enabled = False : FourthSectionEnabledCheckBox.Checked = False
+        FourthSectionDeleteButton.Enabled = False
+
+        Call App.Database.DisableControl(FourthSectionQuestionTextBox) : Call App.Database.DisableControl(FourthSectionAnswerTextBox)
+        Call App.Database.DisableControl(FourthSectionHintTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox3)
+        Call App.Database.DisableControl(FourthSectionLevelComboBox)
+
+        ' Fifth section follows the same pattern. It has no hint field, so only the question,
+        ' answer and type are cleared.
+        FifthSectionQuestionTextBox.Text = Nothing : FifthSectionAnswerTextBox.Text = Nothing
+        DescriptiveTypeComboBox.SelectedIndex = -1
+        DescriptiveCheckBox.Enabled = False : DescriptiveCheckBox.Checked = False
+        FifthSectionDeleteButton.Enabled = False
+
+        Call App.Database.DisableControl(FifthSectionQuestionTextBox) : Call App.Database.DisableControl(FifthSectionAnswerTextBox)
+        Call App.Database.DisableControl(DescriptiveTypeComboBox) : Call App.Database.DisableControl(DescriptiveCountComboBox)
+
+        ' Add is the only action left enabled, so the next entry has to start there. Create, Edit
+        ' and Delete stay off until something turns them back on.
+        AddButton.Enabled = True : CreateButton.Enabled = False
+        EditButton.Enabled = False : DeleteButton.Enabled = False
+
+        ' Add is enabled on the line above before it takes focus. Focus returns False and does
+        ' nothing on a disabled control, or while the form is not yet visible.
+        AddButton.Focus()
+
+    End Sub
+#End Region
+
+End Class

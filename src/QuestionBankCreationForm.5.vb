@@ -1,0 +1,538 @@
+Imports MySql.Data.MySqlClient
+Imports iAnywhere.Data.SQLAnywhere
+Imports C1.Win.C1Input
+Imports System.Math
+Imports App
+
+Partial Public Class QuestionBankCreationForm
+    Inherits System.Windows.Forms.Form
+
+    'Validates the entered question and adds it to or updates it in the question bank.
+    Private Sub CreateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ''VALIDATIONS
+        'validate the combo box selections
+        If ChapterComboBox2.SelectedIndex >= 0 And SectionComboBox.SelectedIndex >= 0 And ChapterComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
+
+            ' The five type checks are separate If blocks compared against string-table text, so
+            ' the combo box items must come from the same table. If the text matches none of them,
+            ' no field checks run and the save below still goes ahead based on Me.Tag.
+            If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73811) Then
+                'validate that the keyword is not empty.
+                If FirstKeywordTextBox.Text.Trim.Length = 0 Then
+                    ' Trim makes a value of only spaces count as empty, here and in every other
+                    ' text check.
+                    MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FirstKeywordTextBox.Focus()
+                    ' Each check exits on the first failure, so the order of the checks decides
+                    ' which message and which control the user sees first. Nothing is saved until
+                    ' every check for this kind passes.
+                    Exit Sub
+                End If
+                'validate that the answer is not empty.
+                If FirstSectionAnswerTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108480), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FirstSectionAnswerTextBox.Focus()
+                    Exit Sub
+                End If
+                'validate that the question is not empty.
+                If FirstSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108545), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FirstSectionQuestionTextBox.Focus()
+                    Exit Sub
+                End If
+                'validate that the hint is not empty.
+                If FirstSectionHintTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108610), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FirstSectionHintTextBox.Focus()
+                    Exit Sub
+                End If
+                'validate that the choices are not empty.
+                If ChoicesTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108675), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    ChoicesTextBox.Focus()
+                    Exit Sub
+                End If
+                'validate that a difficulty has been selected.
+                If DifficultyComboBox.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108740), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    DifficultyComboBox.Focus()
+                    Exit Sub
+                End If
+                'validate that an answer has been selected.
+                If AnswerComboBox.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    AnswerComboBox.Focus()
+                    Exit Sub
+                End If
+
+                ' Runs only after every check for this kind has passed, and always before the save
+                ' below.
+                pictureButtonHandlerOnNext()
+            End If
+
+
+            If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73842) Then
+                'validate that the question is not empty.
+                If SecondSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    SecondSectionQuestionTextBox.Focus()
+                    Exit Sub
+                End If
+                ' For this kind the answer text box is not checked. Only the question, this combo
+                ' box and the difficulty must be set.
+                If MatchingTypeComboBox.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108906), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    MatchingTypeComboBox.Focus()
+                    Exit Sub
+                End If
+                If DifficultyLevelComboBox2.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    DifficultyLevelComboBox2.Focus()
+                    Exit Sub
+                End If
+
+                pictureButtonHandlerOnNext()
+            End If
+
+            ' The hint is optional for this kind. The question, the answer and the difficulty are
+            ' required.
+            If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(107933) Then
+                'validate that the question is not empty.
+                If FourthSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FourthSectionQuestionTextBox.Focus()
+                    Exit Sub
+                End If
+                'validate that the answer is not empty.
+                If FourthSectionAnswerTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108971), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FourthSectionAnswerTextBox.Focus()
+                    Exit Sub
+                End If
+                If DifficultyLevelComboBox3.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    DifficultyLevelComboBox3.Focus()
+                    Exit Sub
+                End If
+
+                pictureButtonHandlerOnNext()
+            End If
+
+            If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73863) Then
+                ' Only emptiness is checked here; the text is not parsed as a number.
+                If ThirdSectionNumberTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    ThirdSectionNumberTextBox.Focus()
+                    Exit Sub
+                End If
+                If ThirdSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108971), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    ThirdSectionQuestionTextBox.Focus()
+                    Exit Sub
+                End If
+                If DifficultyLevelComboBox4.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    DifficultyLevelComboBox4.Focus()
+                    Exit Sub
+                End If
+
+                pictureButtonHandlerOnNext()
+            End If
+
+
+            ' For this kind the answer box is optional. Only the question and the descriptive type
+            ' must be given.
+            If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73929) Then
+                'validate that the question is not empty.
+                If FifthSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                    MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    FifthSectionQuestionTextBox.Focus()
+                    Exit Sub
+                End If
+
+                If DescriptiveTypeComboBox.SelectedIndex < 0 Then
+                    MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                    DescriptiveTypeComboBox.Focus()
+                    Exit Sub
+                End If
+
+                pictureButtonHandlerOnNext()
+            End If
+
+        Else
+            ' One message covers all five selections. Focus goes to ChapterComboBox2 whichever of
+            ' them is missing.
+            MsgBox(StringTable.ReadString(108083), MsgBoxStyle.Exclamation, Database.DialogTitle)
+            ChapterComboBox2.Focus()
+            Exit Sub
+        End If
+
+        '********************************************************ADDITION AND UPDATION OF QUESTIONS*************************************************
+
+        Dim insertInstructions As Boolean = False
+
+        ' The save path is picked from Me.Tag, not from the question type combo box. The Tag set
+        ' when the section was opened therefore decides which Insert or Update call runs. A Tag
+        ' that matches none of the ten texts below saves nothing and shows no message.
+        If Me.Tag = StringTable.ReadString(108164) Then
+
+            ' The first attempt passes insertInstructions as False. Only the multiple-choice
+            ' insert offers a second attempt; the other kinds just report failure.
+            If _questionBank.InsertMultipleChoiceQuestion(insertInstructions) Then
+                MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
+
+                'reinitialize the inputs once the question is added.
+                FirstKeywordTextBox.Text = Nothing
+                FirstSectionAnswerTextBox.Text = Nothing
+                FirstSectionQuestionTextBox.Text = Nothing
+                FirstSectionHintTextBox.Text = Nothing
+                ChoicesTextBox.Text = Nothing
+                ' The explanation is cleared with the rest, although the checks above do not
+                ' require it.
+                ExplanationTextBox.Text = Nothing
+                ' Resetting SelectedIndex to -1 clears the choice, so the next question has to
+                ' pick a difficulty and answer again; the checks above reject -1.
+                DifficultyComboBox.SelectedIndex = -1
+                AnswerComboBox.SelectedIndex = -1
+
+                ' The inputs are disabled after clearing, so the section stays empty and locked
+                ' until Add is pressed again.
+                Database.DisableControl(FirstKeywordTextBox)
+                Database.DisableControl(FirstSectionAnswerTextBox)
+                Database.DisableControl(FirstSectionQuestionTextBox)
+                Database.DisableControl(FirstSectionHintTextBox)
+                Database.DisableControl(ChoicesTextBox)
+                Database.DisableControl(ExplanationTextBox)
+                Database.DisableControl(DifficultyComboBox)
+                Database.DisableControl(AnswerComboBox)
+
+                ' Insert paths also uncheck and lock the section's check box, its level or count
+                ' combo and its delete button. The update paths leave these as they were.
+                FirstSectionEnabledCheckBox.Enabled = False
+                FirstSectionEnabledCheckBox.Checked = False
+                FirstSectionLevelComboBox.Enabled = False
+                FirstSectionDeleteButton.Enabled = False
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                ' After a save only Add is enabled, so Create, Edit and Delete cannot act on the
+                ' cleared section until a new question is started.
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                'the question was not added; ask whether it should be added anyway.
+                If MsgBox(StringTable.ReadString(109034), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, Database.DialogTitle) = MsgBoxResult.Yes Then
+                    ' The user confirmed the prompt, where No is the default button, so the insert
+                    ' is retried with insertInstructions set to True.
+                    insertInstructions = True
+                    If _questionBank.InsertMultipleChoiceQuestion(insertInstructions) Then
+                        MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
+                        FirstKeywordTextBox.Text = Nothing
+                        FirstSectionAnswerTextBox.Text = Nothing
+                        FirstSectionQuestionTextBox.Text = Nothing
+                        FirstSectionHintTextBox.Text = Nothing
+                        ChoicesTextBox.Text = Nothing
+                        ExplanationTextBox.Text = Nothing
+                        DifficultyComboBox.SelectedIndex = -1
+                        AnswerComboBox.SelectedIndex = -1
+
+                        Database.DisableControl(FirstKeywordTextBox)
+                        Database.DisableControl(FirstSectionAnswerTextBox)
+                        Database.DisableControl(FirstSectionQuestionTextBox)
+                        Database.DisableControl(FirstSectionHintTextBox)
+                        Database.DisableControl(ChoicesTextBox)
+                        Database.DisableControl(ExplanationTextBox)
+                        Database.DisableControl(DifficultyComboBox)
+                        Database.DisableControl(AnswerComboBox)
+
+                        FirstSectionEnabledCheckBox.Enabled = False
+                        FirstSectionEnabledCheckBox.Checked = False
+                        FirstSectionLevelComboBox.Enabled = False
+                        FirstSectionDeleteButton.Enabled = False
+
+                        'enable the add button so that the next question can be added
+                        AddButton.Enabled = True
+                        CreateButton.Enabled = False
+                        EditButton.Enabled = False
+                        DeleteButton.Enabled = False
+
+                        AddButton.Focus()
+                    Else
+                        ' The second attempt failed. The inputs are kept so the user can edit them
+                        ' and press Create again.
+                        FirstKeywordTextBox.Focus()
+                    End If
+                Else
+                    ' Answering No saves nothing and leaves the entered question untouched.
+                    FirstKeywordTextBox.Focus()
+                End If
+            End If
+        ElseIf Me.Tag = StringTable.ReadString(108215) Then
+            ' Unlike the multiple-choice insert, a failure here only reports it. There is no
+            ' second attempt.
+            If _questionBank.InsertTrueFalseQuestion() Then
+                MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
+                SecondSectionQuestionTextBox.Text = Nothing
+                SecondSectionAnswerTextBox.Text = Nothing
+                MatchingTypeComboBox.SelectedIndex = -1
+                DifficultyLevelComboBox2.SelectedIndex = -1
+
+                Database.DisableControl(SecondSectionQuestionTextBox)
+                Database.DisableControl(SecondSectionAnswerTextBox)
+                Database.DisableControl(MatchingTypeComboBox)
+                Database.DisableControl(DifficultyLevelComboBox2)
+
+                SecondSectionEnabledCheckBox.Enabled = False
+                SecondSectionEnabledCheckBox.Checked = False
+                SecondSectionSubjectComboBox.Enabled = False
+                SecondSectionDeleteButton.Enabled = False
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                ' On failure the inputs and button states stay as they were, so Create remains
+                ' available for a retry after corrections.
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                SecondSectionQuestionTextBox.Focus()
+            End If
+        ElseIf Me.Tag = StringTable.ReadString(108256) Then
+            If _questionBank.InsertFillInTheBlanksQuestion() Then
+                MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
+                FourthSectionQuestionTextBox.Text = Nothing
+                FourthSectionAnswerTextBox.Text = Nothing
+                FourthSectionHintTextBox.Text = Nothing
+                DifficultyLevelComboBox3.SelectedIndex = -1
+
+                Database.DisableControl(FourthSectionQuestionTextBox)
+                Database.DisableControl(FourthSectionAnswerTextBox)
+                Database.DisableControl(FourthSectionHintTextBox)
+                Database.DisableControl(DifficultyLevelComboBox3)
+
+                FourthSectionEnabledCheckBox.Enabled = False
+                FourthSectionEnabledCheckBox.Checked = False
+                FourthSectionLevelComboBox.Enabled = False
+                FourthSectionDeleteButton.Enabled = False
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                FourthSectionQuestionTextBox.Focus()
+            End If
+        ElseIf Me.Tag = StringTable.ReadString(108309) Then
+
+            If _questionBank.InsertMatchingColumnsQuestion() Then
+                MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
+                ThirdSectionNumberTextBox.Text = Nothing
+                ThirdSectionQuestionTextBox.Text = Nothing
+                FillInTheBlanksTextBox.Text = Nothing
+                DifficultyLevelComboBox4.SelectedIndex = -1
+
+                Database.DisableControl(ThirdSectionNumberTextBox)
+                Database.DisableControl(ThirdSectionQuestionTextBox)
+                Database.DisableControl(FillInTheBlanksTextBox)
+                Database.DisableControl(DifficultyLevelComboBox4)
+
+                FillInTheBlanksCheckBox.Enabled = False
+                FillInTheBlanksCheckBox.Checked = False
+                FillInTheBlanksCountComboBox.Enabled = False
+                ThirdSectionDeleteButton.Enabled = False
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                ThirdSectionNumberTextBox.Focus()
+            End If
+        ElseIf Me.Tag = StringTable.ReadString(108360) Then
+
+            If _questionBank.InsertDescriptiveTypeQuestion() Then
+                MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
+                FifthSectionQuestionTextBox.Text = Nothing
+                FifthSectionAnswerTextBox.Text = Nothing
+                DescriptiveTypeComboBox.SelectedIndex = -1
+
+                Database.DisableControl(FifthSectionQuestionTextBox)
+                Database.DisableControl(FifthSectionAnswerTextBox)
+                Database.DisableControl(DescriptiveTypeComboBox)
+
+                DescriptiveCheckBox.Enabled = False
+                DescriptiveCheckBox.Checked = False
+                DescriptiveCountComboBox.Enabled = False
+                FifthSectionDeleteButton.Enabled = False
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                FifthSectionQuestionTextBox.Focus()
+            End If
+
+        ''Conditions to update questions
+        ElseIf Me.Tag = StringTable.ReadString(109202) Then
+
+            ' Update paths show a different success message from the inserts, but they reset the
+            ' inputs and buttons the same way.
+            If _questionBank.UpdateMultipleChoiceQuestion() Then
+                MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
+
+                'reinitialize the inputs once the question is updated.
+                FirstKeywordTextBox.Text = Nothing
+                FirstSectionAnswerTextBox.Text = Nothing
+                FirstSectionQuestionTextBox.Text = Nothing
+                FirstSectionHintTextBox.Text = Nothing
+                ChoicesTextBox.Text = Nothing
+                ExplanationTextBox.Text = Nothing
+                DifficultyComboBox.SelectedIndex = -1
+                AnswerComboBox.SelectedIndex = -1
+
+                Database.DisableControl(FirstKeywordTextBox)
+                Database.DisableControl(FirstSectionAnswerTextBox)
+                Database.DisableControl(FirstSectionQuestionTextBox)
+                Database.DisableControl(FirstSectionHintTextBox)
+                Database.DisableControl(ChoicesTextBox)
+                Database.DisableControl(ExplanationTextBox)
+                Database.DisableControl(DifficultyComboBox)
+                Database.DisableControl(AnswerComboBox)
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                FirstKeywordTextBox.Focus()
+            End If
+        ElseIf Me.Tag = StringTable.ReadString(109255) Then
+            If _questionBank.UpdateTrueFalseQuestion() Then
+                MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
+                SecondSectionQuestionTextBox.Text = Nothing
+                SecondSectionAnswerTextBox.Text = Nothing
+                MatchingTypeComboBox.SelectedIndex = -1
+                DifficultyLevelComboBox2.SelectedIndex = -1
+
+                Database.DisableControl(SecondSectionQuestionTextBox)
+                Database.DisableControl(SecondSectionAnswerTextBox)
+                Database.DisableControl(MatchingTypeComboBox)
+                Database.DisableControl(DifficultyLevelComboBox2)
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                SecondSectionQuestionTextBox.Focus()
+            End If
+        ElseIf Me.Tag = StringTable.ReadString(109298) Then
+
+            If _questionBank.UpdateFillInTheBlanksQuestion() Then
+                MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
+                FourthSectionQuestionTextBox.Text = Nothing
+                FourthSectionAnswerTextBox.Text = Nothing
+                FourthSectionHintTextBox.Text = Nothing
+                DifficultyLevelComboBox3.SelectedIndex = -1
+
+                Database.DisableControl(FourthSectionQuestionTextBox)
+                Database.DisableControl(FourthSectionAnswerTextBox)
+                Database.DisableControl(FourthSectionHintTextBox)
+                Database.DisableControl(DifficultyLevelComboBox3)
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                FourthSectionQuestionTextBox.Focus()
+            End If
+
+        ElseIf Me.Tag = StringTable.ReadString(109353) Then
+
+            If _questionBank.UpdateMatchingColumnsQuestion() Then
+                MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
+                ThirdSectionNumberTextBox.Text = Nothing
+                ThirdSectionQuestionTextBox.Text = Nothing
+                FillInTheBlanksTextBox.Text = Nothing
+                DifficultyLevelComboBox4.SelectedIndex = -1
+
+                Database.DisableControl(ThirdSectionNumberTextBox)
+                Database.DisableControl(ThirdSectionQuestionTextBox)
+                Database.DisableControl(FillInTheBlanksTextBox)
+                Database.DisableControl(DifficultyLevelComboBox4)
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                ThirdSectionNumberTextBox.Focus()
+            End If
+
+        ElseIf Me.Tag = StringTable.ReadString(109406) Then
+
+            If _questionBank.UpdateDescriptiveTypeQuestion() Then
+                MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
+                FifthSectionQuestionTextBox.Text = Nothing
+                FifthSectionAnswerTextBox.Text = Nothing
+                DescriptiveTypeComboBox.SelectedIndex = -1
+
+                Database.DisableControl(FifthSectionQuestionTextBox)
+                Database.DisableControl(FifthSectionAnswerTextBox)
+                Database.DisableControl(DescriptiveTypeComboBox)
+
+                'enable the add button so that the next question can be added
+                AddButton.Enabled = True
+                CreateButton.Enabled = False
+                EditButton.Enabled = False
+                DeleteButton.Enabled = False
+
+                AddButton.Focus()
+            Else
+                MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                FifthSectionQuestionTextBox.Focus()
+            End If
+
+        End If
+        'End conditions to add and update questions
+
+    End Sub
+
+End Class

@@ -1,0 +1,262 @@
+Imports System.Data.OleDb
+Imports System.Data.SqlClient
+Imports MySql.Data.MySqlClient
+Imports System.ComponentModel
+Imports System.Drawing.Drawing2D
+Imports C1.Win.C1Chart
+Imports iAnywhere.Data.SQLAnywhere
+Imports System.Management
+Imports C1.Win.C1Ribbon
+Imports App
+
+Partial Public Class QuestionBankCreationForm
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ValidateAndLoadNextQuestion()
+        ' All five filters must have a selection before any table is read. Otherwise the filter
+        ' warning at the end is shown.
+        If ChapterComboBox2.SelectedIndex >= 0 And SectionComboBox.SelectedIndex >= 0 And ChapterComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
+            ' The type is matched on trimmed text. A value matching none of the five branches does
+            ' nothing and shows no warning.
+            If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73811) Then
+                ' -111 means "go to the last row" and must be checked before the < 0 case, or it
+                ' would be clamped to 0. With 5 rows, -111 becomes 4.
+                If _currentIndex = -111 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows.Count - 1
+                ElseIf _currentIndex < 0 Then
+                    _currentIndex = 0
+                ElseIf _currentIndex > Database.DataSet.Tables(StringTable.ReadString(18354)).Rows.Count - 1 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows.Count - 1
+                End If
+                If Database.DataSet.Tables(StringTable.ReadString(18354)).Rows.Count > 0 Then
+                    ' Enabled but ReadOnly, so the text can be selected and scrolled while
+                    ' browsing without changing the record.
+                    Database.EnableControl(FirstKeywordTextBox)
+                    Database.EnableControl(FirstSectionAnswerTextBox)
+                    Database.EnableControl(FirstSectionQuestionTextBox)
+                    Database.EnableControl(FirstSectionHintTextBox)
+                    Database.EnableControl(ChoicesTextBox)
+                    Database.EnableControl(ExplanationTextBox)
+                    FirstKeywordTextBox.ReadOnly = True
+                    FirstSectionAnswerTextBox.ReadOnly = True
+                    FirstSectionQuestionTextBox.ReadOnly = True
+                    FirstSectionHintTextBox.ReadOnly = True
+                    ChoicesTextBox.ReadOnly = True
+                    ExplanationTextBox.ReadOnly = True
+                    ' ComboBox has no ReadOnly property, so the combos are disabled instead.
+                    Database.DisableControl(DifficultyComboBox)
+                    Database.DisableControl(AnswerComboBox)
+                    ' Clearing first means a failure partway through the reads leaves blank boxes,
+                    ' not values from the previously shown record.
+                    FirstKeywordTextBox.Text = Nothing
+                    FirstSectionAnswerTextBox.Text = Nothing
+                    FirstSectionQuestionTextBox.Text = Nothing
+                    FirstSectionHintTextBox.Text = Nothing
+                    ChoicesTextBox.Text = Nothing
+                    ExplanationTextBox.Text = Nothing
+                    ' The index is zero-based and the shown number one-based: index 0 shows "1".
+                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    ' CInt fails on a DBNull or non-numeric cell, so every row needs an ID before
+                    ' it can be shown.
+                    _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54841)))
+                    ' DBNull.ToString gives an empty string, so null cells show as blank boxes
+                    ' rather than failing.
+                    FirstKeywordTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    FirstSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53924)).ToString.Trim
+                    FirstSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53974)).ToString.Trim
+                    FirstSectionHintTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54024)).ToString.Trim
+                    ChoicesTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54074)).ToString.Trim
+                    ExplanationTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
+                    DifficultyComboBox.SelectedItem = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54124)).ToString.Trim
+                    ' The SelectedValue assignments below all run after this call, so keep new
+                    ' ones after it.
+                    Call BindDifficultyLevels()
+                    ' SelectedValue needs the combo bound with a ValueMember. The raw cell object
+                    ' is matched against the bound values, and a value not in the list leaves no
+                    ' item selected.
+                    AnswerComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    ModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    CategoryComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53939))
+                    LevelComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53989))
+                    StatusComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54039))
+                    ChoicesFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54089))
+                    HintFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    ' Browse state: Create is off while a stored record is shown, and Add, Edit
+                    ' and Delete are on.
+                    AddButton.Enabled = True
+                    CreateButton.Enabled = False
+                    EditButton.Enabled = True
+                    DeleteButton.Enabled = True
+                    ' A focused button is clicked by Space or Enter, so the user can keep stepping
+                    ' without the mouse.
+                    NextButton.Focus()
+                Else
+                    ' Nothing is cleared on this path, so the section keeps whatever it showed
+                    ' before, and the index stays as clamped above.
+                    Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                End If
+            ElseIf QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73842) Then
+                If _currentIndex = -111 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows.Count - 1
+                ElseIf _currentIndex < 0 Then
+                    _currentIndex = 0
+                ElseIf _currentIndex > Database.DataSet.Tables(StringTable.ReadString(23111)).Rows.Count - 1 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows.Count - 1
+                End If
+                If Database.DataSet.Tables(StringTable.ReadString(23111)).Rows.Count > 0 Then
+                    Database.EnableControl(SecondSectionQuestionTextBox)
+                    Database.EnableControl(SecondSectionAnswerTextBox)
+                    SecondSectionQuestionTextBox.ReadOnly = True
+                    SecondSectionAnswerTextBox.ReadOnly = True
+                    Database.DisableControl(MatchingTypeComboBox)
+                    Database.DisableControl(DifficultyLevelComboBox2)
+                    SecondSectionQuestionTextBox.Text = Nothing
+                    SecondSectionAnswerTextBox.Text = Nothing
+                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    ' The ID column key is shared by all five tables, as are several other column
+                    ' keys below, though each table maps them to different boxes.
+                    _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54841)))
+                    SecondSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    SecondSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
+                    ' Index 0 only on an exact match after trimming. Empty or null cells fall to
+                    ' index 1, so the combo needs at least two items.
+                    If Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim = StringTable.ReadString(107927) Then
+                        MatchingTypeComboBox.SelectedIndex = 0
+                    Else
+                        MatchingTypeComboBox.SelectedIndex = 1
+                    End If
+                    Call BindDifficultyLevels2()
+                    DifficultyLevelComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    ModuleComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    HintFontSizeComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    AddButton.Enabled = True
+                    CreateButton.Enabled = False
+                    EditButton.Enabled = True
+                    DeleteButton.Enabled = True
+                    NextButton.Focus()
+                Else
+                    Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                End If
+            ElseIf QuestionTypeComboBox.Text.Trim = StringTable.ReadString(107933) Then
+                If _currentIndex = -111 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows.Count - 1
+                ElseIf _currentIndex < 0 Then
+                    _currentIndex = 0
+                ElseIf _currentIndex > Database.DataSet.Tables(StringTable.ReadString(23297)).Rows.Count - 1 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows.Count - 1
+                End If
+                If Database.DataSet.Tables(StringTable.ReadString(23297)).Rows.Count > 0 Then
+                    Database.EnableControl(FourthSectionQuestionTextBox)
+                    Database.EnableControl(FourthSectionAnswerTextBox)
+                    Database.EnableControl(FourthSectionHintTextBox)
+                    FourthSectionQuestionTextBox.ReadOnly = True
+                    FourthSectionAnswerTextBox.ReadOnly = True
+                    FourthSectionHintTextBox.ReadOnly = True
+                    Database.DisableControl(DifficultyLevelComboBox3)
+                    FourthSectionQuestionTextBox.Text = Nothing
+                    FourthSectionAnswerTextBox.Text = Nothing
+                    FourthSectionHintTextBox.Text = Nothing
+                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54841)))
+                    FourthSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    ' In this table the column that drives the matching type in the previous
+                    ' branch fills the answer box.
+                    FourthSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
+                    FourthSectionHintTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
+                    Call BindDifficultyLevels3()
+                    DifficultyLevelComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    ModuleComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    OptionComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(109461))
+                    HintFontSizeComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    AddButton.Enabled = True
+                    CreateButton.Enabled = False
+                    EditButton.Enabled = True
+                    DeleteButton.Enabled = True
+                    NextButton.Focus()
+                Else
+                    Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                End If
+            ElseIf QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73863) Then
+                If _currentIndex = -111 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows.Count - 1
+                ElseIf _currentIndex < 0 Then
+                    _currentIndex = 0
+                ElseIf _currentIndex > Database.DataSet.Tables(StringTable.ReadString(23495)).Rows.Count - 1 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows.Count - 1
+                End If
+                If Database.DataSet.Tables(StringTable.ReadString(23495)).Rows.Count > 0 Then
+                    Database.EnableControl(ThirdSectionNumberTextBox)
+                    Database.EnableControl(ThirdSectionQuestionTextBox)
+                    Database.EnableControl(FillInTheBlanksTextBox)
+                    ThirdSectionNumberTextBox.ReadOnly = True
+                    ThirdSectionQuestionTextBox.ReadOnly = True
+                    FillInTheBlanksTextBox.ReadOnly = True
+                    Database.DisableControl(DifficultyLevelComboBox4)
+                    ThirdSectionNumberTextBox.Text = Nothing
+                    ThirdSectionQuestionTextBox.Text = Nothing
+                    FillInTheBlanksTextBox.Text = Nothing
+                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54841)))
+                    ThirdSectionNumberTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    ThirdSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
+                    FillInTheBlanksTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
+                    Call BindDifficultyLevels4()
+                    DifficultyLevelComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    ModuleComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    OptionComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(109461))
+                    HintFontSizeComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    AddButton.Enabled = True
+                    CreateButton.Enabled = False
+                    EditButton.Enabled = True
+                    DeleteButton.Enabled = True
+                    NextButton.Focus()
+                Else
+                    Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                End If
+            ElseIf QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73929) Then
+                ' Same clamping as the other branches, applied to this type's own table.
+                If _currentIndex = -111 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows.Count - 1
+                ElseIf _currentIndex < 0 Then
+                    _currentIndex = 0
+                ElseIf _currentIndex > Database.DataSet.Tables(StringTable.ReadString(24070)).Rows.Count - 1 Then
+                    _currentIndex = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows.Count - 1
+                End If
+                If Database.DataSet.Tables(StringTable.ReadString(24070)).Rows.Count > 0 Then
+                    Database.EnableControl(FifthSectionQuestionTextBox)
+                    Database.EnableControl(FifthSectionAnswerTextBox)
+                    FifthSectionQuestionTextBox.ReadOnly = True
+                    FifthSectionAnswerTextBox.ReadOnly = True
+                    Database.DisableControl(DescriptiveTypeComboBox)
+                    FifthSectionQuestionTextBox.Text = Nothing
+                    FifthSectionAnswerTextBox.Text = Nothing
+                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(54841)))
+                    ' Only the question is read for this type. The answer box stays empty after
+                    ' the clear above.
+                    FifthSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    Call BindDifficultyLevels5()
+                    ' This takes the column the other branches put into their difficulty combo.
+                    DescriptiveTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    ModuleComboBox5.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    OptionComboBox5.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(109461))
+                    AddButton.Enabled = True
+                    CreateButton.Enabled = False
+                    EditButton.Enabled = True
+                    DeleteButton.Enabled = True
+                    NextButton.Focus()
+                Else
+                    MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
+                End If
+            End If
+
+        Else
+            ' The warning covers every missing filter at once, and focus returns to
+            ' ChapterComboBox2, the first one checked.
+            Dim msgRslt = MsgBox(StringTable.ReadString(108083), MsgBoxStyle.Exclamation, Database.DialogTitle)
+            ChapterComboBox2.Focus()
+        End If
+
+    End Sub
+
+End Class

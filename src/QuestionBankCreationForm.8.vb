@@ -1,0 +1,338 @@
+Partial Public Class QuestionBankCreationForm
+    Inherits Form
+
+    Private Sub ValidateSelectionsAndApply(sender As System.Object, e As System.EventArgs)
+
+        ' Uses Or, so every SelectedIndex is read. Any combo still at -1 (nothing chosen) stops
+        ' the entry with a warning and sends focus back to the first selector.
+        If ChapterComboBox2.SelectedIndex < 0 Or SectionComboBox.SelectedIndex < 0 Or ChapterComboBox.SelectedIndex < 0 Or LessonComboBox.SelectedIndex < 0 Or QuestionTypeComboBox.SelectedIndex < 0 Then
+            MsgBox(App.StringTable.ReadString(108083), MsgBoxStyle.Exclamation, App.Database.DialogTitle)
+            ChapterComboBox2.Focus()
+            Exit Sub
+        End If
+
+        ' The trimmed type text picks the section key stored in Me.Tag. If no listed text matches,
+        ' Me.Tag keeps its earlier value, and the branch below follows that earlier type.
+        If QuestionTypeComboBox.Text.Trim = App.StringTable.ReadString(73811) Then
+            Me.Tag = App.StringTable.ReadString(109202)
+        ElseIf QuestionTypeComboBox.Text.Trim = App.StringTable.ReadString(73842) Then
+            Me.Tag = App.StringTable.ReadString(109255)
+        ElseIf QuestionTypeComboBox.Text.Trim = App.StringTable.ReadString(107933) Then
+            Me.Tag = App.StringTable.ReadString(109298)
+        ElseIf QuestionTypeComboBox.Text.Trim = App.StringTable.ReadString(73863) Then
+            Me.Tag = App.StringTable.ReadString(109353)
+        ElseIf QuestionTypeComboBox.Text.Trim = App.StringTable.ReadString(73929) Then
+            Me.Tag = App.StringTable.ReadString(109406)
+        End If
+
+        ' Only the branch for the current Tag enables and unlocks its section. Controls in other
+        ' sections are left as they were.
+        If Me.Tag = App.StringTable.ReadString(109202) Then
+            App.Database.EnableControl(FirstKeywordTextBox)
+            App.Database.EnableControl(FirstSectionAnswerTextBox)
+            App.Database.EnableControl(FirstSectionQuestionTextBox)
+            App.Database.EnableControl(FirstSectionHintTextBox)
+            App.Database.EnableControl(ChoicesTextBox)
+            App.Database.EnableControl(ExplanationTextBox)
+            App.Database.EnableControl(DifficultyComboBox)
+            App.Database.EnableControl(AnswerComboBox)
+
+            ' The level combo follows the section checkbox at this moment only. Changing the
+            ' checkbox later does not pass through here.
+            If FirstSectionEnabledCheckBox.Checked Then
+                App.Database.EnableControl(FirstSectionLevelComboBox)
+            Else
+                App.Database.DisableControl(FirstSectionLevelComboBox)
+            End If
+
+            FirstSectionEnabledCheckBox.Enabled = True
+            FirstSectionDeleteButton.Enabled = True
+
+            FirstKeywordTextBox.ReadOnly = False
+            FirstSectionAnswerTextBox.ReadOnly = False
+            FirstSectionQuestionTextBox.ReadOnly = False
+            FirstSectionHintTextBox.ReadOnly = False
+            ChoicesTextBox.ReadOnly = False
+            ExplanationTextBox.ReadOnly = False
+
+            FirstKeywordTextBox.Focus()
+
+        ElseIf Me.Tag = App.StringTable.ReadString(109255) Then
+            App.Database.EnableControl(SecondSectionQuestionTextBox)
+            App.Database.EnableControl(MatchingTypeComboBox)
+            App.Database.EnableControl(SecondSectionAnswerTextBox)
+            App.Database.EnableControl(DifficultyLevelComboBox2)
+
+            SecondSectionEnabledCheckBox.Enabled = True
+            SecondSectionDeleteButton.Enabled = True
+
+            SecondSectionQuestionTextBox.ReadOnly = False
+            SecondSectionAnswerTextBox.ReadOnly = False
+
+            SecondSectionQuestionTextBox.Focus()
+
+
+        ElseIf Me.Tag = App.StringTable.ReadString(109298) Then
+            App.Database.EnableControl(FourthSectionQuestionTextBox)
+            App.Database.EnableControl(FourthSectionAnswerTextBox)
+            App.Database.EnableControl(FourthSectionHintTextBox)
+            App.Database.EnableControl(DifficultyLevelComboBox3)
+
+            FourthSectionEnabledCheckBox.Enabled = True
+
+            FourthSectionQuestionTextBox.ReadOnly = False
+            FourthSectionAnswerTextBox.ReadOnly = False
+            FourthSectionHintTextBox.ReadOnly = False
+            FourthSectionDeleteButton.Enabled = True
+
+
+            FourthSectionQuestionTextBox.Focus()
+
+
+        ElseIf Me.Tag = App.StringTable.ReadString(109353) Then
+            App.Database.EnableControl(ThirdSectionNumberTextBox)
+            App.Database.EnableControl(ThirdSectionQuestionTextBox)
+            App.Database.EnableControl(FillInTheBlanksTextBox)
+            App.Database.EnableControl(DifficultyLevelComboBox4)
+
+            FillInTheBlanksCheckBox.Enabled = True
+            ThirdSectionDeleteButton.Enabled = True
+
+            ThirdSectionNumberTextBox.ReadOnly = False
+            ThirdSectionQuestionTextBox.ReadOnly = False
+            FillInTheBlanksTextBox.ReadOnly = False
+
+
+            ThirdSectionNumberTextBox.Focus()
+
+
+        ElseIf Me.Tag = App.StringTable.ReadString(109406) Then
+
+            App.Database.EnableControl(FifthSectionQuestionTextBox)
+            App.Database.EnableControl(FifthSectionAnswerTextBox)
+            App.Database.EnableControl(DescriptiveTypeComboBox)
+
+            DescriptiveCheckBox.Enabled = True
+            FifthSectionDeleteButton.Enabled = True
+            FifthSectionQuestionTextBox.ReadOnly = False
+
+            FifthSectionAnswerTextBox.Enabled = False
+
+            FifthSectionQuestionTextBox.Focus()
+
+        End If
+
+        ' These button states are set for every type, including when no branch above ran.
+        AddButton.Enabled = False
+        CreateButton.Enabled = True
+
+        EditButton.Enabled = False
+        DeleteButton.Enabled = False
+        SaveButton.Enabled = True
+        CancelEntryButton.Enabled = True
+
+    End Sub
+
+    Private Sub LoadQuestionsForLesson2(sender As System.Object, e As System.EventArgs)
+        ShowSelectedQuestionGroup()
+        ' The lesson ID must be set before the select calls, because those calls load by the
+        ' current lesson.
+        _questionBank.propLessonID = LessonComboBox.SelectedValue
+        Dim multipleChoiceLoaded = _questionBank.selectMultipleChoiceQuestionsOfTheLession()
+        Dim trueFalseLoaded = _questionBank.selectTrueFalseQuestionsOfTheLession
+        Dim fillInTheBlanksLoaded = _questionBank.selectFillInTheBlanksQuestionsOfTheLession()
+        Dim matchingColumnsLoaded = _questionBank.selectMatchingColumnsQuestionsOfTheLession()
+        Dim descriptiveLoaded = _questionBank.selectDescriptiveTypeQuestionsOfTheLession()
+        ' Browsing starts again at the first question after each lesson load.
+        _currentIndex = 0
+    End Sub
+
+    Private Sub SetPasteTargetQuestion(sender As System.Object, e As System.EventArgs)
+        ' _maxQuestions picks the field the next paste fills: 0 is the keyword box with the full
+        ' split when MultiCorrectAnswersCheckBox is checked, and 1 to 4 are the single fields.
+        _maxQuestions = 0
+    End Sub
+
+    Private Sub SetPasteTargetAnswerOne(sender As System.Object, e As System.EventArgs)
+        _maxQuestions = 1
+    End Sub
+
+    Private Sub SetPasteTargetAnswerTwo(sender As System.Object, e As System.EventArgs)
+        _maxQuestions = 2
+    End Sub
+
+    Private Sub SetPasteTargetAnswerThree(sender As System.Object, e As System.EventArgs)
+        _maxQuestions = 3
+    End Sub
+
+    Private Sub SetPasteTargetAnswerFour(sender As System.Object, e As System.EventArgs)
+        _maxQuestions = 4
+    End Sub
+
+    Private Sub UpdateEnabledFromCheckbox(sender As System.Object, e As System.EventArgs)
+        If FillBlanksSwitchCheckBox.Checked Then
+            QuestionTextsComboBox.Enabled = True
+        Else
+            QuestionTextsComboBox.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' All errors are swallowed. A malformed paste stops partway and leaves the fields filled so
+    ''' far, with no message.
+    ''' </summary>
+    Private Sub PasteFromClipboard(sender As System.Object, e As System.EventArgs)
+        Try
+            Dim ClipboardText As String
+
+            If Clipboard.ContainsText Then
+                ' Cases 1 to 4 leave _maxQuestions unchanged, so another paste goes to the same
+                ' field. Only case 5 and unknown values reset it to -1, which makes pastes do
+                ' nothing until a target is chosen again.
+                Select Case _maxQuestions
+                    Case 0
+                        FirstKeywordTextBox.Focus()
+
+                        If MultiCorrectAnswersCheckBox.Checked Then
+                            ClipboardText = Clipboard.GetText.Trim
+                            ' InStr is 1-based and returns 0 when the marker is absent. Left(text,
+                            ' pos - 2) also drops the character before the marker. For example, a
+                            ' marker at position 10 keeps 8 characters, and Mid then resumes at
+                            ' position 13. If the marker is missing, Left gets a length of -2 and
+                            ' throws, which ends the paste.
+                            FirstKeywordTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109494)) - 2).Trim
+                            ' Resuming at pos + 3 skips three characters counted from the marker's
+                            ' start. Each marker is cut this way, in this fixed order, so the
+                            ' clipboard text must contain them in the same order.
+                            ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109494)) + 3).Trim
+
+                            FirstSectionAnswerTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109499)) - 2).Trim
+                            ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109499)) + 3).Trim
+
+                            FirstSectionQuestionTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109504)) - 2).Trim
+                            ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109504)) + 3).Trim
+
+                            FirstSectionHintTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109509)) - 2).Trim
+                            ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109509)) + 3).Trim
+
+                            ' The difficulty markers are tried in this order and the first one
+                            ' found wins. Here Left uses pos - 1, so the character just before the
+                            ' marker is kept. If no marker is found, Choices and difficulty stay
+                            ' unchanged and all remaining text becomes the explanation.
+                            If InStr(ClipboardText, App.StringTable.ReadString(109514)) > 0 Then
+                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109514)) - 1).Trim
+                                ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109514)) + 3).Trim
+                                DifficultyComboBox.Text = App.StringTable.ReadString(61450)
+
+                            ElseIf InStr(ClipboardText, App.StringTable.ReadString(109521)) > 0 Then
+                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109521)) - 1).Trim
+                                ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109521)) + 3).Trim
+                                DifficultyComboBox.Text = App.StringTable.ReadString(61453)
+
+                            ElseIf InStr(ClipboardText, App.StringTable.ReadString(109528)) > 0 Then
+                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109528)) - 1).Trim
+                                ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109528)) + 3).Trim
+                                DifficultyComboBox.Text = App.StringTable.ReadString(61456)
+
+                            ElseIf InStr(ClipboardText, App.StringTable.ReadString(109535)) > 0 Then
+                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109535)) - 1).Trim
+                                ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109535)) + 3).Trim
+                                DifficultyComboBox.Text = App.StringTable.ReadString(61459)
+
+                            End If
+
+                            ExplanationTextBox.Text = ClipboardText.Trim
+
+                            ' Clearing the clipboard makes ContainsText false, so pasting again
+                            ' does nothing until new text is copied.
+                            Clipboard.Clear()
+                            Try
+                                ' Setting index 0 throws when the answer list is empty. That error
+                                ' is ignored so the explanation box still gets focus.
+                                AnswerComboBox.SelectedIndex = 0
+                            Catch ex As Exception
+                            End Try
+                            ExplanationTextBox.Focus()
+                        Else
+                            FirstKeywordTextBox.Text = Clipboard.GetText
+                            ' Moves focus forward to the next control in tab order.
+                            Me.ProcessTabKey(True)
+                            Clipboard.Clear()
+                        End If
+
+                    Case 1
+                        FirstSectionAnswerTextBox.Focus()
+                        FirstSectionAnswerTextBox.Text = Clipboard.GetText
+                        Me.ProcessTabKey(True)
+                        Clipboard.Clear()
+
+                    Case 2
+                        FirstSectionQuestionTextBox.Focus()
+                        FirstSectionQuestionTextBox.Text = Clipboard.GetText
+                        Me.ProcessTabKey(True)
+                        Clipboard.Clear()
+
+                    Case 3
+                        FirstSectionHintTextBox.Focus()
+                        FirstSectionHintTextBox.Text = Clipboard.GetText
+                        Me.ProcessTabKey(True)
+                        Clipboard.Clear()
+
+                    Case 4
+                        ChoicesTextBox.Focus()
+                        ChoicesTextBox.Text = Clipboard.GetText
+                        Me.ProcessTabKey(True)
+                        Clipboard.Clear()
+
+                    Case 5
+                        DifficultyComboBox.Focus()
+                        DifficultyComboBox.Text = Clipboard.GetText
+                        Me.ProcessTabKey(True)
+                        Clipboard.Clear()
+
+                        _maxQuestions = -1
+                    Case Else
+                        _maxQuestions = -1
+                End Select
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ApplyQuestionFontSize(sender As System.Object, e As System.EventArgs)
+        ' Index 0, 1 or 2 picks the font family. Any other index, including -1, leaves the fonts
+        ' unchanged.
+        If ModuleComboBox.SelectedIndex = 0 Then
+            FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
+            QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(46841), 14)
+        ElseIf ModuleComboBox.SelectedIndex = 1 Then
+            FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
+            QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(104155), 14)
+        ElseIf ModuleComboBox.SelectedIndex = 2 Then
+            ' For index 2 only the text box changes, so the grid keeps the font from an earlier
+            ' choice.
+            FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+        End If
+
+    End Sub
+
+    Private Sub ApplyOptionFontSize(sender As System.Object, e As System.EventArgs)
+        If CategoryComboBox.SelectedIndex = 0 Then
+            FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
+        ElseIf CategoryComboBox.SelectedIndex = 1 Then
+            FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
+        ElseIf CategoryComboBox.SelectedIndex = 2 Then
+            FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+        End If
+    End Sub
+
+    Private Sub ApplyAnswerFontSize(sender As System.Object, e As System.EventArgs)
+        If LevelComboBox.SelectedIndex = 0 Then
+            FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
+        ElseIf LevelComboBox.SelectedIndex = 1 Then
+            FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
+        ElseIf LevelComboBox.SelectedIndex = 2 Then
+            FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+        End If
+    End Sub
+End Class
