@@ -191,10 +191,10 @@ Public Class ExamSettingForm
 
             ' The ribbon tab stays disabled while the exam window is open inside
             ' RibbonSettingForm.
-            My.Forms.RibbonSettingForm.RibbonTab1.Enabled = False
+            My.Forms.MDIParentFormNew.PracticeTab.Enabled = False
             Me.Close()
 
-            My.Forms.ExamWizardForm.MdiParent = My.Forms.RibbonSettingForm
+            My.Forms.ExamWizardForm.MdiParent = My.Forms.MDIParentFormNew
             My.Forms.ExamWizardForm.Show()
         End If
     End Sub

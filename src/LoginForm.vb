@@ -7,19 +7,19 @@ Public Class LoginForm
 
         UserBL.selectUsers()
         Dim noAL As New ArrayList
-        noAL.Add(New cValue("", ""))
+        noAL.Add(New cValue("", "0"))
         noAL.Add(New cValue("-- Select User Name --", "0"))
         Dim tmp, tmpVal As String
-        For i As Integer = 0 To Database.DataSet.Tables("tmpUsers").Rows.Count - 1
-            tmp = Database.DataSet.Tables("tmpUsers").Rows(i)("UserName").ToString.Trim & " - " & Database.DataSet.Tables("tmpUsers").Rows(i)("LoginName").ToString.Trim & StringTable.ReadString(22752)
-            tmpVal = Database.DataSet.Tables("tmpUsers").Rows(i)("LoginName").ToString.Trim
+        For i As Integer = 0 To Database.DataSet.Tables("tblUserMaster").Rows.Count - 1
+            tmp = Database.DataSet.Tables("tblUserMaster").Rows(i)("UserName").ToString.Trim & " - " & Database.DataSet.Tables("tblUserMaster").Rows(i)("UserID").ToString.Trim & StringTable.ReadString(22752)
+            tmpVal = Database.DataSet.Tables("tblUserMaster").Rows(i)("UserID").ToString.Trim
             noAL.Add(New cValue(tmp, tmpVal))
         Next
         UserNameComboBox.DataSource = noAL
-        UserNameComboBox.DisplayMember = "mValue"
-        UserNameComboBox.ValueMember = "mData"
+        UserNameComboBox.DisplayMember = "DisplayName"
+        UserNameComboBox.ValueMember = "ShortName"
 
-        If Database.DataSet.Tables.Contains("tmpUsers") Then Database.DataSet.Tables("tmpUsers").Clear()
+        If Database.DataSet.Tables.Contains("tblUserMaster") Then Database.DataSet.Tables("tblUserMaster").Clear()
         UserNameComboBox.SelectedIndex = 0
 
     End Sub
@@ -52,10 +52,12 @@ Public Class LoginForm
         Database.StatusText = UserBL.FindUserName()
         UserBL.propUserID = UserNameComboBox.SelectedValue
         UserBL.propPassword = PasswordTextBox.Text.ToString.Trim
+        Database.ErrorTitle = If(UserNameComboBox.SelectedValue = 1, StringTable.ReadString(61408), StringTable.ReadString(66751))
         If UserNameComboBox.SelectedValue = 1 Then
-            UserLoginFrm.Close()
-            UserLoginFrm.MdiParent = Main
-            UserLoginFrm.Show()
+            MDIParentFormNew.ShowTabsForRole()
+            LearningPerformanceForm1.Close()
+            LearningPerformanceForm1.MdiParent = MDIParentFormNew
+            LearningPerformanceForm1.Show()
             If (PasswordTextBox.Text.ToString.Trim.Length > 0 And Database.ErrorTitle = "") Then
                 MyConnection = New MySql.Data.MySqlClient.MySqlConnection
                 MyConnection = New MySql.Data.MySqlClient.MySqlConnection
@@ -78,16 +80,16 @@ Public Class LoginForm
                     Cmd.Parameters.Clear()
                     If Database.DataSet.Tables("tmpSR").Rows.Count >= 1 Then
                         Database.IsDirty = True
-                        Main.Ol_MasterF.Enabled = True
-                        Main.Ol_master.Enabled = True
-                        Main.Ol_MasterF.Visible = True
-                        Main.Ol_master.Visible = True
+                        MDIParentFormNew.OnlineUpdate_RibbonGroup.Enabled = True
+                        MDIParentFormNew.OnlineUploadNewAndModifiedQuestions.Enabled = True
+                        MDIParentFormNew.OnlineUpdate_RibbonGroup.Visible = True
+                        MDIParentFormNew.OnlineUploadNewAndModifiedQuestions.Visible = True
                     Else
                         Database.IsDirty = False
-                        Main.Ol_MasterF.Enabled = False
-                        Main.Ol_master.Enabled = False
-                        Main.Ol_MasterF.Visible = False
-                        Main.Ol_master.Visible = False
+                        MDIParentFormNew.OnlineUpdate_RibbonGroup.Enabled = False
+                        MDIParentFormNew.OnlineUploadNewAndModifiedQuestions.Enabled = False
+                        MDIParentFormNew.OnlineUpdate_RibbonGroup.Visible = False
+                        MDIParentFormNew.OnlineUploadNewAndModifiedQuestions.Visible = False
                     End If
                 Catch ex As Exception
                     Dim mg2 As MsgBoxResult = MsgBox("Unable to Read File Please Contact your " & _
@@ -102,9 +104,10 @@ Public Class LoginForm
             End If
         Else
             If UserBL.VerifyUserLogin = True Then
-                UserLoginFrm.Close()
-                UserLoginFrm.MdiParent = Main
-                UserLoginFrm.Show()
+                MDIParentFormNew.ShowTabsForRole()
+                LearningPerformanceForm1.Close()
+                LearningPerformanceForm1.MdiParent = MDIParentFormNew
+                LearningPerformanceForm1.Show()
                 Me.Close()
             Else
                 Dim mg As MsgBoxResult = MsgBox("Invalid Login Name or Password ..!", MsgBoxStyle.Critical, Database.DialogTitle)
@@ -170,7 +173,7 @@ Public Class LoginForm
         Dim thirdColumn, secondColumn As String
         Dim loginName As String
         For i As Integer = 0 To Database.DataSet.Tables(StringTable.ReadString(71791)).Rows.Count - 1
-            loginName = Database.DataSet.Tables(StringTable.ReadString(71791)).Rows(i)("LoginName").ToString.Trim
+            loginName = Database.DataSet.Tables(StringTable.ReadString(71791)).Rows(i)("UserID").ToString.Trim
             secondColumn = Database.DataSet.Tables(StringTable.ReadString(71791)).Rows(i)(StringTable.ReadString(71854)).ToString.Trim
             thirdColumn = Database.DataSet.Tables(StringTable.ReadString(71791)).Rows(i)(StringTable.ReadString(71867)).ToString.Trim
             Database.DeleteCommand.CommandText = StringTable.ReadString(26497) & loginName.ToString & StringTable.ReadString(26606) & thirdColumn.ToString & StringTable.ReadString(26611) & secondColumn.ToString & StringTable.ReadString(1272)

@@ -41,8 +41,8 @@ Public Class RegisterNewUserForm
             _txtPassword.Focus()
             Exit Sub
         End If
-        UserMasterClass1.propUserName = _txtUsername.Text.Trim.Replace("'", "''")
-        UserMasterClass1.propPassword = _txtPassword.Text.Trim.Replace("'", "''")
+        UserMasterClass1.propUserName = _txtUsername.Text.Trim
+        UserMasterClass1.propPassword = _txtPassword.Text.Trim
         Dim isCompleted As Boolean = UserMasterClass1.InsertNewUser
         If isCompleted = True Then
             If UserMasterClass1.AddNewVisitStatusUserIDColumn = False Then

@@ -212,7 +212,7 @@ Public Class SecurityManager
 
         ' Only a 30-character line carries a date. Otherwise d and m keep today's values and y
         ' stays two digits, so the limit falls in year 00xx and the trial counts as expired.
-        If CreationDateStr.ToString.Length = 30 Then
+        If Len(CreationDateStr) = 30 Then
             ' Each part comes from two scattered characters: day from 29 then 14, month from 24
             ' then 9, and year from 19 then 4 after "20".
             da = CreationDateStr.Substring(29, 1)

@@ -135,6 +135,21 @@ Public Class UserMasterClass
         Return CStr(Database.InsertCommand.ExecuteScalar())
     End Function
 
+    ''' <summary>
+    ''' Sets a new password for the user of that name; False when no user has the name.
+    ''' </summary>
+    Function UpdatePassword() As Boolean
+        Database.Command.CommandText = "update tblUserMaster set Password = ? where UserName = ?"
+        Database.Command.CommandType = CommandType.Text
+        Database.Command.Connection = Database.Connection
+        Database.Command.Parameters.Clear()
+        Database.Command.Parameters.AddWithValue("password", passwordValue)
+        Database.Command.Parameters.AddWithValue("userName", userNameValue)
+        Dim updated As Integer = Database.Command.ExecuteNonQuery
+        Database.Command.Parameters.Clear()
+        Return updated >= 1
+    End Function
+
     Function VerifyUserLogin() As Boolean
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection

@@ -80,6 +80,31 @@ Module Database
     Public CurrentPage As String = 1
 
     ''' <summary>
+    ''' The database that holds the question tables; QuestionBankCreationClass qualifies its SQL with it.
+    ''' </summary>
+    Public strDatabaseName As String = "DB_CREATOR"
+
+    ''' <summary>
+    ''' Table and column names LessonMasterClass builds its SQL from; the t* names also name the
+    ''' DataSet tables the selects fill.
+    ''' </summary>
+    Public tLessons As String = "Lessons"
+    Public tLessons_Subjects As String = "Lessons_Subjects"
+    Public tbQuestionBank As String = "tbQuestionBank"
+    Public tQuestions As String = strDatabaseName & ".MULTIPLECHOICEQUESTION"
+    Public tSetsHeaderMap As String = "SetsHeaderMap"
+    Public tSet_Questions As String = "Set_Questions"
+    Public tQuestionPapers As String = "QuestionPapers"
+    Public tAnnotatedQuestions As String = "AnnotatedQuestions"
+    Public fLessonID As String = "LessonID"
+    Public fLessonName As String = "LessonName"
+    Public fSubjectID As String = "SubjectID"
+    Public fDisplayOrder As String = "DisplayOrder"
+    Public fVerifiedByUserID As String = "VerifiedByUserID"
+    Public fUpdatedByUserID As String = "UserID"
+    Public fUpdatedAt As String = "UpdatedAt"
+
+    ''' <summary>
     ''' The bound 50 is the upper index, so the array holds 51 records, indices 0 to 50.
     ''' </summary>
     Public Records As QuestionRecord() = New QuestionRecord(50) {}

@@ -1,0 +1,19 @@
+-- The program's tables, as the literal SQL on its jobs' paths names them. Unqualified names live in the
+-- default database dbo; the question tables live in DB_CREATOR. Loaded by db/start.sh; only creates
+-- what is missing.
+
+-- Sign-in and users (UserMasterClass, LoginForm)
+CREATE TABLE IF NOT EXISTS dbo.tblUserMaster (
+  UserID INT NOT NULL PRIMARY KEY,
+  UserName VARCHAR(100) NOT NULL,
+  Password VARCHAR(100) NOT NULL,
+  CreatedAt VARCHAR(50)
+);
+CREATE TABLE IF NOT EXISTS dbo.tblVisitStatus (
+  UserID INT
+);
+CREATE TABLE IF NOT EXISTS dbo.tmpUserLog (
+  UserID VARCHAR(20),
+  LoginName VARCHAR(100),
+  LoginDateTime DATETIME
+);

@@ -1,0 +1,67 @@
+Imports System.Reflection
+
+''' <summary>
+''' What a test needs to drive the program's forms: the database opened once, message boxes answered
+''' from the test side, and exceptions of event handlers caught.
+''' </summary>
+Module Ui
+    Private _opened As Boolean
+    Public ReadOnly Errors As New List(Of Exception)
+
+    ''' <summary>Opens the program's connection once, as the main window's Load does.</summary>
+    Sub OpenDatabase()
+        If _opened Then Return
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
+        Database.OpenConnection()
+        _opened = True
+    End Sub
+
+    ''' <summary>Runs SQL against the program's database (test set-up only).</summary>
+    Sub Sql(ByVal text As String)
+        OpenDatabase()
+        Dim cmd As New iAnywhere.Data.SQLAnywhere.SACommand With {.CommandText = text, .Connection = Database.Connection}
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    Function Scalar(ByVal text As String) As Object
+        OpenDatabase()
+        Dim cmd As New iAnywhere.Data.SQLAnywhere.SACommand With {.CommandText = text, .Connection = Database.Connection}
+        Return cmd.ExecuteScalar()
+    End Function
+
+    ''' <summary>
+    ''' Runs the action while every message box that opens is answered with the given result;
+    ''' returns the texts of the message boxes, in order.
+    ''' </summary>
+    Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                        Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
+                        f.DialogResult = answer
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>Lets the form's pending events run.</summary>
+    Sub Pump()
+        For i = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+End Module
