@@ -5,4 +5,4 @@ cd "$(dirname "$0")"
 ./db/start.sh
 dotnet build -c Release -nologo -v:q tests/ComputerQuestionBank.Tests.vbproj
 cd tests/bin/Release/net48
-xvfb-run -a -s "-screen 0 1280x1024x24" timeout 1200 mono --debug ComputerQuestionBank.Tests.exe "$@"
+xvfb-run -a -s "-screen 0 1280x1024x24" timeout 900 mono --debug ComputerQuestionBank.Tests.exe "$@"

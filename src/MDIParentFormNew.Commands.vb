@@ -20,4 +20,14 @@ Partial Public Class MDIParentFormNew
         AdminQuestionVerificationRibbonTab.Visible = admin
     End Sub
 
+    Private Sub RegisterNewUserRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisterNewUserRibbonButton.Click
+        RegisterNewUserForm.ShowDialog()
+    End Sub
+
+    Private Sub PerformanceButtonOfLearningModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerformanceButtonOfLearningModule.Click
+        LearningPerformanceForm1.MdiParent = Me
+        LearningPerformanceForm1.Show()
+        LearningPerformanceForm1.Activate()
+    End Sub
+
 End Class

@@ -1,5 +1,8 @@
 Partial Public Class MDIParentFormNew
 
+    ''' <summary>The application menu's items: the screens that no tab holds.</summary>
+    Friend WithEvents RegisterNewUserRibbonButton As C1.Win.C1Ribbon.RibbonButton
+
     ''' <summary>
     ''' Creates the ribbon: every item declared in MDIParentFormNew.vb, in its tab and group.
     ''' </summary>
@@ -250,6 +253,9 @@ Partial Public Class MDIParentFormNew
         Me.OnlineUploadNewAndModifiedQuestions.Items.Add(Me.RibbonSeparator17)
         Me.OnlineUploadModifiedQuestionsRibbonButton.Text = "Upload modified questions"
         Me.OnlineUploadNewAndModifiedQuestions.Items.Add(Me.OnlineUploadModifiedQuestionsRibbonButton)
+        Me.RegisterNewUserRibbonButton = New C1.Win.C1Ribbon.RibbonButton()
+        Me.RegisterNewUserRibbonButton.Text = "Register a new user"
+        Me.RibbonApplicationMenu1.LeftPaneItems.Add(Me.RegisterNewUserRibbonButton)
         Me.C1Ribbon1.ApplicationMenuHolder = Me.RibbonApplicationMenu1
         Me.RibbonApplicationMenu1.Text = "Menu"
         Me.C1Ribbon1.ConfigToolBarHolder = Me.RibbonConfigToolBar1

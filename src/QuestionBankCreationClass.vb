@@ -1193,12 +1193,13 @@ Public Class QuestionBankCreationClass
         Return (cmdImportQuestion.ExecuteNonQuery() <> 0)
     End Function
     ''' <summary>
-    ''' Counts every row in QUESTIONATTEMPT with no USERID condition, unlike the four counts below.
+    ''' Counts every row of this user in QUESTIONATTEMPT, like the four counts below.
     ''' It has no Try, so a failure reaches the caller. The Object from ExecuteScalar is converted
     ''' to Integer implicitly.
     ''' </summary>
     Public Function TotalQuestionsForCurrentUser() As Integer
-        Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT"
+        Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT where " & _
+                                                       strDatabaseName & ".QUESTIONATTEMPT.USERID = " & Database.PageSize.ToString()
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
         Return (Database.InsertCommand.ExecuteScalar())

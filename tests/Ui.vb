@@ -34,8 +34,9 @@ Module Ui
     ''' Runs the action while every message box that opens is answered with the given result;
     ''' returns the texts of the message boxes, in order.
     ''' </summary>
-    Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+    Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal onForm As Action(Of Form) = Nothing) As List(Of String)
         Dim texts As New List(Of String)
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
@@ -44,6 +45,8 @@ Module Ui
                         Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                         texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
                         f.DialogResult = answer
+                    ElseIf onForm IsNot Nothing AndAlso f.Visible AndAlso seen.Add(f) Then
+                        f.BeginInvoke(Sub() onForm(f))
                     End If
                 Next
             End Sub
@@ -56,6 +59,24 @@ Module Ui
             timer.Dispose()
         End Try
         Return texts
+    End Function
+
+    ''' <summary>Clicks a control as a person would (a label has no PerformClick).</summary>
+    Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Activates the form as the window manager does when it gets the focus (Xvfb has none); returns
+    ''' what its Activated handler threw, if anything.
+    ''' </summary>
+    Function Activate(ByVal f As Form) As Exception
+        Try
+            GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+        Catch ex As TargetInvocationException
+            Return ex.InnerException
+        End Try
+        Return Nothing
     End Function
 
     ''' <summary>Lets the form's pending events run.</summary>

@@ -1,0 +1,134 @@
+Imports Computer_Question_Bank
+Imports Computer_Question_Bank.My
+
+''' <summary>Sign-in, registration, forgot password and the signed-in user's home screen.</summary>
+<TestFixture>
+Public Class SignInTests
+
+    <OneTimeSetUp>
+    Public Sub StartWithTheAdminAlone()
+        Sql("delete from tblUserMaster")
+        ' The admin row comes with a column default in SQL Server's form, which MariaDB refuses.
+        Assert.That(Answering(Sub() Call New UserMasterClass().selectUsers()), Iz.EqualTo({"Problem occured please try again later....", "no Data found in visit status table for permissions please contact vendor."}))
+    End Sub
+
+    Private Function UserId(ByVal name As String) As Integer
+        Return CInt(Scalar("select UserID from tblUserMaster where UserName = '" & name.Replace("'", "''") & "'"))
+    End Function
+
+    Private Sub AddUser(ByVal name As String, ByVal password As String)
+        Sql("delete from tblUserMaster where UserName = '" & name & "'")
+        Dim users As New UserMasterClass With {.propUserName = name, .propPassword = password}
+        users.InsertNewUser()
+    End Sub
+
+    Private Function ShowLogin() As LoginForm
+        OpenDatabase()
+        ' The main window's handle, as when it is on screen (its Load, which opens the connection, has run).
+        Assert.That(MyProject.Forms.MDIParentFormNew.Handle, Iz.Not.EqualTo(IntPtr.Zero))
+        Dim form As New LoginForm
+        Answering(Sub()
+                      form.Show()
+                      Pump()
+                  End Sub)
+        ' The user-log upkeep after the list is filled runs hidden SQL and stops there.
+        Assert.That(Activate(form), Iz.InstanceOf(Of Exception))
+        Return form
+    End Function
+
+    <Test>
+    Public Sub SignInAcceptsTheRightPasswordAndRefusesAWrongOne()
+        AddUser("signin-user", "secret")
+        Dim form = ShowLogin()
+        form.UserNameComboBox.SelectedValue = UserId("signin-user").ToString
+        form.PasswordTextBox.Text = "wrong"
+        Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.EqualTo({"Invalid Login Name or Password ..!"}))
+        Assert.That(form.IsDisposed, Iz.False)
+        form.PasswordTextBox.Text = "secret"
+        Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.Empty)
+        Assert.That(form.IsDisposed)
+        Dim main = MyProject.Forms.MDIParentFormNew
+        Assert.That(MyProject.Forms.LearningPerformanceForm1.MdiParent, Iz.SameAs(main))
+        Assert.That(Database.StatusText, Iz.EqualTo("signin-user"))
+        Assert.That(Database.PageSize, Iz.EqualTo(UserId("signin-user")))
+        Assert.That(main.AdminDashboardRibbonTab.Visible, Iz.False)
+        Assert.That(main.PracticeTab.Visible, Iz.True)
+    End Sub
+
+    <Test>
+    Public Sub SignInAsksForAUserWhenNoneIsChosen()
+        Dim form = ShowLogin()
+        For Each index In {0, 1}
+            form.UserNameComboBox.SelectedIndex = index
+            Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.EqualTo({"Select User Name"}))
+        Next
+        form.Close()
+    End Sub
+
+    <Test>
+    Public Sub AdminSignsInAndSeesEveryTab()
+        Dim form = ShowLogin()
+        form.UserNameComboBox.SelectedValue = "1"
+        Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.Empty)
+        Dim main = MyProject.Forms.MDIParentFormNew
+        Assert.That(main.AdminDashboardRibbonTab.Visible And main.MastersRibbonTab.Visible And main.AdminQuestionVerificationRibbonTab.Visible)
+    End Sub
+
+    <Test>
+    Public Sub RegisteringStoresANameWithAQuoteAndRefusesADuplicate()
+        OpenDatabase()
+        Sql("delete from tblUserMaster where UserName like 'O''Brien%'")
+        Dim form As New RegisterNewUserForm
+        Answering(Sub() form.Show())
+        form._txtUsername.Text = "O'Brien"
+        form._txtPassword.Text = "pa'ss"
+        Dim texts = Answering(Sub() form.BtnRegisterNewUser.PerformClick())
+        Assert.That(texts.Last, Iz.EqualTo("User Registered Successfully"))
+        Assert.That(CInt(Scalar("select count(*) from tblUserMaster where UserName = 'O''Brien' and Password = 'pa''ss'")), Iz.EqualTo(1))
+        form = New RegisterNewUserForm
+        Answering(Sub() form.Show())
+        form._txtUsername.Text = "O'Brien"
+        form._txtPassword.Text = "other"
+        Assert.That(Answering(Sub() form.BtnRegisterNewUser.PerformClick()).Last, Iz.EqualTo("COULD NOT REGISTER NEW USER...CONTACT ADMINISTRATOR"))
+        form._txtUsername.Text = "ab"
+        Assert.That(Answering(Sub() form.BtnRegisterNewUser.PerformClick()), Iz.EqualTo({"Please enter atleast 3 characters for Username"}))
+        form._txtUsername.Text = "abcd"
+        form._txtPassword.Text = "pw"
+        Assert.That(Answering(Sub() form.BtnRegisterNewUser.PerformClick()), Iz.EqualTo({"Please enter atleast 3 characters for Password"}))
+        form.Close()
+    End Sub
+
+    <Test>
+    Public Sub ForgotPasswordChangesThePasswordSignInChecks()
+        AddUser("forgot-user", "old-pw")
+        Dim login = ShowLogin()
+        Dim texts = Answering(Sub() Click(login.HelpLabel), onForm:=
+            Sub(f)
+                Dim dialog = DirectCast(f, ForgotPasswordFrm)
+                dialog.UserNameTextBox.Text = "nobody-here"
+                dialog.NewPasswordTextBox.Text = "new-pw"
+                dialog.SaveButton.PerformClick()
+                dialog.UserNameTextBox.Text = "forgot-user"
+                dialog.SaveButton.PerformClick()
+            End Sub)
+        Assert.That(texts, Iz.EqualTo({"No user of that name", "Password changed"}))
+        login.UserNameComboBox.SelectedValue = UserId("forgot-user").ToString
+        login.PasswordTextBox.Text = "new-pw"
+        Assert.That(Answering(Sub() login.LoginButton.PerformClick()), Iz.Empty)
+        Assert.That(login.IsDisposed)
+    End Sub
+
+    <Test>
+    Public Sub PerformanceCountsAreTheSignedInUsers()
+        OpenDatabase()
+        Sql("delete from DB_CREATOR.QUESTIONATTEMPT")
+        Sql("insert into DB_CREATOR.QUESTIONATTEMPT values (1, 7, 1, 'Right', ''), (2, 7, 2, 'Wrong', ''), (3, 7, 3, 'N/A', ''), (4, 7, 4, '', ''), (5, 8, 1, 'Right', '')")
+        Database.PageSize = 7
+        Dim form As New LearningPerformanceForm1
+        Answering(Sub() form.Show())
+        Dim series = form.Chart1.ChartGroups(0).ChartData.SeriesList
+        Assert.That(series.Select(Function(s) form.Chart1.SeriesValue(s)), Iz.EqualTo({4, 3, 1, 1, 1}))
+        form.Close()
+    End Sub
+
+End Class
