@@ -130,7 +130,7 @@ Namespace C1.Win.C1Ribbon
     Public Class RibbonGroup
         Inherits GroupBox
 
-        Private ReadOnly _panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoSize = True}
+        Private ReadOnly _panel As New FlowLayoutPanel With {.Location = New Point(3, 16), .WrapContents = False, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
         Public ReadOnly Property Items As New RibbonItemCollection(_panel.Controls)
 
         Public Sub New()
