@@ -120,6 +120,9 @@ Public Class ExamSettingForm
         If lessonIDList.Trim().Length > 0 Then
             ' Drops the leading comma, so ",3,5" becomes "3,5".
             lessonIDList = Microsoft.VisualBasic.Right(lessonIDList.Trim, lessonIDList.Length - 1)
+            LessonQuestionStore.propLessionsIDList = lessonIDList
+            LessonQuestionStore.selectMultipleChoiceQuestionsForSpecifiedLessionsIDList()
+            totalQuestions = Database.DataSet.Tables(gv.multipleChoiceQuestion.tableName).Rows.Count
         End If
         If Me.txtExamName.Text.Trim().Length = 0 Then
             Dim msgResponse = MsgBox("Please Enter Exam Name", MsgBoxStyle.Exclamation, Database.DialogTitle)
@@ -145,8 +148,6 @@ Public Class ExamSettingForm
         Else
             ' Receives the ValueMember minutes string, for example "150" for "2.5 Hours".
             Database.ScoreTotal = Me.cboExamTime.SelectedValue
-            LessonQuestionStore.propLessionsIDList = lessonIDList
-            LessonQuestionStore.selectMultipleChoiceQuestionsForSpecifiedLessionsIDList()
             Dim rnd As New Random 'This is used for the generating the random question
             Database.SelectedAnswer = ""
             Dim strNo As String = ""

@@ -30,4 +30,36 @@ Partial Public Class MDIParentFormNew
         LearningPerformanceForm1.Activate()
     End Sub
 
+    Private Sub StartExam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartExam.Click
+        ExamSettingForm.ShowDialog()
+    End Sub
+
+    ' An exam is open while the practice tab is disabled: its set-up disables it and its submit enables it again.
+    Private Sub FirstQuestion_ExamModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstQuestion_ExamModule.Click
+        If Not PracticeTab.Enabled Then ExamWizardForm.MoveFirst()
+    End Sub
+
+    Private Sub PreviousQuestion_ExamModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousQuestion_ExamModule.Click
+        If Not PracticeTab.Enabled Then ExamWizardForm.MovePrevious()
+    End Sub
+
+    Private Sub NextQuestion_ExamModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextQuestion_ExamModule.Click
+        If Not PracticeTab.Enabled Then ExamWizardForm.MoveNext()
+    End Sub
+
+    Private Sub LastQuestion_ExamModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastQuestion_ExamModule.Click
+        If Not PracticeTab.Enabled Then ExamWizardForm.MoveLast()
+    End Sub
+
+    Private Sub QuestionNo_ExamModule_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles QuestionNo_ExamModule.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            If Not PracticeTab.Enabled Then ExamWizardForm.GoToQuestion(QuestionNo_ExamModule.Text.Trim)
+        End If
+    End Sub
+
+    Private Sub ReViewExamResultButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReViewExamResultButton.Click
+        ExamResultsForm.MdiParent = Me
+        ExamResultsForm.Show()
+    End Sub
+
 End Class
