@@ -63,3 +63,39 @@ CREATE TABLE IF NOT EXISTS DB_CREATOR.MULTIPLECHOICEQUESTION (
   ENTRYDATE DATE,
   ENTRYTIME VARCHAR(50)
 );
+
+-- Masters the question count tree and the question bank read
+CREATE TABLE IF NOT EXISTS dbo.UniversityMaster (
+  UniversityID INT NOT NULL PRIMARY KEY,
+  UniversityName VARCHAR(200),
+  UpdatedBy VARCHAR(20),
+  UpdationDate VARCHAR(50),
+  UpdationTime VARCHAR(50),
+  Status VARCHAR(10)
+);
+CREATE TABLE IF NOT EXISTS dbo.Courses (
+  ID INT NOT NULL PRIMARY KEY,
+  Name VARCHAR(200),
+  UniversityID INT
+);
+CREATE TABLE IF NOT EXISTS dbo.Subjects (
+  ID INT NOT NULL PRIMARY KEY,
+  Name VARCHAR(200),
+  CourseID INT,
+  owner VARCHAR(20),
+  lastupdatedby VARCHAR(20),
+  lastupdated VARCHAR(50)
+);
+
+-- SMTP settings (EmailSMTPServerSettingClass)
+CREATE TABLE IF NOT EXISTS dbo.SMTPServerSettings (
+  SMTPServerSettingsID INT NOT NULL PRIMARY KEY,
+  SMTPServer VARCHAR(200),
+  SMTPPort VARCHAR(10),
+  SMTPUserName VARCHAR(200),
+  SMTPPassword VARCHAR(200),
+  EnableSSL INT,
+  DefaultAccount INT,
+  iUserID INT,
+  SysTime VARCHAR(50)
+);

@@ -22,7 +22,7 @@ Public Class ExamNameMasterForm
     Private Sub populateDgView()
         ExamMasterClass_OBJECT.selectExams()
         DGExistingExamList.AutoGenerateColumns = True
-        DGExistingExamList.DataSource = App.Database.DataSet.Tables(0)
+        DGExistingExamList.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(8746))
         DGExistingExamList.Columns("ExamId").Visible = False 'the id is not dispalyed for the user to see
         'Exam  Name
         DGExistingExamList.Columns("ExamName").Visible = True
@@ -86,10 +86,10 @@ Public Class ExamNameMasterForm
             _txtExamName.Focus()
         Else 'seems okay
             'first check the name 
-            If _txtExamName.Text.Trim Like "*[&=+<>/\%^()#]*" Then
-                Call NewExamMasterRoutine()
-            Else
+            If _txtExamName.Text.Trim Like "*[&=+<>/\%^()#!]*" Then
                 GoTo nononono
+            Else
+                Call NewExamMasterRoutine()
             End If
             ' Any tag other than "NEW" takes the update path, using the ID set in editing.
             If Me.Tag = "NEW" Then

@@ -62,4 +62,18 @@ Partial Public Class MDIParentFormNew
         ExamResultsForm.Show()
     End Sub
 
+    Private Sub ExamNamesRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExamNamesRibbonButton.Click
+        ExamNameMasterForm.MdiParent = Me
+        ExamNameMasterForm.Show()
+    End Sub
+
+    Private Sub QuestionCountRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuestionCountRibbonButton.Click
+        QuestionCountForm.MdiParent = Me
+        QuestionCountForm.Show()
+    End Sub
+
+    Private Sub Master_EmailSMTPSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Master_EmailSMTPSetting.Click
+        EmailSMTPSettingForm.ShowDialog()
+    End Sub
+
 End Class

@@ -2,6 +2,8 @@ Partial Public Class MDIParentFormNew
 
     ''' <summary>The application menu's items: the screens that no tab holds.</summary>
     Friend WithEvents RegisterNewUserRibbonButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents ExamNamesRibbonButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents QuestionCountRibbonButton As C1.Win.C1Ribbon.RibbonButton
 
     ''' <summary>
     ''' Creates the ribbon: every item declared in MDIParentFormNew.vb, in its tab and group.
@@ -256,6 +258,12 @@ Partial Public Class MDIParentFormNew
         Me.RegisterNewUserRibbonButton = New C1.Win.C1Ribbon.RibbonButton()
         Me.RegisterNewUserRibbonButton.Text = "Register a new user"
         Me.RibbonApplicationMenu1.LeftPaneItems.Add(Me.RegisterNewUserRibbonButton)
+        Me.ExamNamesRibbonButton = New C1.Win.C1Ribbon.RibbonButton()
+        Me.ExamNamesRibbonButton.Text = "Exam names"
+        Me.RibbonApplicationMenu1.LeftPaneItems.Add(Me.ExamNamesRibbonButton)
+        Me.QuestionCountRibbonButton = New C1.Win.C1Ribbon.RibbonButton()
+        Me.QuestionCountRibbonButton.Text = "Question count"
+        Me.RibbonApplicationMenu1.LeftPaneItems.Add(Me.QuestionCountRibbonButton)
         Me.C1Ribbon1.ApplicationMenuHolder = Me.RibbonApplicationMenu1
         Me.RibbonApplicationMenu1.Text = "Menu"
         Me.C1Ribbon1.ConfigToolBarHolder = Me.RibbonConfigToolBar1

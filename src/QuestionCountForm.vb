@@ -42,12 +42,12 @@ Public Class QuestionCountForm
         ' run before that level's child select, and never inside a loop over a table it refills.
         For Each UniversityRow In Database.DataSet.Tables(UniversityTableName).Rows
             UniversityTreeNode = New TreeNode
-            UniversityTreeNode.Text = UniversityRow(FieldName_Name).ToString.Trim & " ( " & CountTotalQuestionsForTheUniversity(UniversityRow(FieldName_ID)).ToString.Trim
+            UniversityTreeNode.Text = UniversityRow("UniversityName").ToString.Trim & " ( " & CountTotalQuestionsForTheUniversity(UniversityRow("UniversityID")).ToString.Trim
             Dim UniversityNodeIndex As Integer = QuestionCountTreeView.Nodes.Add(UniversityTreeNode)
             ' SNo follows the index of the university node just added, because the tree starts
             ' empty and nodes are only appended.
             QuestionCountTreeView.SelectedNode = QuestionCountTreeView.Nodes.Item(SNo)
-            Course_Object.propUniversityID = UniversityRow(FieldName_ID)
+            Course_Object.propUniversityID = UniversityRow("UniversityID")
             Dim selectCourseStatus As Boolean = Course_Object.selectCoursesOfTheUniversity()
             For Each CourseRow In Database.DataSet.Tables(CoursesTableName).Rows
                 CourseTibeNode = New TreeNode
@@ -63,14 +63,14 @@ Public Class QuestionCountForm
                     Dim selectLessonStatus As Boolean = Lesson_Object.selectLessonsOfTheSubject()
                     For Each LessonRow In Database.DataSet.Tables(LessonTableName).Rows
                         LessonTreeNode = New TreeNode
-                        LessonTreeNode.Text = LessonRow(FieldName_Title).ToString.Trim & " ( " & CountTotalQuestionsForTheLesson(LessonRow(FieldName_ID)).ToString.Trim
+                        LessonTreeNode.Text = LessonRow(FieldName_Title).ToString.Trim & " ( " & CountTotalQuestionsForTheLesson(LessonRow(Database.fLessonID)).ToString.Trim
                         Dim LessonNodeIndex As Integer = SubjectTreeNode.Nodes.Add(LessonTreeNode)
                         Dim selectQueTypetStatus As Boolean = QuestionType_Object.selectQuestionTypes()
                         For Each QuestionTypeRow In Database.DataSet.Tables(QuestionTypeTableName).Rows
                             QuestionTypeTreeNode = New TreeNode
                             ' The trimmed type name picks the count. A name that matches none of
                             ' the helper's known names shows 0.
-                            QuestionTypeTreeNode.Text = QuestionTypeRow(FieldName_QueTypeName).ToString.Trim & " ( " & CountTotalQuestionsForTheQueTypeOfLesson(LessonRow(FieldName_ID), QuestionTypeRow(FieldName_QueTypeName).ToString.Trim).ToString.Trim
+                            QuestionTypeTreeNode.Text = QuestionTypeRow(FieldName_QueTypeName).ToString.Trim & " ( " & CountTotalQuestionsForTheQueTypeOfLesson(LessonRow(Database.fLessonID), QuestionTypeRow(FieldName_QueTypeName).ToString.Trim).ToString.Trim
                             Dim QueTypeNodeIndex As Integer = LessonTreeNode.Nodes.Add(QuestionTypeTreeNode)
                         Next
                     Next
@@ -106,7 +106,7 @@ Public Class QuestionCountForm
         Subject_Object.propCourseIDList = Database.StatusMessage
         Dim selectSubjectsOfTheCoursesOfTheUniversityStatus As Boolean = Subject_Object.selectSubjectsOfTheCoursesOfTheUniversity()
         Database.UserName = ""
-        For Each SubjectRow In Database.DataSet.Tables(SubjectTableName).Rows
+        For Each SubjectRow In Database.DataSet.Tables("subjectsofthecoursesoftheuniversity").Rows
             ' Database.UserName holds the subject ID list at this point, replacing its previous
             ' value.
             Database.UserName = Database.UserName & Comma + SubjectRow(FieldName_ID).ToString.Trim
@@ -118,13 +118,13 @@ Public Class QuestionCountForm
         Else
             Database.UserName = NoID
         End If
-        Lesson_Object.propSubjectIDList = Database.UserName
+        Lesson_Object.propSubjectIDList = "(" & Database.UserName & ")"
         Dim selectLessonsOfSubjectsOfCoursesOfTheUniversityStatus As Boolean = Lesson_Object.selectLessonsOfSubjectsOfCoursesOfTheUniversity()
         Database.Password = ""
-        For Each LessonRow In Database.DataSet.Tables(LessonTableName).Rows
+        For Each LessonRow In Database.DataSet.Tables(Database.tbQuestionBank).Rows
             ' Database.Password holds the lesson ID list at this point, replacing its previous
             ' value.
-            Database.Password = Database.Password & Comma + LessonRow(FieldName_ID).ToString.Trim
+            Database.Password = Database.Password & Comma + LessonRow(Database.fLessonID).ToString.Trim
         Next
         If (Database.Password.Trim.Length > 0) Then
             Database.Password = Microsoft.VisualBasic.Right(Database.Password.Trim, Database.Password.Length - 1)
@@ -156,12 +156,12 @@ Public Class QuestionCountForm
         Else
             Database.UserName = NoID
         End If
-        Lesson_Object.propSubjectIDList = Database.UserName
+        Lesson_Object.propSubjectIDList = "(" & Database.UserName & ")"
         Dim selectLessonsOfSubjectsOfCoursesOfTheUniversityStatus As Boolean = Lesson_Object.selectLessonsOfSubjectsOfCoursesOfTheUniversity()
 
         Database.Password = ""
-        For Each LessonRow In Database.DataSet.Tables(LessonTableName).Rows
-            Database.Password = Database.Password & Comma + LessonRow(FieldName_ID).ToString.Trim
+        For Each LessonRow In Database.DataSet.Tables(Database.tbQuestionBank).Rows
+            Database.Password = Database.Password & Comma + LessonRow(Database.fLessonID).ToString.Trim
         Next
         If (Database.Password.Trim.Length > 0) Then
             Database.Password = Microsoft.VisualBasic.Right(Database.Password.Trim, Database.Password.Length - 1)
@@ -181,7 +181,7 @@ Public Class QuestionCountForm
         Dim selectSubjectsOfTheCourseStatus As Boolean = Lesson_Object.selectLessonsOfTheSubject()
         Database.Password = ""
         For Each LessonRow In Database.DataSet.Tables(LessonTableName).Rows
-            Database.Password = Database.Password & Comma + LessonRow(FieldName_ID).ToString.Trim
+            Database.Password = Database.Password & Comma + LessonRow(Database.fLessonID).ToString.Trim
         Next
         If (Database.Password.Trim.Length > 0) Then
             Database.Password = Microsoft.VisualBasic.Right(Database.Password.Trim, Database.Password.Length - 1)
