@@ -99,3 +99,23 @@ CREATE TABLE IF NOT EXISTS dbo.SMTPServerSettings (
   iUserID INT,
   SysTime VARCHAR(50)
 );
+
+-- Practice and verification settings (SettingsClass), one row written by each module's default
+CREATE TABLE IF NOT EXISTS dbo.setting (
+  UserID INT,
+  AutoCheckCorrectAnswer INT,
+  ShowStatus VARCHAR(100),
+  LearningLessionsIDList TEXT,
+  ShowQuestions INT
+);
+
+-- Bookmarks (BookmarkClass, positional insert)
+CREATE TABLE IF NOT EXISTS dbo.Bookmark_Table (
+  BookmarkID INT NOT NULL PRIMARY KEY,
+  ModuleName VARCHAR(50),
+  BookmarkName VARCHAR(200),
+  AboutBookmark TEXT,
+  MarkedQuestionID INT,
+  UserID INT,
+  BookmarkedDate VARCHAR(50)
+);

@@ -9,7 +9,7 @@ Public Class ErrorsReportedClass
         Database.InsertCommand.Connection = Database.Connection
         Database.DataAdapter.SelectCommand = Database.InsertCommand
         Database.InsertCommand.CommandText = "select distinct table_name " & _
-                                                "from   systab " & _
+                                                "from   information_schema.tables " & _
                                                 "where   table_name ='ErrorsReported'"
         Return Database.InsertCommand.ExecuteScalar   'Returns NULL if table doesn't exist
     End Function
@@ -31,6 +31,24 @@ Public Class ErrorsReportedClass
                                                 "PRIMARY KEY (ErrorsReportedID)" & _
                                                 ")"
         Return Database.InsertCommand.ExecuteScalar
+    End Function
+    ''' <summary>
+    ''' Saves a report of an error at a place in the program, under the next free ID, for the signed-in user.
+    ''' </summary>
+    Public Function InsertErrorReport(ByVal location As String, ByVal message As String) As Boolean
+        Database.Command.CommandType = CommandType.Text
+        Database.Command.Connection = Database.Connection
+        Database.Command.Parameters.Clear()
+        Database.Command.CommandText = "insert into ErrorsReported (ErrorsReportedID, sLocation, errorMessage, SysDate, SysTime, iUserID, iNewDBFlag) " & _
+                                        "select coalesce(max(ErrorsReportedID), 0) + 1, ?, ?, ?, ?, ?, 1 from ErrorsReported"
+        Database.Command.Parameters.AddWithValue("sLocation", location)
+        Database.Command.Parameters.AddWithValue("errorMessage", message)
+        Database.Command.Parameters.AddWithValue("SysDate", Now.ToShortDateString)
+        Database.Command.Parameters.AddWithValue("SysTime", Now.ToLongTimeString)
+        Database.Command.Parameters.AddWithValue("iUserID", Database.PageSize)
+        Dim added As Integer = Database.Command.ExecuteNonQuery
+        Database.Command.Parameters.Clear()
+        Return added = 1
     End Function
     '------------------------------------------------------------------------------------
     Public Function selectErrorsReportedFromErrorsReportedTableForCurrentUser() As Boolean

@@ -28,7 +28,7 @@ Public Class ExamWizardForm
         Me.Controls.AddRange({ExamNameLabel, TimeLeftLabel, QuestionNumberLabel, QuestionTextBox, OptionA, OptionB, OptionC, OptionD, SubmitButton})
     End Sub
 
-    Private ReadOnly Property Questions As DataTable
+    Protected ReadOnly Property Questions As DataTable
         Get
             Return Database.DataSet.Tables(gv.multipleChoiceQuestion.tableName)
         End Get
@@ -50,7 +50,7 @@ Public Class ExamWizardForm
     End Sub
 
     ''' <summary>Shows question number index + 1 with its options and the choice already made.</summary>
-    Public Sub ShowQuestion(ByVal index As Integer)
+    Public Overridable Sub ShowQuestion(ByVal index As Integer)
         If Questions.Rows.Count = 0 Then Exit Sub
         _index = Math.Max(0, Math.Min(index, Questions.Rows.Count - 1))
         Dim row = Questions.Rows(_index)
@@ -106,18 +106,18 @@ Public Class ExamWizardForm
         TimeLeftLabel.Text = "Time left " & (Math.Max(_secondsLeft, 0) \ 60) & ":" & (Math.Max(_secondsLeft, 0) Mod 60).ToString("00")
     End Sub
 
-    ''' <summary>Right, wrong and not answered, each answer compared with the question's correct answer (A to D).</summary>
+    ''' <summary>0 when the question's answer is right, 1 when wrong, 2 when not answered: the answer is compared with the question's correct answer (A to D).</summary>
+    Protected Shared Function Mark(ByVal row As DataRow) As Integer
+        Dim answer = row(gv.multipleChoiceQuestion.studentAnswer).ToString
+        If answer = gv.msgNotAnswered Then Return 2
+        Return If(String.Equals(answer, row("CORRECTANSWER").ToString.Trim, StringComparison.OrdinalIgnoreCase), 0, 1)
+    End Function
+
+    ''' <summary>Right, wrong and not answered.</summary>
     Public Function Score() As Integer()
         Dim counts(2) As Integer
         For Each row As DataRow In Questions.Rows
-            Dim answer = row(gv.multipleChoiceQuestion.studentAnswer).ToString
-            If answer = gv.msgNotAnswered Then
-                counts(2) += 1
-            ElseIf String.Equals(answer, row("CORRECTANSWER").ToString.Trim, StringComparison.OrdinalIgnoreCase) Then
-                counts(0) += 1
-            Else
-                counts(1) += 1
-            End If
+            counts(Mark(row)) += 1
         Next
         Return counts
     End Function

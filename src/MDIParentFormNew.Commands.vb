@@ -76,4 +76,65 @@ Partial Public Class MDIParentFormNew
         EmailSMTPSettingForm.ShowDialog()
     End Sub
 
+    Private Sub StartLearningButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartLearningButton.Click
+        If PracticeForm.LoadSettings()("LearningLessionsIDList").ToString.Trim.Length = 0 Then
+            MsgBox("Choose the lessons to practise", MsgBoxStyle.Information, Database.DialogTitle)
+            If PracticeSettingsForm.ShowDialog() <> DialogResult.OK Then Exit Sub
+        End If
+        PracticeForm.Close()
+        PracticeForm.MdiParent = Me
+        PracticeForm.Show()
+    End Sub
+
+    Private Sub CheckMyCorrectAnswer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckMyCorrectAnswer.Click
+        If PracticeForm.Created Then PracticeForm.CheckAnswer()
+    End Sub
+
+    Private Sub FirstQuestion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstQuestion.Click
+        If PracticeForm.Created Then PracticeForm.MoveFirst()
+    End Sub
+
+    Private Sub PreviousQuestion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousQuestion.Click
+        If PracticeForm.Created Then PracticeForm.MovePrevious()
+    End Sub
+
+    Private Sub NextQuestion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextQuestion.Click
+        If PracticeForm.Created Then PracticeForm.MoveNext()
+    End Sub
+
+    Private Sub LastQuestion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastQuestion.Click
+        If PracticeForm.Created Then PracticeForm.MoveLast()
+    End Sub
+
+    Private Sub QuestionNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles QuestionNo.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso PracticeForm.Created Then PracticeForm.GoToQuestion(QuestionNo.Text.Trim)
+    End Sub
+
+    Private Sub BookMarkOfLearningModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BookMarkOfLearningModule.Click
+        BookmarksForm.ShowDialog()
+    End Sub
+
+    Private Sub ReportErrorButtonOfLearningModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportErrorButtonOfLearningModule.Click
+        If Not PracticeForm.Created Then Exit Sub
+        Using report As New ErrorReportForm(_errorsReporter, "Practice QUESTIONID=" & PracticeForm.CurrentQuestionID)
+            report.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub SettingButtonOfLearningModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingButtonOfLearningModule.Click
+        If PracticeSettingsForm.ShowDialog() = DialogResult.OK AndAlso PracticeForm.Created Then StartLearningButton_Click(sender, e)
+    End Sub
+
+    Private Sub EndExamButtonOfPractice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndExamButtonOfPractice.Click
+        PracticeForm.Close()
+    End Sub
+
+    Private Sub ResetFactorySettingRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetFactorySettingRibbonButton.Click
+        Dim practice As New SettingClassForPracticeModule
+        practice.DeleteSettingsForCurrentUser()
+        practice.InsertDefaultSettingForPracticeModule()
+        Call New SettingClassForVerificationModule().InsertDefaultSettingForVerificationModule()
+        MsgBox("The settings are back to their defaults", MsgBoxStyle.Information, Database.DialogTitle)
+    End Sub
+
 End Class

@@ -722,16 +722,16 @@ Public Class QuestionBankCreationClass
         If (ShowStatusSettings = "N/A") Then
             ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.PageSize.ToString()
         ElseIf (ShowStatusSettings = "All Verified Questions") Then
-            ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.PageSize.ToString()
+            ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.VERIFICATIONSTATUS > 0"
         Else
             If (ShowStatusSettings = "Only Full Verified Questions") Then
-                ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.PageSize.ToString()
+                ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.VERIFICATIONSTATUS = 1"
             Else
                 If (ShowStatusSettings = "Only Partially Verified Questions") Then
-                    ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.PageSize.ToString()
+                    ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.VERIFICATIONSTATUS = 2"
                 Else
                     If (ShowStatusSettings = "Only Not Verified Questions") Then
-                        ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.PageSize.ToString()
+                        ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.VERIFICATIONSTATUS = 0"
                     Else
                         ShowStatusSettings = " "
                     End If

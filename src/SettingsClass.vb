@@ -39,7 +39,7 @@ Public Class SettingClassForPracticeModule
     Public Function InsertDefaultSettingForPracticeModule() As Boolean
         ' Positional insert that relies on the column order of setting: UserID first, then
         ' auto-check off, the status text and no lesson list.
-        Database.Command.CommandText = "INSERT INTO setting VALUES ('" + Database.PageSize.ToString + "', 0, 'show all status', NULL)"
+        Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList) VALUES ('" + Database.PageSize.ToString + "', 0, 'show all status', NULL)"
         Database.Command.CommandType = CommandType.Text
         Database.Command.Connection = Database.Connection
         Database.Command.Parameters.Clear()
@@ -55,11 +55,25 @@ Public Class SettingClassForPracticeModule
         End If
     End Function
 
+    ''' <summary>
+    ''' Removes the signed-in user's settings rows, so that the defaults can be written again.
+    ''' </summary>
+    Public Function DeleteSettingsForCurrentUser() As Boolean
+        Database.Command.CommandText = "DELETE FROM setting WHERE UserID= ?"
+        Database.Command.CommandType = CommandType.Text
+        Database.Command.Connection = Database.Connection
+        Database.Command.Parameters.Clear()
+        Database.Command.Parameters.AddWithValue("UserID", Database.PageSize)
+        Dim deleted As Integer = Database.Command.ExecuteNonQuery()
+        Database.Command.Parameters.Clear()
+        Return deleted > 0
+    End Function
+
     Public Function selectSettingForPracticeModuleForCurrentUser() As Boolean
         Try
             ' The command named InsertCommand runs a SELECT here, and the adapter keeps it as its
             ' SelectCommand.
-            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowStatus FROM setting WHERE UserID= " & Database.PageSize
+            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList FROM setting WHERE UserID= " & Database.PageSize
             Database.InsertCommand.CommandType = CommandType.Text
             Database.InsertCommand.Connection = Database.Connection
             Database.DataAdapter.SelectCommand = Database.InsertCommand
@@ -144,7 +158,7 @@ Public Class SettingClassForVerificationModule
 
     Public Function InsertDefaultSettingForVerificationModule() As Boolean
         Try
-            Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowQuestions) VALUES (, 1, 0)"
+            Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowQuestions) VALUES (" & Database.PageSize & ", 1, 0)"
             Database.Command.CommandType = CommandType.Text
             Database.Command.Connection = Database.Connection
             Database.Command.Parameters.Clear()
@@ -164,7 +178,7 @@ Public Class SettingClassForVerificationModule
 
     Public Function selectDefaultSettingForVerificationModule() As Boolean
         Try
-            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowQuestions FROM setting WHERE UserID= "
+            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowQuestions FROM setting WHERE UserID= " & Database.PageSize
             Database.InsertCommand.CommandType = CommandType.Text
             Database.InsertCommand.Connection = Database.Connection
             Database.DataAdapter.SelectCommand = Database.InsertCommand
@@ -182,7 +196,7 @@ Public Class SettingClassForVerificationModule
         Try
             Database.DeleteCommand.CommandText = "UPDATE setting SET AutoCheckCorrectAnswer= " & mintAutoCheckCorrectAnswer & ", " & _
                                       "ShowQuestions= " & mintShowQuestionsSetting.ToString & ", LearningLessionsIDList= ?" & _
-                                      " WHERE UserID= "
+                                      " WHERE UserID= " & Database.PageSize
             Database.DeleteCommand.CommandType = CommandType.Text
             Database.DeleteCommand.Connection = Database.Connection
             Database.DeleteCommand.Parameters.Clear()

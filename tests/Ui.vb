@@ -8,13 +8,18 @@ Module Ui
     Private _opened As Boolean
     Public ReadOnly Errors As New List(Of Exception)
 
-    ''' <summary>Opens the program's connection once, as the main window's Load does.</summary>
+    ''' <summary>Opens the program's connection once, through the main window's Load.</summary>
     Sub OpenDatabase()
         If _opened Then Return
+        _opened = True
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
         AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
-        Database.OpenConnection()
-        _opened = True
+        ' The main window as the program shows it: its Load opens the connection and shows the
+        ' sign-in dialog, which is closed here; tests sign in where they need to.
+        Answering(Sub() Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew.Show(), onForm:=
+            Sub(f)
+                If TypeOf f Is Computer_Question_Bank.LoginForm Then f.Close()
+            End Sub)
     End Sub
 
     ''' <summary>Runs SQL against the program's database (test set-up only).</summary>
