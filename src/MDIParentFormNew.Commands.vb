@@ -137,4 +137,10 @@ Partial Public Class MDIParentFormNew
         MsgBox("The settings are back to their defaults", MsgBoxStyle.Information, Database.DialogTitle)
     End Sub
 
+    Private Sub ShowQuestionBank(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddQuestions.Click, EditQuestions.Click, DeleteQuestion.Click, RibbonButtonSearchQuestion.Click
+        QuestionBankCreationForm.MdiParent = Me
+        QuestionBankCreationForm.Show()
+        QuestionBankCreationForm.Activate()
+    End Sub
+
 End Class

@@ -659,7 +659,36 @@ Public Class QuestionBankCreationClass
             Return False
         End If
     End Function
+    ''' <summary>
+    ''' Follows the same steps as the true/false insert, into the table the descriptive select and
+    ''' delete read. Parameters in order: question, answer.
+    ''' </summary>
     Public Function InsertDescriptiveTypeQuestion() As Boolean
+        Dim cmdImportQuestion As SACommand = Database.Command
+        Dim t As String = strDatabaseName & ".DONOTEXISTINDATABASE"
+        cmdImportQuestion.Parameters.Clear()
+        cmdImportQuestion.CommandText = "Select Count(*) from " & t & " where UPPER(" & t & ".QUESTION) = ? and " & t & ".LESSONID = " & _LessonID.ToString()
+        AddTextParameter(cmdImportQuestion, _DescriptiveQuestion)
+        cmdImportQuestion.CommandType = CommandType.Text
+        cmdImportQuestion.Connection = Database.Connection
+        If (cmdImportQuestion.ExecuteScalar() >= 1) Then
+            cmdImportQuestion.Parameters.Clear()
+            Return False
+        End If
+        cmdImportQuestion.Parameters.Clear()
+        cmdImportQuestion.CommandText = "Select MAX(" & t & ".QUESTIONID) from " & t
+        Dim maxID As Object = cmdImportQuestion.ExecuteScalar()
+        _QuestionID = If(IsDBNull(maxID), 1, CInt(maxID) + 1)
+        cmdImportQuestion.CommandText = "insert into " & t & " (QUESTIONID, QUESTION, QUESTIONLanguageID, DESCRIPTIVEANSWER, DESCRIPTIVEANSWERLanguageID, " & _
+                                        "LESSONID, DifficultyLevel, UNIVERSITYEXAMID, ENTEREDBY, ENTRYDATE, ENTRYTIME) values (" & _
+                                        _QuestionID.ToString() & ",?," & _QuestionLanguageID.ToString() & ",?," & _DescriptiveAnswerLanguageID.ToString() & "," & _
+                                        _LessonID.ToString() & "," & _DifficultyLevel.ToString() & "," & _UniversityExamID.ToString() & "," & _
+                                        "'" & Database.PageSize.ToString() & "',CURRENT DATE,'" & Now.ToLongTimeString() & "')"
+        AddTextParameter(cmdImportQuestion, _DescriptiveQuestion)
+        AddTextParameter(cmdImportQuestion, _DescriptiveAnswer)
+        Dim inserted As Boolean = (cmdImportQuestion.ExecuteNonQuery() = 1)
+        cmdImportQuestion.Parameters.Clear()
+        Return inserted
     End Function
 
     Public Function selectMultipleChoiceQuestionsOfTheLession() As Boolean
@@ -1098,12 +1127,55 @@ Public Class QuestionBankCreationClass
 
     End Function
     Public Function UpdateTrueFalseQuestion() As Boolean
+        Return UpdateQuestionOfTable("TRUEFALSEQUESTION", _TrueFalseQuestion, "CORRECTANSWER", _CorrectAnswer, Nothing, 0)
     End Function
     Public Function UpdateFillInTheBlanksQuestion() As Boolean
+        Return UpdateQuestionOfTable("FILLINTHEBLANKSQUESTION", _FillInTheBlankQuestion, "BLANKANSWER", _BlankAnswer, "BLANKANSWERLanguageID", _BlankAnswerLanguageID)
     End Function
     Public Function UpdateMatchingColumnsQuestion() As Boolean
+        Return UpdateQuestionOfTable("MATCHINGCOLUMNSQUESTION", _MatchingColumnQuestion, "MATCHINGANSWER", _MatchingAnswer, "MATCHINGANSWERLanguageID", _MatchingAnswerLanguageID)
     End Function
     Public Function UpdateDescriptiveTypeQuestion() As Boolean
+        Return UpdateQuestionOfTable("DONOTEXISTINDATABASE", _DescriptiveQuestion, "DESCRIPTIVEANSWER", _DescriptiveAnswer, "DESCRIPTIVEANSWERLanguageID", _DescriptiveAnswerLanguageID)
+    End Function
+    ''' <summary>
+    ''' The update of UpdateMultipleChoiceQuestion for the other question tables: the same duplicate
+    ''' check in the lesson, then the question, its answer (and the answer's language where the table
+    ''' has one), remark, lesson, difficulty, exam and entry stamps of the row with this QUESTIONID.
+    ''' </summary>
+    Private Function UpdateQuestionOfTable(ByVal table As String, ByVal question As String, ByVal answerColumn As String, ByVal answer As String, ByVal answerLanguageColumn As String, ByVal answerLanguageID As Integer) As Boolean
+        Dim cmdModifyQuestion As SACommand = Database.DeleteCommand
+        Dim t As String = strDatabaseName & "." & table
+        cmdModifyQuestion.Parameters.Clear()
+        cmdModifyQuestion.CommandText = "Select Count(*) from " & t & " where UPPER(" & t & ".QUESTION) = ? and " & t & ".LESSONID = " & _LessonID.ToString() & _
+                                        " and " & t & ".QUESTIONID <> " & _QuestionID.ToString()
+        AddTextParameter(cmdModifyQuestion, question)
+        cmdModifyQuestion.CommandType = CommandType.Text
+        cmdModifyQuestion.Connection = Database.Connection
+        If (cmdModifyQuestion.ExecuteScalar() >= 1) Then
+            cmdModifyQuestion.Parameters.Clear()
+            Return False
+        End If
+        cmdModifyQuestion.CommandText = "update " & t & " set " & t & ".QUESTION = ?" & _
+                                        "," & t & ".QUESTIONLanguageID = " & _QuestionLanguageID.ToString() & _
+                                        "," & t & "." & answerColumn & " = ?" & _
+                                        If(answerLanguageColumn Is Nothing, "", "," & t & "." & answerLanguageColumn & " = " & answerLanguageID.ToString()) & _
+                                        "," & t & ".REMARK = ?" & _
+                                        "," & t & ".REMARKLanguageID = " & _RemarkLanguageID.ToString() & _
+                                        "," & t & ".LESSONID = " & _LessonID.ToString() & _
+                                        "," & t & ".DifficultyLevel = " & _DifficultyLevel.ToString() & _
+                                        "," & t & ".UNIVERSITYEXAMID = " & _UniversityExamID.ToString() & _
+                                        "," & t & ".ENTEREDBY = '" & Database.PageSize.ToString() & "'" & _
+                                        "," & t & ".ENTRYDATE = current date" & _
+                                        "," & t & ".ENTRYTIME = '" & Now.ToLongTimeString() & "'" & _
+                                        " where " & t & ".QUESTIONID = " & _QuestionID.ToString()
+        cmdModifyQuestion.Parameters.Clear()
+        AddTextParameter(cmdModifyQuestion, question)
+        AddTextParameter(cmdModifyQuestion, answer)
+        AddTextParameter(cmdModifyQuestion, _Remark)
+        Dim updated As Boolean = (cmdModifyQuestion.ExecuteNonQuery() = 1)
+        cmdModifyQuestion.Parameters.Clear()
+        Return updated
     End Function
     ''' <summary>
     ''' Keeps one attempt row per QUESTIONID and user, where the user value is Database.PageSize. If

@@ -13,7 +13,7 @@ Partial Public Class QuestionBankCreationForm
         MultipleChoiceGroupBox.Left = 10
         MultipleChoiceGroupBox.Top = 150
         AddButton.Enabled = True
-        CopyButton.Enabled = True
+        ExitButton.Enabled = True
         ClearButton.Enabled = True
         EditButton.Enabled = False
         DeleteButton.Enabled = False
@@ -23,7 +23,7 @@ Partial Public Class QuestionBankCreationForm
         ChapterComboBox2.Focus()
     End Sub
 
-    Private Sub ProceedButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProceedButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddButton.Click
         ' This runs before the selection check, so the grid and the clipboard are emptied even
         ' when the check below stops the proceed.
         QuestionsGrid.Rows.Clear()
@@ -138,7 +138,7 @@ Partial Public Class QuestionBankCreationForm
         CreateButton.Enabled = True
         EditButton.Enabled = False
         DeleteButton.Enabled = False
-        CopyButton.Enabled = True
+        ExitButton.Enabled = True
         ClearButton.Enabled = True
     End Sub
 
@@ -175,44 +175,44 @@ Partial Public Class QuestionBankCreationForm
         HintFontSizeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9476)).Columns(0).ToString
         HintFontSizeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9476))
 
-        TobcLevelComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9515)).Columns(1).ToString.Trim
-        TobcLevelComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9515)).Columns(0).ToString
-        TobcLevelComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9515))
+        TrueFalseModuleComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9515)).Columns(1).ToString.Trim
+        TrueFalseModuleComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9515)).Columns(0).ToString
+        TrueFalseModuleComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9515))
 
-        TobcAreaComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9554)).Columns(1).ToString.Trim
-        TobcAreaComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9554)).Columns(0).ToString
-        TobcAreaComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9554))
+        TrueFalseFontSizeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9554)).Columns(1).ToString.Trim
+        TrueFalseFontSizeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9554)).Columns(0).ToString
+        TrueFalseFontSizeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9554))
 
-        TypeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9593)).Columns(1).ToString.Trim
-        TypeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9593)).Columns(0).ToString
-        TypeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9593))
+        FillInTheBlanksModuleComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9593)).Columns(1).ToString.Trim
+        FillInTheBlanksModuleComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9593)).Columns(0).ToString
+        FillInTheBlanksModuleComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9593))
 
-        ComponentComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9632)).Columns(1).ToString.Trim
-        ComponentComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9632)).Columns(0).ToString
-        ComponentComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9632))
+        FillInTheBlanksTypeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9632)).Columns(1).ToString.Trim
+        FillInTheBlanksTypeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9632)).Columns(0).ToString
+        FillInTheBlanksTypeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9632))
 
-        DifficultyLevelComboBox1.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9673)).Columns(1).ToString.Trim
-        DifficultyLevelComboBox1.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9673)).Columns(0).ToString
-        DifficultyLevelComboBox1.DataSource = Database.DataSet.Tables(StringTable.ReadString(9673))
+        FillInTheBlanksFontSizeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9673)).Columns(1).ToString.Trim
+        FillInTheBlanksFontSizeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9673)).Columns(0).ToString
+        FillInTheBlanksFontSizeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9673))
 
-        HintsComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9714)).Columns(1).ToString.Trim
-        HintsComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9714)).Columns(0).ToString
-        HintsComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9714))
+        MatchingModuleComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9714)).Columns(1).ToString.Trim
+        MatchingModuleComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9714)).Columns(0).ToString
+        MatchingModuleComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9714))
 
-        CommandWordComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9755)).Columns(1).ToString.Trim
-        CommandWordComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9755)).Columns(0).ToString
-        CommandWordComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9755))
+        MatchingColumnsTypeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9755)).Columns(1).ToString.Trim
+        MatchingColumnsTypeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9755)).Columns(0).ToString
+        MatchingColumnsTypeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9755))
 
-        SkillComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9796)).Columns(1).ToString.Trim
-        SkillComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9796)).Columns(0).ToString
-        SkillComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9796))
+        MatchingFontSizeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9796)).Columns(1).ToString.Trim
+        MatchingFontSizeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9796)).Columns(0).ToString
+        MatchingFontSizeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9796))
 
-        QuestionDifficultyLevelComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9837)).Columns(1).ToString.Trim
-        QuestionDifficultyLevelComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9837)).Columns(0).ToString
-        QuestionDifficultyLevelComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9837))
+        DescriptiveModuleComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9837)).Columns(1).ToString.Trim
+        DescriptiveModuleComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9837)).Columns(0).ToString
+        DescriptiveModuleComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9837))
 
-        QuestionSkillComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9878)).Columns(1).ToString.Trim
-        QuestionSkillComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9878)).Columns(0).ToString
-        QuestionSkillComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9878))
+        DescriptiveAnswerTypeComboBox.DisplayMember = Database.DataSet.Tables(StringTable.ReadString(9878)).Columns(1).ToString.Trim
+        DescriptiveAnswerTypeComboBox.ValueMember = Database.DataSet.Tables(StringTable.ReadString(9878)).Columns(0).ToString
+        DescriptiveAnswerTypeComboBox.DataSource = Database.DataSet.Tables(StringTable.ReadString(9878))
     End Sub
 End Class

@@ -39,7 +39,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' Closing the form also ends this screen's entry session. No save happens on this path.
     ''' </summary>
-    Private Sub OnCancelClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCancelClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
         Me.Close()
     End Sub
     ''' <summary>
@@ -47,7 +47,7 @@ Partial Public Class QuestionBankCreationForm
     ''' unticks and disables the section's check box, disables its delete button, and then passes
     ''' the entry controls to DisableControl.
     ''' </summary>
-    Private Sub ClearAllFields(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearAllFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearButton.Click
         ' Setting Text to Nothing on a TextBox leaves it holding an empty string, not Nothing.
         FirstKeywordTextBox.Text = Nothing : FirstSectionAnswerTextBox.Text = Nothing
         FirstSectionQuestionTextBox.Text = Nothing : FirstSectionHintTextBox.Text = Nothing

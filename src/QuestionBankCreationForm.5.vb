@@ -8,7 +8,7 @@ Partial Public Class QuestionBankCreationForm
     Inherits System.Windows.Forms.Form
 
     'Validates the entered question and adds it to or updates it in the question bank.
-    Private Sub CreateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CreateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateButton.Click
 
         ''VALIDATIONS
         'validate the combo box selections

@@ -55,7 +55,7 @@ Partial Public Class QuestionBankCreationForm
                     ChoicesTextBox.Text = Nothing
                     ExplanationTextBox.Text = Nothing
                     ' The index is zero-based and the shown number one-based: index 0 shows "1".
-                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     ' CInt fails on a DBNull or non-numeric cell, so every row needs an ID before
                     ' it can be shown.
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54841)))
@@ -89,7 +89,7 @@ Partial Public Class QuestionBankCreationForm
                     DeleteButton.Enabled = True
                     ' A focused button is clicked by Space or Enter, so the user can keep stepping
                     ' without the mouse.
-                    NextButton.Focus()
+                    MoveNextButton.Focus()
                 Else
                     ' Nothing is cleared on this path, so the section keeps whatever it showed
                     ' before, and the index stays as clamped above.
@@ -112,7 +112,7 @@ Partial Public Class QuestionBankCreationForm
                     Database.DisableControl(DifficultyLevelComboBox2)
                     SecondSectionQuestionTextBox.Text = Nothing
                     SecondSectionAnswerTextBox.Text = Nothing
-                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     ' The ID column key is shared by all five tables, as are several other column
                     ' keys below, though each table maps them to different boxes.
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54841)))
@@ -127,13 +127,13 @@ Partial Public Class QuestionBankCreationForm
                     End If
                     Call BindDifficultyLevels2()
                     DifficultyLevelComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(51911))
-                    ModuleComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(46448))
-                    HintFontSizeComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    TrueFalseModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    TrueFalseFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54164))
                     AddButton.Enabled = True
                     CreateButton.Enabled = False
                     EditButton.Enabled = True
                     DeleteButton.Enabled = True
-                    NextButton.Focus()
+                    MoveNextButton.Focus()
                 Else
                     Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
                 End If
@@ -156,7 +156,7 @@ Partial Public Class QuestionBankCreationForm
                     FourthSectionQuestionTextBox.Text = Nothing
                     FourthSectionAnswerTextBox.Text = Nothing
                     FourthSectionHintTextBox.Text = Nothing
-                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54841)))
                     FourthSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
                     ' In this table the column that drives the matching type in the previous
@@ -165,14 +165,14 @@ Partial Public Class QuestionBankCreationForm
                     FourthSectionHintTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
                     Call BindDifficultyLevels3()
                     DifficultyLevelComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(51911))
-                    ModuleComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(46448))
-                    OptionComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(109461))
-                    HintFontSizeComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    FillInTheBlanksModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    FillInTheBlanksTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(109461))
+                    FillInTheBlanksFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54164))
                     AddButton.Enabled = True
                     CreateButton.Enabled = False
                     EditButton.Enabled = True
                     DeleteButton.Enabled = True
-                    NextButton.Focus()
+                    MoveNextButton.Focus()
                 Else
                     Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
                 End If
@@ -195,21 +195,21 @@ Partial Public Class QuestionBankCreationForm
                     ThirdSectionNumberTextBox.Text = Nothing
                     ThirdSectionQuestionTextBox.Text = Nothing
                     FillInTheBlanksTextBox.Text = Nothing
-                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54841)))
                     ThirdSectionNumberTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
                     ThirdSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
                     FillInTheBlanksTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
                     Call BindDifficultyLevels4()
                     DifficultyLevelComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(51911))
-                    ModuleComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46448))
-                    OptionComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(109461))
-                    HintFontSizeComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54164))
+                    MatchingModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    MatchingColumnsTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(109461))
+                    MatchingFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54164))
                     AddButton.Enabled = True
                     CreateButton.Enabled = False
                     EditButton.Enabled = True
                     DeleteButton.Enabled = True
-                    NextButton.Focus()
+                    MoveNextButton.Focus()
                 Else
                     Dim msgRslt = MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
                 End If
@@ -230,7 +230,7 @@ Partial Public Class QuestionBankCreationForm
                     Database.DisableControl(DescriptiveTypeComboBox)
                     FifthSectionQuestionTextBox.Text = Nothing
                     FifthSectionAnswerTextBox.Text = Nothing
-                    QuestionNumberTextBox.Text = CStr(_currentIndex + 1)
+                    RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(54841)))
                     ' Only the question is read for this type. The answer box stays empty after
                     ' the clear above.
@@ -238,13 +238,13 @@ Partial Public Class QuestionBankCreationForm
                     Call BindDifficultyLevels5()
                     ' This takes the column the other branches put into their difficulty combo.
                     DescriptiveTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(51911))
-                    ModuleComboBox5.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46448))
-                    OptionComboBox5.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(109461))
+                    DescriptiveModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46448))
+                    DescriptiveAnswerTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(109461))
                     AddButton.Enabled = True
                     CreateButton.Enabled = False
                     EditButton.Enabled = True
                     DeleteButton.Enabled = True
-                    NextButton.Focus()
+                    MoveNextButton.Focus()
                 Else
                     MsgBox(StringTable.ReadString(61462), MsgBoxStyle.Exclamation, Database.DialogTitle)
                 End If

@@ -11,7 +11,7 @@ Partial Public Class QuestionBankCreationForm
     ''' The panel is switched before any data loads. The select calls take no argument, so the
     ''' lesson is passed to them only through propLessonID, which must be set first.
     ''' </summary>
-    Private Sub LoadQuestionsForLesson(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadQuestionsForLesson(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowQuestionsButton.Click, LessonComboBox.SelectionChangeCommitted, QuestionTypeComboBox.SelectionChangeCommitted
         ShowSelectedQuestionGroup()
         _questionBank.propLessonID = CInt(LessonComboBox.SelectedValue)
         _questionBank.selectMultipleChoiceQuestionsOfTheLession()
@@ -40,20 +40,20 @@ Partial Public Class QuestionBankCreationForm
             MultipleChoiceGroupBox.Visible = True
         ElseIf QuestionTypeComboBox.Text.Trim = "Fill In The Blanks" Then
             MultipleChoiceGroupBox.Hide()
-            FillInTheBlanksGroupBox.Hide()
-            MatchingColumnsGroupBox.Hide()
-            DescriptiveGroupBox.Hide()
-            TrueFalseGroupBox.Left = 10
-            TrueFalseGroupBox.Top = 150
-            TrueFalseGroupBox.Visible = True
-        ElseIf QuestionTypeComboBox.Text.Trim = "True/False" Then
-            MultipleChoiceGroupBox.Hide()
             TrueFalseGroupBox.Hide()
             MatchingColumnsGroupBox.Hide()
             DescriptiveGroupBox.Hide()
             FillInTheBlanksGroupBox.Left = 10
             FillInTheBlanksGroupBox.Top = 150
             FillInTheBlanksGroupBox.Visible = True
+        ElseIf QuestionTypeComboBox.Text.Trim = "True/False" Then
+            MultipleChoiceGroupBox.Hide()
+            FillInTheBlanksGroupBox.Hide()
+            MatchingColumnsGroupBox.Hide()
+            DescriptiveGroupBox.Hide()
+            TrueFalseGroupBox.Left = 10
+            TrueFalseGroupBox.Top = 150
+            TrueFalseGroupBox.Visible = True
         ElseIf QuestionTypeComboBox.Text.Trim = "Matching Columns" Then
             MultipleChoiceGroupBox.Hide()
             TrueFalseGroupBox.Hide()
@@ -77,7 +77,7 @@ Partial Public Class QuestionBankCreationForm
     ''' The index is stepped before the load call, which reads it only through _currentIndex. This
     ''' method applies no lower bound.
     ''' </summary>
-    Private Sub OnPreviousQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviousQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MovePreviousButton.Click
         _currentIndex = _currentIndex - 1
         ValidateAndLoadNextQuestion()
         ' The grid is refreshed only after the load and only while auto-refresh is on.
@@ -90,7 +90,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' The index is stepped before the load call. This method applies no upper bound.
     ''' </summary>
-    Private Sub OnNextQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNextQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MoveNextButton.Click
         _currentIndex = _currentIndex + 1
         ValidateAndLoadNextQuestion()
         If _autoRefreshEnabled Then
@@ -103,7 +103,7 @@ Partial Public Class QuestionBankCreationForm
     ''' The index is set to a fixed negative value, not 0, before the load call. No 0-based position
     ''' is negative, so it cannot match a real question.
     ''' </summary>
-    Private Sub ResetQuestionIndex(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetQuestionIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles MoveLastButton.Click
         _currentIndex = -111
         ValidateAndLoadNextQuestion()
 
@@ -116,8 +116,8 @@ Partial Public Class QuestionBankCreationForm
     ''' In KeyPress, setting Handled to True drops the character. Keys with character codes 47 to 56
     ''' inclusive are dropped, and every other key reaches the control.
     ''' </summary>
-    Private Sub AllowOnlyDigitKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) >= 47 And Asc(e.KeyChar) <= 56 Then
+    Private Sub AllowOnlyDigitKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchIdTextBox.KeyPress
+        If Not (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Or e.KeyChar = Chr(Keys.Back)) Then
             e.Handled = True
         Else
             e.Handled = False
@@ -129,35 +129,35 @@ Partial Public Class QuestionBankCreationForm
     ''' The difficulty list is rebound every time the field gains focus, then opened so a choice can
     ''' be made without the mouse.
     ''' </summary>
-    Private Sub OnMultipleChoiceTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMultipleChoiceTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox2.Enter
         BindDifficultyLevels2()
         DifficultyLevelComboBox2.DroppedDown = True
 
     End Sub
 
     ''' <summary>
-    ''' My.Forms.MainForm creates the default instance if none exists yet. Activating it happens
+    ''' My.Forms.MDIParentFormNew creates the default instance if none exists yet. Activating it happens
     ''' before the list is bound and opened.
     ''' </summary>
-    Private Sub OnMultipleChoiceOptionsEnter(ByVal sender As Object, ByVal e As System.EventArgs)
-        My.Forms.MainForm.Activate()
+    Private Sub OnMultipleChoiceOptionsEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerComboBox.Enter
+        My.Forms.MDIParentFormNew.Activate()
         BindDifficultyLevels()
         AnswerComboBox.DroppedDown = True
 
     End Sub
 
-    Private Sub OnTrueFalseTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTrueFalseTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox3.Enter
         BindDifficultyLevels3()
         DifficultyLevelComboBox3.DroppedDown = True
 
     End Sub
 
-    Private Sub OnFillInTheBlanksTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFillInTheBlanksTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox4.Enter
         BindDifficultyLevels4()
         DifficultyLevelComboBox4.DroppedDown = True
     End Sub
 
-    Private Sub OnDescriptiveTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDescriptiveTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveTypeComboBox.Enter
         BindDifficultyLevels5()
         DescriptiveTypeComboBox.DroppedDown = True
     End Sub
@@ -166,7 +166,7 @@ Partial Public Class QuestionBankCreationForm
     ''' Enter moves to the next field and Space opens a list. e.Handled is not set, so the key still
     ''' reaches the control that raised the event.
     ''' </summary>
-    Private Sub OnMultipleChoiceCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMultipleChoiceCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AnswerComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FirstSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -174,7 +174,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnTrueFalseCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnTrueFalseCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
             SecondSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -182,7 +182,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnFillInTheBlanksCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnFillInTheBlanksCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             FourthSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -190,7 +190,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingColumnsCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMatchingColumnsCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
             FillInTheBlanksCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -198,7 +198,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnDescriptiveCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnDescriptiveCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveTypeComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             DescriptiveCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -206,11 +206,11 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMatchingTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchingTypeComboBox.Enter
         MatchingTypeComboBox.DroppedDown = True
     End Sub
 
-    Private Sub OnMultipleChoiceTypeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMultipleChoiceTypeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingTypeComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             DifficultyLevelComboBox2.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -224,8 +224,8 @@ Partial Public Class QuestionBankCreationForm
     ''' until it is disposed.
     ''' </summary>
     Private Sub OpenChildForm(ByVal sender As Object, ByVal e As System.EventArgs)
-        My.Forms.ChildForm.MdiParent = MdiParent
-        My.Forms.ChildForm.Show()
+        My.Forms.QuestionCountForm.MdiParent = MdiParent
+        My.Forms.QuestionCountForm.Show()
     End Sub
 
     ''' <summary>
@@ -239,7 +239,7 @@ Partial Public Class QuestionBankCreationForm
     ''' The combo's Enabled state follows the checkbox. The Enter-key handlers test the same
     ''' checkbox to avoid focusing the combo while it is disabled.
     ''' </summary>
-    Private Sub OnMultipleChoiceCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMultipleChoiceCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstSectionEnabledCheckBox.CheckedChanged
         If FirstSectionEnabledCheckBox.Checked = True Then
             FirstSectionLevelComboBox.Enabled = True
         Else
@@ -251,12 +251,12 @@ Partial Public Class QuestionBankCreationForm
     ''' ShowDialog blocks until the dialog closes. The exam list is rebound afterwards whatever the
     ''' dialog result, including Cancel.
     ''' </summary>
-    Private Sub OnOpenDialogClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.DialogForm.ShowDialog()
+    Private Sub OnOpenDialogClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstSectionDeleteButton.Click
+        My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
 
-    Private Sub OnMultipleChoiceCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMultipleChoiceCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirstSectionLevelComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             ExplanationTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -269,7 +269,7 @@ Partial Public Class QuestionBankCreationForm
     ''' OnMultipleChoiceCheckChanged keeps that combo disabled then, and a disabled control cannot
     ''' take focus.
     ''' </summary>
-    Private Sub OnMultipleChoiceAnswerKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMultipleChoiceAnswerKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirstSectionEnabledCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If FirstSectionEnabledCheckBox.Checked = True Then
                     FirstSectionLevelComboBox.Focus()
@@ -282,20 +282,20 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' Rebinding after the modal dialog shows any edits made in it.
     ''' </summary>
-    Private Sub OnEditQuestionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.DialogForm.ShowDialog()
+    Private Sub OnEditQuestionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdSectionDeleteButton.Click
+        My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
 
     ''' <summary>
     ''' The exam list is rebound whether or not a question was added.
     ''' </summary>
-    Private Sub OnAddQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dr As DialogResult = My.Forms.DialogForm.ShowDialog()
+    Private Sub OnAddQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthSectionDeleteButton.Click
+        Dim dr As DialogResult = My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
 
-    Private Sub OnTrueFalseKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnTrueFalseKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SecondSectionSubjectComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             SecondSectionAnswerTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -306,7 +306,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' The same skip rule applies: the subject combo is disabled while its checkbox is unchecked.
     ''' </summary>
-    Private Sub OnTrueFalseCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnTrueFalseCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SecondSectionEnabledCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If SecondSectionEnabledCheckBox.Checked = True Then
                     SecondSectionSubjectComboBox.Focus()
@@ -316,12 +316,12 @@ Partial Public Class QuestionBankCreationForm
             End If
     End Sub
 
-    Private Sub OnTrueFalseAddClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dr As DialogResult = My.Forms.DialogForm.ShowDialog()
+    Private Sub OnTrueFalseAddClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondSectionDeleteButton.Click
+        Dim dr As DialogResult = My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
 
-    Private Sub OnFillInTheBlanksKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnFillInTheBlanksKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FillInTheBlanksCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If FillInTheBlanksCheckBox.Checked = True Then
                     FillInTheBlanksCountComboBox.Focus()
@@ -331,7 +331,7 @@ Partial Public Class QuestionBankCreationForm
             End If
     End Sub
 
-    Private Sub OnFillInTheBlanksTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnFillInTheBlanksTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FillInTheBlanksCountComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FillInTheBlanksTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -339,7 +339,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingColumnsKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMatchingColumnsKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FourthSectionLevelComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FourthSectionHintTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -347,7 +347,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingColumnsCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMatchingColumnsCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthSectionEnabledCheckBox.CheckedChanged
         If FourthSectionEnabledCheckBox.Checked = True Then
             FourthSectionLevelComboBox.Enabled = True
         Else
@@ -358,7 +358,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' The same skip rule applies to the fourth section's level combo.
     ''' </summary>
-    Private Sub OnMatchingColumnsCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMatchingColumnsCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FourthSectionEnabledCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If FourthSectionEnabledCheckBox.Checked = True Then
                     FourthSectionLevelComboBox.Focus()
@@ -368,7 +368,7 @@ Partial Public Class QuestionBankCreationForm
             End If
     End Sub
 
-    Private Sub OnTrueFalseCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTrueFalseCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondSectionEnabledCheckBox.CheckedChanged
         If SecondSectionEnabledCheckBox.Checked = True Then
             SecondSectionSubjectComboBox.Enabled = True
         Else
@@ -376,7 +376,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnFillInTheBlanksCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFillInTheBlanksCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FillInTheBlanksCheckBox.CheckedChanged
         If FillInTheBlanksCheckBox.Checked = True Then
             FillInTheBlanksCountComboBox.Enabled = True
         Else
@@ -384,7 +384,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnDescriptiveCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDescriptiveCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveCheckBox.CheckedChanged
         If DescriptiveCheckBox.Checked = True Then
             DescriptiveCountComboBox.Enabled = True
         Else
@@ -395,7 +395,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' When the checkbox is unchecked, Enter goes straight to the Create button.
     ''' </summary>
-    Private Sub OnDescriptiveCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnDescriptiveCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If DescriptiveCheckBox.Checked = True Then
                     DescriptiveCountComboBox.Focus()
@@ -405,7 +405,7 @@ Partial Public Class QuestionBankCreationForm
             End If
     End Sub
 
-    Private Sub OnDescriptiveKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnDescriptiveKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveCountComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             CreateButton.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -413,17 +413,17 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnDescriptiveAddClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim dr As DialogResult = My.Forms.DialogForm.ShowDialog()
+    Private Sub OnDescriptiveAddClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FifthSectionDeleteButton.Click
+        Dim dr As DialogResult = My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
 
-    Private Sub OnDescriptiveEditClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dr As DialogResult = My.Forms.DialogForm.ShowDialog()
+    Private Sub OnDescriptiveEditClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveQuestionButton.Click
+        Dim dr As DialogResult = My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
 
-    Private Sub OnNoOpClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNoOpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveAnswerButton.Click
     End Sub
 
 End Class

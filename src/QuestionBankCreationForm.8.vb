@@ -1,7 +1,7 @@
 Partial Public Class QuestionBankCreationForm
     Inherits Form
 
-    Private Sub ValidateSelectionsAndApply(sender As System.Object, e As System.EventArgs)
+    Private Sub ValidateSelectionsAndApply(sender As System.Object, e As System.EventArgs) Handles EditButton.Click
 
         ' Uses Or, so every SelectedIndex is read. Any combo still at -1 (nothing chosen) stops
         ' the entry with a warning and sends focus back to the first selector.
@@ -128,12 +128,12 @@ Partial Public Class QuestionBankCreationForm
 
         EditButton.Enabled = False
         DeleteButton.Enabled = False
-        SaveButton.Enabled = True
-        CancelEntryButton.Enabled = True
+        CreateButton.Enabled = True
+        ClearButton.Enabled = True
 
     End Sub
 
-    Private Sub LoadQuestionsForLesson2(sender As System.Object, e As System.EventArgs)
+    Private Sub LoadQuestionsForLesson2(sender As System.Object, e As System.EventArgs) Handles ShowAllQuestionsButton.Click
         ShowSelectedQuestionGroup()
         ' The lesson ID must be set before the select calls, because those calls load by the
         ' current lesson.
@@ -147,25 +147,25 @@ Partial Public Class QuestionBankCreationForm
         _currentIndex = 0
     End Sub
 
-    Private Sub SetPasteTargetQuestion(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPasteTargetQuestion(sender As System.Object, e As System.EventArgs) Handles FirstKeywordTextBox.Enter
         ' _maxQuestions picks the field the next paste fills: 0 is the keyword box with the full
-        ' split when MultiCorrectAnswersCheckBox is checked, and 1 to 4 are the single fields.
+        ' split when SecondOptionCheckBox is checked, and 1 to 4 are the single fields.
         _maxQuestions = 0
     End Sub
 
-    Private Sub SetPasteTargetAnswerOne(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPasteTargetAnswerOne(sender As System.Object, e As System.EventArgs) Handles FirstSectionAnswerTextBox.Enter
         _maxQuestions = 1
     End Sub
 
-    Private Sub SetPasteTargetAnswerTwo(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPasteTargetAnswerTwo(sender As System.Object, e As System.EventArgs) Handles FirstSectionQuestionTextBox.Enter
         _maxQuestions = 2
     End Sub
 
-    Private Sub SetPasteTargetAnswerThree(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPasteTargetAnswerThree(sender As System.Object, e As System.EventArgs) Handles FirstSectionHintTextBox.Enter
         _maxQuestions = 3
     End Sub
 
-    Private Sub SetPasteTargetAnswerFour(sender As System.Object, e As System.EventArgs)
+    Private Sub SetPasteTargetAnswerFour(sender As System.Object, e As System.EventArgs) Handles ChoicesTextBox.Enter
         _maxQuestions = 4
     End Sub
 
@@ -181,7 +181,7 @@ Partial Public Class QuestionBankCreationForm
     ''' All errors are swallowed. A malformed paste stops partway and leaves the fields filled so
     ''' far, with no message.
     ''' </summary>
-    Private Sub PasteFromClipboard(sender As System.Object, e As System.EventArgs)
+    Private Sub PasteFromClipboard(sender As System.Object, e As System.EventArgs) Handles RefreshTimer.Tick
         Try
             Dim ClipboardText As String
 
@@ -193,7 +193,7 @@ Partial Public Class QuestionBankCreationForm
                     Case 0
                         FirstKeywordTextBox.Focus()
 
-                        If MultiCorrectAnswersCheckBox.Checked Then
+                        If SecondOptionCheckBox.Checked Then
                             ClipboardText = Clipboard.GetText.Trim
                             ' InStr is 1-based and returns 0 when the marker is absent. Left(text,
                             ' pos - 2) also drops the character before the marker. For example, a
@@ -299,7 +299,7 @@ Partial Public Class QuestionBankCreationForm
         End Try
     End Sub
 
-    Private Sub ApplyQuestionFontSize(sender As System.Object, e As System.EventArgs)
+    Private Sub ApplyQuestionFontSize(sender As System.Object, e As System.EventArgs) Handles ModuleComboBox.SelectedIndexChanged
         ' Index 0, 1 or 2 picks the font family. Any other index, including -1, leaves the fonts
         ' unchanged.
         If ModuleComboBox.SelectedIndex = 0 Then
@@ -316,7 +316,7 @@ Partial Public Class QuestionBankCreationForm
 
     End Sub
 
-    Private Sub ApplyOptionFontSize(sender As System.Object, e As System.EventArgs)
+    Private Sub ApplyOptionFontSize(sender As System.Object, e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If CategoryComboBox.SelectedIndex = 0 Then
             FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
         ElseIf CategoryComboBox.SelectedIndex = 1 Then
@@ -326,7 +326,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub ApplyAnswerFontSize(sender As System.Object, e As System.EventArgs)
+    Private Sub ApplyAnswerFontSize(sender As System.Object, e As System.EventArgs) Handles LevelComboBox.SelectedIndexChanged
         If LevelComboBox.SelectedIndex = 0 Then
             FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
         ElseIf LevelComboBox.SelectedIndex = 1 Then

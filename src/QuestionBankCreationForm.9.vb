@@ -159,7 +159,7 @@ Partial Public Class QuestionBankCreationForm
     End Sub
 
     'this part of the code is used to select a question when click on the 
-    Private Sub QuestionsGridCellClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub QuestionsGridCellClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles QuestionsGrid.CellClick
         ' A header click gives a row index of -1, which would fail in the grid lookup.
         If e.RowIndex >= 0 Then
             ' This only copies the number; the question is not loaded until LoadQuestionById runs.

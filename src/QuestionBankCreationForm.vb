@@ -41,7 +41,6 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _universityNameComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label3 As System.Windows.Forms.Label
     Friend WithEvents _label1 As System.Windows.Forms.Label
-    Friend WithEvents _questionTypeComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _addLessonButton As System.Windows.Forms.Button
     Friend WithEvents _lessonNameComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label7 As System.Windows.Forms.Label
@@ -51,9 +50,6 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _nextButton As System.Windows.Forms.Button
     Friend WithEvents _previousButton As System.Windows.Forms.Button
     Friend WithEvents _firstButton As System.Windows.Forms.Button
-    Friend WithEvents _editButton As System.Windows.Forms.Button
-    Friend WithEvents _deleteButton As System.Windows.Forms.Button
-    Friend WithEvents _exitButton As System.Windows.Forms.Button
     Friend WithEvents _cancelButton As System.Windows.Forms.Button
     Friend WithEvents _saveButton As System.Windows.Forms.Button
     Friend WithEvents _newButton As System.Windows.Forms.Button
@@ -67,14 +63,11 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _label5 As System.Windows.Forms.Label
     Friend WithEvents _multipleChoiceDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _multipleChoiceQuestionNoLabel As System.Windows.Forms.Label
-    Friend WithEvents _multipleChoiceGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents _trueFalseGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _trueFalseQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _trueFalseDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label15 As System.Windows.Forms.Label
     Friend WithEvents _trueFalseAnswerComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label16 As System.Windows.Forms.Label
-    Friend WithEvents _fillInTheBlanksGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _fillInTheBlanksQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _fillInTheBlanksDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label19 As System.Windows.Forms.Label
@@ -176,7 +169,6 @@ Partial Public Class QuestionBankCreationForm
     ''' </summary>
     Friend WithEvents _questionIdColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents _wordsMatchedColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents _questionColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents _questionIdTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _loadQuestionButton As System.Windows.Forms.Button
 

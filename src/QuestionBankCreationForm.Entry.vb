@@ -1,0 +1,154 @@
+Imports App
+
+''' <summary>
+''' What the form's parts call and nothing held: copying the entered question into the data class,
+''' the similar-question grid, the first-question, search and delete buttons, and the lists that fill
+''' when the one before them changes.
+''' </summary>
+Partial Public Class QuestionBankCreationForm
+
+    Private Shared Function ValueOf(ByVal list As ComboBox) As Integer
+        Return CInt(Val(Convert.ToString(list.SelectedValue)))
+    End Function
+
+    ''' <summary>The exam chosen for a question when its "used in a university exam" box is ticked, else 0.</summary>
+    Private Shared Function ExamOf(ByVal used As CheckBox, ByVal exams As ComboBox) As Integer
+        Return If(used.Checked, ValueOf(exams), 0)
+    End Function
+
+    ''' <summary>
+    ''' Copies the open section's question, answers, remark, languages, difficulty, university exam and
+    ''' lesson into the data class before it is inserted or updated.
+    ''' </summary>
+    Private Sub pictureButtonHandlerOnNext()
+        _questionBank.propLessonID = ValueOf(LessonComboBox)
+        Dim kind As String = QuestionTypeComboBox.Text.Trim
+        If kind = StringTable.ReadString(73811) Then
+            _questionBank.propMultipleChoiceQuestion = FirstKeywordTextBox.Text.Trim
+            _questionBank.propAnswerA = FirstSectionAnswerTextBox.Text.Trim
+            _questionBank.propAnswerB = FirstSectionQuestionTextBox.Text.Trim
+            _questionBank.propAnswerC = FirstSectionHintTextBox.Text.Trim
+            _questionBank.propAnswerD = ChoicesTextBox.Text.Trim
+            _questionBank.propCorrectAnswer = DifficultyComboBox.Text.Trim
+            _questionBank.propRemark = ExplanationTextBox.Text.Trim
+            _questionBank.propQuestionLanguageID = ValueOf(ModuleComboBox)
+            _questionBank.propAnswerALanguageID = ValueOf(CategoryComboBox)
+            _questionBank.propAnswerBLanguageID = ValueOf(LevelComboBox)
+            _questionBank.propAnswerCLanguageID = ValueOf(StatusComboBox)
+            _questionBank.propAnswerDLanguageID = ValueOf(ChoicesFontSizeComboBox)
+            _questionBank.propRemarkLanguageID = ValueOf(HintFontSizeComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(AnswerComboBox)
+            _questionBank.propUniversityExamID = ExamOf(FirstSectionEnabledCheckBox, FirstSectionLevelComboBox)
+        ElseIf kind = StringTable.ReadString(73842) Then
+            _questionBank.propTrueFalseQuestion = SecondSectionQuestionTextBox.Text.Trim
+            _questionBank.propCorrectAnswer = If(MatchingTypeComboBox.SelectedIndex = 0, StringTable.ReadString(107927), MatchingTypeComboBox.Text.Trim)
+            _questionBank.propRemark = SecondSectionAnswerTextBox.Text.Trim
+            _questionBank.propQuestionLanguageID = ValueOf(TrueFalseModuleComboBox)
+            _questionBank.propRemarkLanguageID = ValueOf(TrueFalseFontSizeComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox2)
+            _questionBank.propUniversityExamID = ExamOf(SecondSectionEnabledCheckBox, SecondSectionSubjectComboBox)
+        ElseIf kind = StringTable.ReadString(107933) Then
+            _questionBank.propFillInTheBlankQuestion = FourthSectionQuestionTextBox.Text.Trim
+            _questionBank.propBlankAnswer = FourthSectionAnswerTextBox.Text.Trim
+            _questionBank.propRemark = FourthSectionHintTextBox.Text.Trim
+            _questionBank.propQuestionLanguageID = ValueOf(FillInTheBlanksModuleComboBox)
+            _questionBank.propBlankAnswerLanguageID = ValueOf(FillInTheBlanksTypeComboBox)
+            _questionBank.propRemarkLanguageID = ValueOf(FillInTheBlanksFontSizeComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox3)
+            _questionBank.propUniversityExamID = ExamOf(FourthSectionEnabledCheckBox, FourthSectionLevelComboBox)
+        ElseIf kind = StringTable.ReadString(73863) Then
+            _questionBank.propMatchingColumnQuestion = ThirdSectionNumberTextBox.Text.Trim
+            _questionBank.propMatchingAnswer = ThirdSectionQuestionTextBox.Text.Trim
+            _questionBank.propRemark = FillInTheBlanksTextBox.Text.Trim
+            _questionBank.propQuestionLanguageID = ValueOf(MatchingModuleComboBox)
+            _questionBank.propMatchingAnswerLanguageID = ValueOf(MatchingColumnsTypeComboBox)
+            _questionBank.propRemarkLanguageID = ValueOf(MatchingFontSizeComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox4)
+            _questionBank.propUniversityExamID = ExamOf(FillInTheBlanksCheckBox, FillInTheBlanksCountComboBox)
+        ElseIf kind = StringTable.ReadString(73929) Then
+            _questionBank.propDescriptiveQuestion = FifthSectionQuestionTextBox.Text.Trim
+            _questionBank.propDescriptiveAnswer = FifthSectionAnswerTextBox.Text.Trim
+            _questionBank.propRemark = ""
+            _questionBank.propQuestionLanguageID = ValueOf(DescriptiveModuleComboBox)
+            _questionBank.propDescriptiveAnswerLanguageID = ValueOf(DescriptiveAnswerTypeComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(DescriptiveTypeComboBox)
+            _questionBank.propUniversityExamID = ExamOf(DescriptiveCheckBox, DescriptiveCountComboBox)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the stored multiple-choice questions that share the most words with the question typed,
+    ''' at most as many as the number box says, then loads the lesson's questions back.
+    ''' </summary>
+    Private Sub RefreshQuestionGrid()
+        Dim words = FirstKeywordTextBox.Text.ToUpper.Split({" "c, ","c, "."c, "?"c}, StringSplitOptions.RemoveEmptyEntries).Distinct.ToList()
+        _questionBank.selectSimilarMultipleChoiceQuestions()
+        Dim similar = Database.DataSet.Tables("MULTIPLECHOICEQUESTION").Rows.Cast(Of DataRow) _
+            .Select(Function(r) New With {.ID = r("QUESTIONID"), .Question = r("QUESTION").ToString,
+                                          .Matched = words.Where(Function(w) r("QUESTION").ToString.ToUpper.Contains(w)).Count()}) _
+            .Where(Function(q) q.Matched > 0).OrderByDescending(Function(q) q.Matched) _
+            .Take(CInt(Val(MaxQuestionsTextBox.Text))).ToList()
+        QuestionsGrid.Rows.Clear()
+        For Each q In similar
+            QuestionsGrid.Rows.Add(q.ID, q.Matched, q.Question)
+        Next
+        _questionBank.selectMultipleChoiceQuestionsOfTheLession()
+    End Sub
+
+    Private Sub MoreButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MoreButton.Click
+        RefreshQuestionGrid()
+    End Sub
+
+    Private Sub AutoRefreshCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoRefreshCheckBox.CheckedChanged
+        _autoRefreshEnabled = AutoRefreshCheckBox.Checked
+    End Sub
+
+    Private Sub FirstOptionCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstOptionCheckBox.CheckedChanged
+        RefreshTimer.Enabled = FirstOptionCheckBox.Checked
+    End Sub
+
+    Private Sub MoveFirstButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MoveFirstButton.Click
+        _currentIndex = 0
+        ValidateAndLoadNextQuestion()
+        If _autoRefreshEnabled Then
+            RefreshQuestionGrid()
+        End If
+    End Sub
+
+    Private Sub SearchButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchButton.Click
+        If SearchIdTextBox.Text.Trim.Length > 0 Then LoadQuestionById()
+    End Sub
+
+    ''' <summary>Deletes the question shown, by its type, and shows the lesson's questions again.</summary>
+    Private Sub DeleteButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
+        Dim kind As String = QuestionTypeComboBox.Text.Trim
+        If kind = StringTable.ReadString(73811) Then
+            _questionBank.DeleteMultipleChoiceQuestion()
+        ElseIf kind = StringTable.ReadString(73842) Then
+            _questionBank.DeleteTrueFalseQuestion()
+        ElseIf kind = StringTable.ReadString(107933) Then
+            _questionBank.DeleteFillInTheBlanksQuestion()
+        ElseIf kind = StringTable.ReadString(73863) Then
+            _questionBank.DeleteMatchingColumnsQuestion()
+        ElseIf kind = StringTable.ReadString(73929) Then
+            _questionBank.DeleteDescriptiveTypeQuestion()
+        End If
+        LoadQuestionsForLesson(sender, e)
+        ValidateAndLoadNextQuestion()
+    End Sub
+
+    Private Sub ChapterComboBox2_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChapterComboBox2.SelectionChangeCommitted
+        BindCourses()
+    End Sub
+
+    Private Sub SectionComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles SectionComboBox.SelectionChangeCommitted
+        BindSubjects()
+        BindUniversityExams()
+    End Sub
+
+    Private Sub ChapterComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChapterComboBox.SelectionChangeCommitted
+        BindLessons()
+        BindQuestionTypes()
+    End Sub
+
+End Class

@@ -1,0 +1,106 @@
+Imports Computer_Question_Bank
+Imports Computer_Question_Bank.My
+
+''' <summary>The question bank: the form from the ribbon, and each question type's insert, update and delete.</summary>
+<TestFixture>
+Public Class QuestionBankTests
+
+    <SetUp>
+    Public Sub EmptyLesson()
+        OpenDatabase()
+        Database.PageSize = 1
+        For Each table In {"MULTIPLECHOICEQUESTION", "TRUEFALSEQUESTION", "FILLINTHEBLANKSQUESTION", "MATCHINGCOLUMNSQUESTION", "DONOTEXISTINDATABASE"}
+            Sql("delete from DB_CREATOR." & table & " where LESSONID = 40")
+        Next
+    End Sub
+
+    Private Function NewQuestion() As QuestionBankCreationClass
+        Return New QuestionBankCreationClass With {.propLessonID = 40, .propDifficultyLevel = 2, .propUniversityExamID = 3, .propRemark = "remark", .propQuestionLanguageID = 1, .propRemarkLanguageID = 1}
+    End Function
+
+    <Test>
+    Public Sub TheRibbonOpensTheFormWhichStopsAtItsHiddenUniversityTable()
+        Errors.Clear()
+        Click(MyProject.Forms.MDIParentFormNew.AddQuestions)
+        Pump()
+        Dim form = MyProject.Forms.QuestionBankCreationForm
+        Assert.That(form.MdiParent, Iz.SameAs(MyProject.Forms.MDIParentFormNew))
+        Assert.That(Errors.Select(Function(e) e.StackTrace), Has.Some.Contains("BindUniversities"))
+        form.Close()
+    End Sub
+
+    <Test>
+    Public Sub TheSearchBoxTakesDigitsOnly()
+        Dim form As New QuestionBankCreationForm
+        For Each key In {"7"c, "0"c, "9"c, ChrW(8), "a"c, "/"c}
+            Dim press As New KeyPressEventArgs(key)
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.SearchIdTextBox, {press})
+            Assert.That(press.Handled, Iz.EqualTo(Char.IsLetter(key) OrElse key = "/"c), key)
+        Next
+        form.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub EachTypesInsertAndUpdateStoreWhatWasEntered()
+        Dim mc = NewQuestion()
+        mc.propMultipleChoiceQuestion = "What is RAM?" : mc.propAnswerA = "memory" : mc.propAnswerB = "disk" : mc.propAnswerC = "cpu" : mc.propAnswerD = "bus" : mc.propCorrectAnswer = "A"
+        Assert.That(mc.InsertMultipleChoiceQuestion(False))
+        Dim tf = NewQuestion()
+        tf.propTrueFalseQuestion = "RAM is volatile" : tf.propCorrectAnswer = "T"
+        Assert.That(tf.InsertTrueFalseQuestion())
+        Dim fitb = NewQuestion()
+        fitb.propFillInTheBlankQuestion = "A ___ holds data" : fitb.propBlankAnswer = "register" : fitb.propBlankAnswerLanguageID = 1
+        Assert.That(fitb.InsertFillInTheBlanksQuestion())
+        Dim matching = NewQuestion()
+        matching.propMatchingColumnQuestion = "CPU | RAM" : matching.propMatchingAnswer = "1-b, 2-a" : matching.propMatchingAnswerLanguageID = 1
+        Assert.That(matching.InsertMatchingColumnsQuestion())
+        Dim descriptive = NewQuestion()
+        descriptive.propDescriptiveQuestion = "Describe a bus" : descriptive.propDescriptiveAnswer = "wires" : descriptive.propDescriptiveAnswerLanguageID = 1
+        Assert.That(descriptive.InsertDescriptiveTypeQuestion())
+        Assert.That(Scalar("select concat(QUESTION, '/', DESCRIPTIVEANSWER, '/', DifficultyLevel, '/', UNIVERSITYEXAMID) from DB_CREATOR.DONOTEXISTINDATABASE where LESSONID = 40"), Iz.EqualTo("Describe a bus/wires/2/3"))
+        Assert.That(descriptive.InsertDescriptiveTypeQuestion(), Iz.False, "a duplicate in the lesson")
+
+        tf.propTrueFalseQuestion = "RAM is not volatile" : tf.propCorrectAnswer = "F" : tf.propDifficultyLevel = 5
+        Assert.That(tf.UpdateTrueFalseQuestion())
+        Assert.That(Scalar("select concat(QUESTION, '/', CORRECTANSWER, '/', DifficultyLevel) from DB_CREATOR.TRUEFALSEQUESTION where LESSONID = 40"), Iz.EqualTo("RAM is not volatile/F/5"))
+        fitb.propBlankAnswer = "cache"
+        Assert.That(fitb.UpdateFillInTheBlanksQuestion())
+        Assert.That(Scalar("select BLANKANSWER from DB_CREATOR.FILLINTHEBLANKSQUESTION where LESSONID = 40"), Iz.EqualTo("cache"))
+        matching.propMatchingAnswer = "1-a, 2-b" : matching.propRemark = "swapped"
+        Assert.That(matching.UpdateMatchingColumnsQuestion())
+        Assert.That(Scalar("select concat(MATCHINGANSWER, '/', REMARK) from DB_CREATOR.MATCHINGCOLUMNSQUESTION where LESSONID = 40"), Iz.EqualTo("1-a, 2-b/swapped"))
+        descriptive.propDescriptiveQuestion = "Describe a data bus"
+        Assert.That(descriptive.UpdateDescriptiveTypeQuestion())
+        Assert.That(Scalar("select QUESTION from DB_CREATOR.DONOTEXISTINDATABASE where LESSONID = 40"), Iz.EqualTo("Describe a data bus"))
+        mc.propAnswerB = "register"
+        Assert.That(mc.UpdateMultipleChoiceQuestion())
+        Assert.That(Scalar("select ANSWERB from DB_CREATOR.MULTIPLECHOICEQUESTION where LESSONID = 40"), Iz.EqualTo("register"))
+    End Sub
+
+    <Test>
+    Public Sub AnUpdateRefusesTheTextOfAnotherQuestionOfTheLesson()
+        Dim first = NewQuestion()
+        first.propTrueFalseQuestion = "First" : first.propCorrectAnswer = "T"
+        first.InsertTrueFalseQuestion()
+        Dim second = NewQuestion()
+        second.propTrueFalseQuestion = "Second" : second.propCorrectAnswer = "T"
+        second.InsertTrueFalseQuestion()
+        second.propTrueFalseQuestion = "FIRST"
+        Assert.That(second.UpdateTrueFalseQuestion(), Iz.False)
+        second.propTrueFalseQuestion = "Second" : second.propCorrectAnswer = "F"
+        Assert.That(second.UpdateTrueFalseQuestion(), Iz.True, "its own text is no duplicate")
+    End Sub
+
+    <Test>
+    Public Sub DeleteRemovesOnlyThatQuestion()
+        Dim kept = NewQuestion()
+        kept.propDescriptiveQuestion = "Kept" : kept.propDescriptiveAnswer = ""
+        kept.InsertDescriptiveTypeQuestion()
+        Dim removed = NewQuestion()
+        removed.propDescriptiveQuestion = "Removed" : removed.propDescriptiveAnswer = ""
+        removed.InsertDescriptiveTypeQuestion()
+        Assert.That(removed.DeleteDescriptiveTypeQuestion())
+        Assert.That(Scalar("select group_concat(QUESTION) from DB_CREATOR.DONOTEXISTINDATABASE where LESSONID = 40"), Iz.EqualTo("Kept"))
+    End Sub
+
+End Class
