@@ -152,3 +152,18 @@ CREATE TABLE IF NOT EXISTS dbo.DifficultyLevels (
   DifficultyLevelID INT NOT NULL PRIMARY KEY,
   DifficultyLevel VARCHAR(100)
 );
+
+-- The local tables the online upload and download forms read and write
+CREATE TABLE IF NOT EXISTS dbo.Questions (
+  QuestionIndex INT NOT NULL PRIMARY KEY, QuestionDomainName TEXT, LectureDocument TEXT,
+  QuestionDomainPartition1 TEXT, QuestionDomainPartition2 TEXT, QuestionDomainPartition3 TEXT, QuestionDomainPartition4 TEXT,
+  Option1 TEXT, Option2 TEXT, Option3 TEXT, Option4 TEXT, Option5 TEXT, QuizContext TEXT, QuizAnswer TEXT,
+  RecordedDate VARCHAR(50), RecordSemesterString VARCHAR(50), DefaultRecordType VARCHAR(50), ReadHits VARCHAR(20),
+  QASolution TEXT, QASolutionURL TEXT, RecordSource TEXT, QuestionImageURL TEXT, QuestionTags TEXT, Flag INT
+);
+CREATE TABLE IF NOT EXISTS dbo.online_modified_questions_list_table (
+  questionid INT, teacher_access_code VARCHAR(100), questiontext TEXT, answer_a TEXT, answer_b TEXT, answer_c TEXT,
+  answer_d TEXT, answer_e TEXT, answer_f TEXT, answer_g TEXT, answer_h TEXT, answer_i TEXT, answerstatus VARCHAR(20),
+  correct_answer VARCHAR(20), details_note TEXT, link TEXT, photoname TEXT, qtype VARCHAR(50), board VARCHAR(100),
+  chapter VARCHAR(100), standard VARCHAR(50), toughness VARCHAR(50), year VARCHAR(10)
+);

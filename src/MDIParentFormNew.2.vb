@@ -42,44 +42,45 @@ Partial Public Class MDIParentFormNew
         If EndDate > StartDate Then Return True Else Return False
     End Function
 
-    Private Sub OpenHelpDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cc7e4ccc1a247b777696ea35375363a14.Click
+    Private Sub OpenHelpDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles About_Developer_RibbonButton.Click
         Dim query = "http://www.youtube.com/user/BrineNor/videos"
         Dim webAddress As String = query
         Process.Start(webAddress)
     End Sub
 
-    Private Sub ShowHomeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEight.Click
-        StudentsAdmitCardForm.MdiParent = Me
-        StudentsAdmitCardForm.Show()
+    Private Sub ShowHomeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartVerificationRibbonButton.Click
+        QuestionBankCreationForm.MdiParent = Me
+        QuestionBankCreationForm.Show()
+        QuestionBankCreationForm.LoadQuestionsForVerification()
 
-        ButtonEight.Enabled = False
+        StartVerificationRibbonButton.Enabled = False
     End Sub
 
-    Private Sub RunDefaultMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c158a052cf093130f185ce434eccb4693.Click
-        StudentsAdmitCardForm.tsbViewList.PerformClick()
+    Private Sub RunDefaultMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstQuestionRibbonButton_QueVerification.Click
+        QuestionBankCreationForm.MoveFirstButton.PerformClick()
     End Sub
 
-    Private Sub RunSecondMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c838609e9f95429a9140e37d9ae15b16a.Click
-        StudentsAdmitCardForm.tsbNewList.PerformClick()
+    Private Sub RunSecondMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousQuestionRibbonButton_QueVerification.Click
+        QuestionBankCreationForm.MovePreviousButton.PerformClick()
     End Sub
 
-    Private Sub RunThirdMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c27838c8c470cc9c621f7ad8f6232bc14.Click
-        StudentsAdmitCardForm.tsbDeleteList.PerformClick()
+    Private Sub RunThirdMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextQuestionRibbonButton_QueVerification.Click
+        QuestionBankCreationForm.MoveNextButton.PerformClick()
     End Sub
 
-    Private Sub RunFourthMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c3d304b5a79e0875d964dd54b2f9c7c96.Click
-        StudentsAdmitCardForm.tsbCancelList.PerformClick()
+    Private Sub RunFourthMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastQuestionRibbonButton_QueVerification.Click
+        QuestionBankCreationForm.MoveLastButton.PerformClick()
     End Sub
 
-    Private Sub SearchOnEnterKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchTextBox2.KeyDown
+    Private Sub SearchOnEnterKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GoToQuestionRibbonTextBox_QueVerification.KeyDown
 
         If e.KeyCode = Keys.Enter Then
-            StudentsAdmitCardForm.txtStudentUserId.Text = SearchTextBox2.Text.Trim
-            StudentsAdmitCardForm.btnSearch.PerformClick()
+            QuestionBankCreationForm.SearchIdTextBox.Text = GoToQuestionRibbonTextBox_QueVerification.Text.Trim
+            QuestionBankCreationForm.SearchButton.PerformClick()
         End If
     End Sub
 
-    Private Sub FilterKeyPressInput(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTextBox2.KeyPress
+    Private Sub FilterKeyPressInput(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles GoToQuestionRibbonTextBox_QueVerification.KeyPress
         If e.KeyChar >= "0" And e.KeyChar <= "9" Or e.KeyChar = Chr(Keys.Back) Then
             e.Handled = False
         Else
@@ -87,22 +88,22 @@ Partial Public Class MDIParentFormNew
         End If
     End Sub
 
-    Private Sub CloseFormAndShowDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ce4340afa70a87c17a5518b4f15621d81.Click
+    Private Sub CloseFormAndShowDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueVerificationSettingRibbonButton.Click
         StudentcoursesAndCodeForm.Close()
         Dim DialogResult = StudentcoursesAndCodeForm.ShowDialog()
     End Sub
 
-    Private Sub ShowQuestionBankForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c907e6899a338a41a52600176186a3b42.Click
-        ManageThemesForm.MdiParent = Me
-        ManageThemesForm.Show()
+    Private Sub ShowQuestionBankForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineUploadNewQuestionsRibbonButton.Click
+        UploadNewQuestionOnlineForm.MdiParent = Me
+        UploadNewQuestionOnlineForm.Show()
     End Sub
 
-    Private Sub ShowReportForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c5a6207bb3ee9a1bcf8c069d67dd62a93.Click
-        ManageSubThemesForm.MdiParent = Me
-        ManageSubThemesForm.Show()
+    Private Sub ShowReportForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineUploadModifiedQuestionsRibbonButton.Click
+        UploadModifiedQuestionOnlineForm.MdiParent = Me
+        UploadModifiedQuestionOnlineForm.Show()
     End Sub
 
-    Private Sub ShowAdminForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cea45e83313c22a8c910448e590ad8a4c.Click
+    Private Sub ShowAdminForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineforNewQuestions_About_RibbonButton.Click
         If Database.ErrorTitle = StringTable.ReadString(61408) Then
 
             ManageFinancialYearsForm.MdiParent = Me
@@ -110,14 +111,14 @@ Partial Public Class MDIParentFormNew
         Else
 
             Dim Reply As MsgBoxResult = MsgBox("Access Denied. Only admin System users are allowed to manage the Financial Year records.", MsgBoxStyle.Information, Database.DialogTitle)
-            ChangeUserForm.ShowDialog()
+            LoginForm.ShowDialog()
         End If
 
 
     End Sub
 
 
-    Private Sub ShowUserForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowUserForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineforUpdationsInExistingQuestions_About_RibbonButton.Click
         If Database.ErrorTitle = StringTable.ReadString(61408) Then
 
             ManageTermsAndSemestersForm.MdiParent = Me
@@ -125,12 +126,12 @@ Partial Public Class MDIParentFormNew
         Else
 
             MsgBox("Access Denied. Only admin System users are allowed to manage the Terms and semesters", MsgBoxStyle.Information, Database.DialogTitle)
-            ChangeUserForm.ShowDialog()
+            LoginForm.ShowDialog()
         End If
     End Sub
 
 
-    Private Sub ShowSettingsForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSettingsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Activate_RibbonButton.Click
         If Database.ErrorTitle = StringTable.ReadString(61408) Then
 
             UpdateTermRegistrationForm.MdiParent = Me
@@ -138,7 +139,7 @@ Partial Public Class MDIParentFormNew
         Else
 
             Dim Reply As MsgBoxResult = MsgBox("Access Denied. Only admin System users are allowed to change the terms and semester records.", MsgBoxStyle.Information, Database.DialogTitle)
-            ChangeUserForm.ShowDialog()
+            LoginForm.ShowDialog()
         End If
 
 

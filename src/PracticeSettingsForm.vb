@@ -30,22 +30,32 @@ Public Class PracticeSettingsForm
         AutoCheckCheckBox.Checked = Val(settings("AutoCheckCorrectAnswer").ToString) = 1
         ShowStatusComboBox.SelectedItem = settings("ShowStatus").ToString
         If ShowStatusComboBox.SelectedIndex < 0 Then ShowStatusComboBox.SelectedIndex = 0
-        Dim chosen = settings("LearningLessionsIDList").ToString.Split(","c)
+        ShowLessons(LessonsListBox, settings("LearningLessionsIDList").ToString)
+    End Sub
+
+    ''' <summary>Lists every lesson, ticking those of the comma-separated id list.</summary>
+    Friend Shared Sub ShowLessons(ByVal list As CheckedListBox, ByVal chosenIDList As String)
+        Dim chosen = chosenIDList.Split(","c)
         Dim lessons As New LessonMasterClass
         lessons.selectLessons()
-        LessonsListBox.Items.Clear()
+        list.Items.Clear()
         For Each lesson As DataRow In Database.DataSet.Tables(Database.tLessons).Rows
             Dim item As New cValue(lesson(Database.fLessonName).ToString, lesson(Database.fLessonID).ToString)
-            LessonsListBox.Items.Add(item, chosen.Contains(item.ShortName))
+            list.Items.Add(item, chosen.Contains(item.ShortName))
         Next
-        LessonsListBox.DisplayMember = "DisplayName"
+        list.DisplayMember = "DisplayName"
     End Sub
+
+    ''' <summary>The ids of the ticked lessons, comma-separated.</summary>
+    Friend Shared Function CheckedLessons(ByVal list As CheckedListBox) As String
+        Return String.Join(",", list.CheckedItems.Cast(Of cValue).Select(Function(l) l.ShortName))
+    End Function
 
     Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Dim settings As New SettingClassForPracticeModule
         settings.propAutoCheckCorrectAnswer = If(AutoCheckCheckBox.Checked, 1, 0)
         settings.propShowStatusSetting = ShowStatusComboBox.SelectedItem.ToString
-        settings.propLearningLessionsIDList = String.Join(",", LessonsListBox.CheckedItems.Cast(Of cValue).Select(Function(l) l.ShortName))
+        settings.propLearningLessionsIDList = CheckedLessons(LessonsListBox)
         settings.UpdateSetting()
         Me.DialogResult = DialogResult.OK
     End Sub

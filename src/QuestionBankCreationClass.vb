@@ -1102,7 +1102,7 @@ Public Class QuestionBankCreationClass
     Public Function UpdateVerificationStatusMultipleChoiceQuestion() As Boolean
         Dim cmdModifyQuestion As SACommand = Database.DeleteCommand
         cmdModifyQuestion.CommandText = "update " & strDatabaseName & ".MULTIPLECHOICEQUESTION set " & _
-                                        "" & strDatabaseName & ".MULTIPLECHOICEQUESTION.UserID = " & _LessonID.ToString() & _
+                                        "" & strDatabaseName & ".MULTIPLECHOICEQUESTION.UserID = " & Database.PageSize.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.DifficultyLevel = " & _DifficultyLevel.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.VerificationStatus = " & _VerificationStatus.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.VerificationStatusDescritpion = ?" & _

@@ -178,7 +178,7 @@ Public Class SettingClassForVerificationModule
 
     Public Function selectDefaultSettingForVerificationModule() As Boolean
         Try
-            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowQuestions FROM setting WHERE UserID= " & Database.PageSize
+            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowQuestions, LearningLessionsIDList FROM setting WHERE UserID= " & Database.PageSize
             Database.InsertCommand.CommandType = CommandType.Text
             Database.InsertCommand.Connection = Database.Connection
             Database.DataAdapter.SelectCommand = Database.InsertCommand

@@ -53,7 +53,7 @@ Public Class UploadModifiedQuestionOnlineForm
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
         Database.InsertCommand.Parameters.Clear()
-        Database.InsertCommand.Parameters.AddWithValue("@teacher_access_code", "%" + OnlineAccessCode.ToString + "%")
+        Database.InsertCommand.Parameters.AddWithValue("@teacher_access_code", OnlineAccessCode.ToString)
 
         Database.DataAdapter.SelectCommand = Database.InsertCommand
 
@@ -154,7 +154,7 @@ Public Class UploadModifiedQuestionOnlineForm
             OnlineInsertQuestionSQL = "DELETE FROM online_modified_questions_list_table WHERE teacher_access_code LIKE @teacher_access_code"
             CommandOnline.Connection = ConnectionOnline
             CommandOnline.CommandText = OnlineInsertQuestionSQL
-            CommandOnline.Parameters.AddWithValue("@teacher_access_code", "%" + OnlineAccessCode + "%")
+            CommandOnline.Parameters.AddWithValue("@teacher_access_code", OnlineAccessCode)
             noofrowsaffected = CommandOnline.ExecuteNonQuery()
             CommandOnline.Parameters.Clear()
 

@@ -50,10 +50,11 @@ Public Class UploadNewQuestionOnlineForm
                         Exit Sub
                     End If
                 Else
-                    LastOnlineQuestionIndex = CDbl(LastOnlineQuestionIndex) + 1
+                    LastOnlineQuestionIndex = CDbl(LastOnlineQuestionIndex)
                 End If
             Catch ext As Exception
                 MsgBox("There are network errors. Please try again later.", MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         Else
             MsgBox("This computer is not connected to the internet :(. Please connect to the internet and try this operation again.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Database.DialogTitle)
@@ -112,6 +113,7 @@ Public Class UploadNewQuestionOnlineForm
     Private Sub UploadWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles UploadWorker.DoWork
         If Not HaveInternetConnection() Then
             MsgBox("This computer is not connected to the internet :(. Please connect to the internet and try this operation again.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Database.DialogTitle)
+            Exit Sub
         Else
             UploadButton.Enabled = False
             If Database.DataSet.Tables("NewlyAddedQuestions").Rows.Count = 0 Then

@@ -16,10 +16,14 @@ Module Ui
         AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
         ' The main window as the program shows it: its Load opens the connection and shows the
         ' sign-in dialog, which is closed here; tests sign in where they need to.
-        Answering(Sub() Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew.Show(), onForm:=
-            Sub(f)
-                If TypeOf f Is Computer_Question_Bank.LoginForm Then f.Close()
-            End Sub)
+        ' Its Shown event then runs the expiry check, which reads the hidden end date and stops there.
+        Try
+            Answering(Sub() Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew.Show(), onForm:=
+                Sub(f)
+                    If TypeOf f Is Computer_Question_Bank.LoginForm Then f.Close()
+                End Sub)
+        Catch stopped As InvalidCastException When stopped.StackTrace.Contains("SoftwareExpiryStatus")
+        End Try
     End Sub
 
     ''' <summary>Runs SQL against the program's database (test set-up only).</summary>
