@@ -112,18 +112,6 @@ Namespace C1.Win.C1Ribbon
         Public Sub Add(ByVal item As Control)
             _controls.Add(item)
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _controls.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Control
-            Get
-                Return _controls(index)
-            End Get
-        End Property
     End Class
 
     ''' <summary>A captioned group of items.</summary>

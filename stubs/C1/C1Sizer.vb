@@ -19,13 +19,15 @@ Namespace C1.Win.C1Sizer
 
         Public Sub SetAutoResize(ByVal form As Form, ByVal value As Boolean)
             If value Then
-                AddHandler form.Load, Sub() Remember(form)
+                AddHandler form.Load, Sub()
+                                          _size = form.ClientSize
+                                          Remember(form)
+                                      End Sub
                 AddHandler form.Resize, Sub() Scale(form)
             End If
         End Sub
 
         Private Sub Remember(ByVal parent As Control)
-            If parent.Parent Is Nothing OrElse TypeOf parent Is Form Then _size = parent.ClientSize
             For Each c As Control In parent.Controls
                 If c.Dock = DockStyle.None Then _bounds(c) = c.Bounds
                 Remember(c)

@@ -11,18 +11,10 @@ Imports MySqlConnector
 Namespace iAnywhere.Data.SQLAnywhere
 
     Public Class SAConnection
-        Implements IDisposable
-
         Friend ReadOnly Inner As New MySqlConnection()
 
         ''' <summary>What the program sets is kept; Open connects with the setting that points at this machine.</summary>
         Public Property ConnectionString As String
-
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return Inner.State
-            End Get
-        End Property
 
         Public Sub Open()
             Inner.ConnectionString = ConfigurationManager.AppSettings("SQLAnywhere.ConnectionString")
@@ -31,10 +23,6 @@ Namespace iAnywhere.Data.SQLAnywhere
 
         Public Sub Close()
             Inner.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Inner.Dispose()
         End Sub
     End Class
 
@@ -70,12 +58,6 @@ Namespace iAnywhere.Data.SQLAnywhere
         Public Sub Clear()
             Items.Clear()
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
     End Class
 
     Public Class SACommand
