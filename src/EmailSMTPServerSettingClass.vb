@@ -89,7 +89,7 @@ Public Class EmailSMTPServerSettingClass
     ''' </summary>
     Public Function InsertNewSMTPSetting() As Integer
         ' isnull turns a missing match into 0, so any result of 1 or more counts as a duplicate.
-        Database.Command.CommandText = "Select isnull((Select *  From SMTPServerSettings " & _
+        Database.Command.CommandText = "Select isnull((Select count(*)  From SMTPServerSettings " & _
                                                     "Where SMTPServer = ? And SMTPUserName = ?)" & _
                                                   ",0)"
         Database.Command.Parameters.Clear()
@@ -166,7 +166,7 @@ Public Class EmailSMTPServerSettingClass
 
         ' Leaving out the row's own ID lets an account keep its server and user name without
         ' counting as its own duplicate.
-        Database.DeleteCommand.CommandText = "Select isnull((Select *  " & _
+        Database.DeleteCommand.CommandText = "Select isnull((Select count(*)  " & _
                                                     "From SMTPServerSettings " & _
                                                     "Where SMTPServer = ? And SMTPUserName = ? AND SMTPServerSettingsID <>'" & m_iSMTPServerID.ToString & "'" & _
                                                     "),0)"

@@ -51,15 +51,35 @@ Public Class MastersTests
     End Sub
 
     <Test>
-    Public Sub SmtpSettingsListAndDeleteWhatIsStored()
+    Public Sub SmtpSettingsAddEditAndDeleteAndRefuseAnotherAccountsServerAndUserName()
         OpenDatabase()
         Sql("delete from SMTPServerSettings")
-        Sql("insert into SMTPServerSettings values (1, 'smtp.one', '25', 'me', 'pw', 0, 1, 1, ''), (2, 'smtp.two', '587', 'you', 'pw', 1, 0, 1, '')")
         Dim form As New EmailSMTPSettingForm
         Answering(Sub() form.Show())
+        Dim save = Function(server As String, port As String, user As String)
+                       form.ServerTextBox.Text = server
+                       form.PortTextBox.Text = port
+                       form.UserNameTextBox.Text = user
+                       form.PasswordTextBox.Text = "pw"
+                       Return Answering(Sub() form.SaveButton.PerformClick())
+                   End Function
+        Dim pick = Sub(server As String)
+                       Dim row = form.SettingsGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("SMTPServer").Value.ToString = server).Index
+                       GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.SettingsGrid, {New DataGridViewCellEventArgs(0, row)})
+                   End Sub
+        Dim refused = {"This SMTP server and user name are already saved"}
+        form.DefaultAccountCheckBox.Checked = True
+        Assert.That(save("smtp.one", "25", "me"), Iz.Empty)
+        Assert.That(save("smtp.two", "587", "you"), Iz.Empty)
+        Assert.That(save("smtp.one", "465", "me"), Iz.EqualTo(refused))
         Assert.That(form.SettingsGrid.Rows.Count, Iz.EqualTo(2))
-        Dim row = form.SettingsGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("SMTPServer").Value.ToString = "smtp.one").Index
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.SettingsGrid, {New DataGridViewCellEventArgs(0, row)})
+        pick("smtp.two")
+        Assert.That(save("smtp.two", "2525", "you"), Iz.Empty)
+        Assert.That(Scalar("select SMTPPort from SMTPServerSettings where SMTPServer = 'smtp.two'"), Iz.EqualTo("2525"))
+        pick("smtp.two")
+        Assert.That(save("smtp.one", "2525", "me"), Iz.EqualTo(refused))
+        Assert.That(CInt(Scalar("select count(*) from SMTPServerSettings where SMTPServer = 'smtp.one'")), Iz.EqualTo(1))
+        pick("smtp.one")
         Assert.That(form.PortTextBox.Text, Iz.EqualTo("25"))
         Assert.That(form.DefaultAccountCheckBox.Checked)
         form.DeleteButton.PerformClick()

@@ -8,8 +8,8 @@ Public Class SignInTests
     <OneTimeSetUp>
     Public Sub StartWithTheAdminAlone()
         Sql("delete from tblUserMaster")
-        ' The admin row comes with a column default in SQL Server's form, which MariaDB refuses.
-        Assert.That(Answering(Sub() Call New UserMasterClass().selectUsers()), Iz.EqualTo({"Problem occured please try again later....", "no Data found in visit status table for permissions please contact vendor."}))
+        ' The admin row comes with the visit status column's default, without a message.
+        Assert.That(Answering(Sub() Call New UserMasterClass().selectUsers()), Iz.Empty)
     End Sub
 
     Private Function UserId(ByVal name As String) As Integer
@@ -82,9 +82,10 @@ Public Class SignInTests
         Answering(Sub() form.Show())
         form._txtUsername.Text = "O'Brien"
         form._txtPassword.Text = "pa'ss"
-        Dim texts = Answering(Sub() form.BtnRegisterNewUser.PerformClick())
-        Assert.That(texts.Last, Iz.EqualTo("User Registered Successfully"))
+        Assert.That(Answering(Sub() form.BtnRegisterNewUser.PerformClick()), Iz.EqualTo({"User Registered Successfully"}))
         Assert.That(CInt(Scalar("select count(*) from tblUserMaster where UserName = 'O''Brien' and Password = 'pa''ss'")), Iz.EqualTo(1))
+        Assert.That(Scalar("select column_default from information_schema.columns where table_schema = 'dbo' and lower(table_name) = 'tblvisitstatus' and column_name = 'UserID'"),
+                    Iz.EqualTo(UserId("O'Brien").ToString))
         form = New RegisterNewUserForm
         Answering(Sub() form.Show())
         form._txtUsername.Text = "O'Brien"
