@@ -11,6 +11,8 @@ Public Class ExamSettingForm
         ' This must run after the grid is filled, because the CheckStateChanged handler ticks only
         ' the rows that already exist.
         chkSelectAllLessons.Checked = True
+        ' Mono loads the dialog again each time it is shown, the box still ticked: no change, so no event.
+        chkSelectAllLessons_CheckStateChanged(chkSelectAllLessons, EventArgs.Empty)
         fillComboBoxExamTime()
         Database.LastUpdated = Now()
         ' Spaces in the timestamp become underscores, for example "Exam 1/2/2020 10:00:00" becomes
@@ -53,7 +55,7 @@ Public Class ExamSettingForm
         Me.DGLessonNamesList.AllowUserToAddRows = True
         For intLessonsCount = 0 To Database.DataSet.Tables(gv.lesson.tableName).Rows.Count - 1
             Me.DGLessonNamesList.Rows.Add()
-            Me.DGLessonNamesList.Item("colSelect", intLessonsCount).Value = 0
+            Me.DGLessonNamesList.Item("colSelect", intLessonsCount).Value = False
             Me.DGLessonNamesList.Item("LessonID", intLessonsCount).Value = Database.DataSet.Tables(gv.lesson.tableName).Rows(intLessonsCount)("LessonID").ToString.Trim
             Me.DGLessonNamesList.Item("LessonName", intLessonsCount).Value = Database.DataSet.Tables(gv.lesson.tableName).Rows(intLessonsCount)("LessonName").ToString().Trim()
             objLesson.propLessonID = Database.DataSet.Tables(gv.lesson.tableName).Rows(intLessonsCount)("LessonID").ToString.Trim
@@ -68,15 +70,15 @@ Public Class ExamSettingForm
     ''' <summary>
     ''' Ticks or unticks every lesson row to match the checkbox.
     ''' </summary>
-    Private Sub chkSelectAllLessons_CheckStateChanged(sender As Object, e As EventArgs) Handles chkSelectAllLessons.CheckStateChanged
+    Private Sub chkSelectAllLessons_CheckStateChanged(sender As Object, e As EventArgs) Handles chkSelectAllLessons.CheckedChanged
         Dim rowCount As Integer
         If chkSelectAllLessons.Checked = True Then
             For rowCount = 0 To DGLessonNamesList.RowCount - 1
-                Me.DGLessonNamesList.Item("colSelect", rowCount).Value = 1
+                Me.DGLessonNamesList.Item("colSelect", rowCount).Value = True
             Next
         Else
             For rowCount = 0 To DGLessonNamesList.RowCount - 1
-                Me.DGLessonNamesList.Item("colSelect", rowCount).Value = 0
+                Me.DGLessonNamesList.Item("colSelect", rowCount).Value = False
             Next
         End If
     End Sub
@@ -111,7 +113,7 @@ Public Class ExamSettingForm
         Dim totalQuestions As Integer = 0
         For intIndex As Integer = 0 To DGLessonNamesList.RowCount - 1
             ' colSelect stores "1" for ticked and "0" for unticked (TrueValue/FalseValue).
-            If DGLessonNamesList.Item("colSelect", intIndex).Value = 1 Then
+            If CBool(DGLessonNamesList.Item("colSelect", intIndex).Value) Then
                 lessonIDList = lessonIDList + "," + DGLessonNamesList.Item("LessonID", intIndex).Value.ToString()
                 ' The cell holds a string and is added as a number through implicit conversion.
                 totalQuestions = totalQuestions + DGLessonNamesList.Item("TotalQuestions", intIndex).Value.ToString()

@@ -126,6 +126,16 @@ Public Class ExamWizardForm
         Submit()
     End Sub
 
+    ''' <summary>
+    ''' Closing the window with its close box ends the exam as Submit does for the Practice tab and the clock;
+    ''' the clock runs only while an exam is open (Submit and the practice screen stop it).
+    ''' </summary>
+    Private Sub ExamWizardForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If Not CountdownTimer.Enabled Then Exit Sub
+        CountdownTimer.Stop()
+        My.Forms.MDIParentFormNew.PracticeTab.Enabled = True
+    End Sub
+
     ''' <summary>Ends the exam: shows the score, gives back what the set-up disabled, and saves the attempt.</summary>
     Public Sub Submit()
         CountdownTimer.Stop()

@@ -15,20 +15,31 @@ Public Class ExamTests
             "union all select seq, 9, 1, 'Q', 'a', 'b', 'c', 'd', 'A', 1 from seq_1000_to_1200")
     End Sub
 
+    ''' <summary>
+    ''' Opens the set-up from the Exam tab's Start exam and starts the exam. With lessons, "All Lessons Selected" is
+    ''' unticked and those lessons' check boxes clicked first; with none, the ticks are as Load leaves them.
+    ''' Returns the messages shown.
+    ''' </summary>
     Private Function SetUp(ByVal lessons As Integer(), ByVal count As String) As List(Of String)
         OpenDatabase()
-        Assert.That(MyProject.Forms.MDIParentFormNew.Handle, Iz.Not.EqualTo(IntPtr.Zero))
-        Dim form As New ExamSettingForm
-        Answering(Sub() form.Show())
-        For i = 0 To form.DGLessonNamesList.RowCount - 1
-            Dim id = form.DGLessonNamesList.Item("LessonID", i).Value
-            If id IsNot Nothing AndAlso lessons.Contains(CInt(id)) Then form.DGLessonNamesList.Item("colSelect", i).Value = 1
-        Next
-        form.txtExamName.Text = "Unit exam"
-        form.txtMaximumQuestions.Text = count
-        Dim texts = Answering(Sub() form.BtnStartExamNow.PerformClick())
-        form.Close()
-        Return texts
+        Return Answering(Sub() Click(MyProject.Forms.MDIParentFormNew.StartExam), onForm:=
+            Sub(f)
+                Dim form = TryCast(f, ExamSettingForm)
+                If form Is Nothing Then Return
+                Dim grid = form.DGLessonNamesList
+                If lessons IsNot Nothing Then
+                    Click(form.chkSelectAllLessons)
+                    For i = 0 To grid.RowCount - 1
+                        If lessons.Contains(CInt(grid.Item("LessonID", i).Value)) Then ClickCell(grid, "colSelect", i)
+                    Next
+                End If
+                form.txtExamName.Text = "Unit exam"
+                form.txtMaximumQuestions.Text = count
+                ' The mouse takes the focus to the button, and the grid's edit ends.
+                form.BtnStartExamNow.Focus()
+                form.BtnStartExamNow.PerformClick()
+                If form.Visible Then form.Close()
+            End Sub)
     End Function
 
     Private ReadOnly Property Drawn As DataTable
@@ -47,6 +58,28 @@ Public Class ExamTests
         Assert.That(MyProject.Forms.ExamWizardForm.MdiParent, Iz.SameAs(MyProject.Forms.MDIParentFormNew))
         Assert.That(MyProject.Forms.MDIParentFormNew.PracticeTab.Enabled, Iz.False)
         MyProject.Forms.ExamWizardForm.Close()
+    End Sub
+
+    <Test>
+    Public Sub SetUpDrawsFromEveryLessonAsLoadTicksThemAndOnlyFromTheOneClicked()
+        ' The three lessons of subject 1 hold 5 + 3 + 201 verified questions: the bound is what was loaded.
+        Assert.That(SetUp(Nothing, "210"), Iz.EqualTo({"You Enter the Maximum Questions 209, It's Exceeding the Total Questions in the Selected Lessons"}))
+        Assert.That(SetUp(Nothing, "2"), Iz.Empty)
+        MyProject.Forms.ExamWizardForm.Close()
+        Assert.That(SetUp({2}, "3"), Iz.Empty)
+        Assert.That(Drawn.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("QUESTIONID"))), Iz.EquivalentTo({201, 202, 203}))
+        MyProject.Forms.ExamWizardForm.Close()
+    End Sub
+
+    <Test>
+    Public Sub ClosingTheExamWindowEndsTheExamForThePracticeTabAndTheClock()
+        Assert.That(SetUp({1}, "2"), Iz.Empty)
+        Dim exam = MyProject.Forms.ExamWizardForm
+        Assert.That(MyProject.Forms.MDIParentFormNew.PracticeTab.Enabled, Iz.False)
+        Assert.That(exam.CountdownTimer.Enabled)
+        exam.Close()
+        Assert.That(MyProject.Forms.MDIParentFormNew.PracticeTab.Enabled)
+        Assert.That(exam.CountdownTimer.Enabled, Iz.False)
     End Sub
 
     <Test>

@@ -75,6 +75,16 @@ Module Ui
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Clicks a grid cell with the mouse, at its middle: the grid takes the focus, then the button goes down and up.</summary>
+    Sub ClickCell(ByVal grid As DataGridView, ByVal column As String, ByVal row As Integer)
+        Dim box = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
+        Dim mouse As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        grid.Focus()
+        For Each name In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {mouse})
+        Next
+    End Sub
+
     ''' <summary>
     ''' Activates the form as the window manager does when it gets the focus (Xvfb has none); returns
     ''' what its Activated handler threw, if anything.
