@@ -130,10 +130,8 @@ Partial Public Class MDIParentFormNew
     End Sub
 
     Private Sub ResetFactorySettingRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetFactorySettingRibbonButton.Click
-        Dim practice As New SettingClassForPracticeModule
-        practice.DeleteSettingsForCurrentUser()
-        practice.InsertDefaultSettingForPracticeModule()
-        Call New SettingClassForVerificationModule().InsertDefaultSettingForVerificationModule()
+        ' As for a new user: each module writes its own default when it finds no row.
+        Call New SettingClassForPracticeModule().DeleteSettingsForCurrentUser()
         MsgBox("The settings are back to their defaults", MsgBoxStyle.Information, Database.DialogTitle)
     End Sub
 

@@ -52,6 +52,10 @@ Public Class PracticeSettingsForm
     End Function
 
     Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        If LessonsListBox.CheckedItems.Count = 0 Then
+            MsgBox("Choose the lessons to practise", MsgBoxStyle.Information, Database.DialogTitle)
+            Exit Sub
+        End If
         Dim settings As New SettingClassForPracticeModule
         settings.propAutoCheckCorrectAnswer = If(AutoCheckCheckBox.Checked, 1, 0)
         settings.propShowStatusSetting = ShowStatusComboBox.SelectedItem.ToString

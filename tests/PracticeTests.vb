@@ -167,8 +167,29 @@ Public Class PracticeTests
         Click(Main.EndExamButtonOfPractice)
         Assert.That(Practice.Created, Iz.False)
         Assert.That(Answering(Sub() Click(Main.ResetFactorySettingRibbonButton)), Iz.EqualTo({"The settings are back to their defaults"}))
-        Assert.That(CInt(Scalar("select count(*) from setting where UserID = 21 and AutoCheckCorrectAnswer = 0 and ShowStatus = 'show all status' and LearningLessionsIDList is null")), Iz.EqualTo(1))
-        Assert.That(CInt(Scalar("select count(*) from setting where UserID = 21 and AutoCheckCorrectAnswer = 1 and ShowQuestions = 0")), Iz.EqualTo(1))
+        Assert.That(CInt(Scalar("select count(*) from setting where UserID = 21")), Iz.LessThanOrEqualTo(1))
+        ' Both modules start again; the practice save then updates the user's one row.
+        Assert.That(StudentcoursesAndCodeForm.LoadSettings()("ShowQuestions"), Iz.EqualTo(0))
+        Answering(Sub() Click(Main.SettingButtonOfLearningModule), onForm:=Settings(True, "Only Not Verified Questions"))
+        Assert.That(Scalar("select concat(count(*), '/', max(AutoCheckCorrectAnswer), '/', max(ShowStatus), '/', max(LearningLessionsIDList)) from setting where UserID = 21"), Iz.EqualTo("1/1/Only Not Verified Questions/5"))
+        Dim settingsRow As New SettingClassForPracticeModule With {.propAutoCheckCorrectAnswer = 0, .propShowStatusSetting = "show all status", .propLearningLessionsIDList = "5"}
+        Assert.That(settingsRow.UpdateSetting())
+    End Sub
+
+    <Test>
+    Public Sub SavingTheSettingsWithNoLessonIsRefusedAndNoPracticeOpens()
+        Dim texts = Answering(Sub() Click(Main.StartLearningButton), onForm:=
+            Sub(f)
+                Dim dialog = DirectCast(f, PracticeSettingsForm)
+                For i = 0 To dialog.LessonsListBox.Items.Count - 1
+                    dialog.LessonsListBox.SetItemChecked(i, False)
+                Next
+                dialog.SaveButton.PerformClick()
+                dialog.CloseButton.PerformClick()
+            End Sub)
+        Assert.That(texts, Iz.EqualTo({"Choose the lessons to practise", "Choose the lessons to practise"}))
+        Assert.That(Practice.Created, Iz.False)
+        Assert.That(Scalar("select LearningLessionsIDList from setting where UserID = 21"), Iz.EqualTo(DBNull.Value))
     End Sub
 
 End Class
