@@ -51,7 +51,7 @@ Partial Public Class MDIParentFormNew
     Private Sub ShowHomeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartVerificationRibbonButton.Click
         QuestionBankCreationForm.MdiParent = Me
         QuestionBankCreationForm.Show()
-        QuestionBankCreationForm.LoadQuestionsForVerification()
+        If Not QuestionBankCreationForm.LoadQuestionsForVerification() Then Exit Sub
 
         StartVerificationRibbonButton.Enabled = False
     End Sub

@@ -137,6 +137,7 @@ Partial Public Class MDIParentFormNew
 
     Private Sub ShowQuestionBank(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddQuestions.Click, EditQuestions.Click, DeleteQuestion.Click, RibbonButtonSearchQuestion.Click
         QuestionBankCreationForm.MdiParent = Me
+        QuestionBankCreationForm.DeleteButton.Visible = sender Is DeleteQuestion
         QuestionBankCreationForm.Show()
         QuestionBankCreationForm.Activate()
     End Sub

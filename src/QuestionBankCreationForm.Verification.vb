@@ -12,9 +12,9 @@ Partial Public Class QuestionBankCreationForm
 
     ''' <summary>
     ''' Loads the multiple-choice questions of the chosen lessons whose status the verification setting
-    ''' asks for (not verified, verified, partially verified), and shows the first.
+    ''' asks for (not verified, verified, partially verified), and shows the first; False when no lesson is chosen.
     ''' </summary>
-    Public Sub LoadQuestionsForVerification()
+    Public Function LoadQuestionsForVerification() As Boolean
         If VerificationStatusComboBox.Items.Count = 0 Then
             VerificationStatusComboBox.Items.AddRange({"Not verified", "Verified", "Partially verified"})
             Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True}
@@ -25,7 +25,7 @@ Partial Public Class QuestionBankCreationForm
         _questionBank.propLessionsIDList = settings("LearningLessionsIDList").ToString
         If _questionBank.propLessionsIDList.Trim.Length = 0 Then
             MsgBox("Choose the lessons to verify in the verification settings", MsgBoxStyle.Information, Database.DialogTitle)
-            Exit Sub
+            Return False
         End If
         Select Case CInt(Val(settings("ShowQuestions").ToString))
             Case 1
@@ -37,6 +37,12 @@ Partial Public Class QuestionBankCreationForm
         End Select
         _currentIndex = 0
         ValidateAndLoadNextQuestion()
+        Return True
+    End Function
+
+    ''' <summary>Start verification is disabled only while the workspace is open.</summary>
+    Private Sub QuestionBankCreationForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        My.Forms.MDIParentFormNew.StartVerificationRibbonButton.Enabled = True
     End Sub
 
     Private Sub SetVerificationStatusButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetVerificationStatusButton.Click

@@ -30,6 +30,51 @@ Public Class QuestionBankTests
     End Sub
 
     <Test>
+    Public Sub TheDeleteQuestionCommandShowsADeleteButtonThatDeletesTheQuestionShown()
+        Dim shown = NewQuestion()
+        shown.propDescriptiveQuestion = "To delete" : shown.propDescriptiveAnswer = ""
+        shown.InsertDescriptiveTypeQuestion()
+        Dim id = CInt(Scalar("select QUESTIONID from DB_CREATOR.DONOTEXISTINDATABASE where LESSONID = 40"))
+        Click(MyProject.Forms.MDIParentFormNew.DeleteQuestion)
+        Pump()
+        Dim form = MyProject.Forms.QuestionBankCreationForm
+        Assert.That(form.DeleteButton.Visible)
+        ' What a search or a move sets before it enables the button (the screen's lists stop at hidden names):
+        ' the question shown and its type.
+        Dim bank = DirectCast(GetType(QuestionBankCreationForm).GetField("_questionBank", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), QuestionBankCreationClass)
+        bank.propQuestionID = id
+        form.QuestionTypeComboBox.Items.Add(StringTable.ReadString(73929))
+        form.QuestionTypeComboBox.SelectedIndex = 0
+        form.DeleteButton.Enabled = True
+        Answering(Sub() form.DeleteButton.PerformClick())
+        Assert.That(CInt(Scalar("select count(*) from DB_CREATOR.DONOTEXISTINDATABASE where LESSONID = 40")), Iz.EqualTo(0))
+        Click(MyProject.Forms.MDIParentFormNew.AddQuestions)
+        Assert.That(form.DeleteButton.Visible, Iz.False)
+        form.Close()
+    End Sub
+
+    <Test>
+    Public Sub ChoosingASubjectListsItsLessonsInTheLessonList()
+        Sql("delete from Lessons where SubjectID = 77")
+        Sql("insert into Lessons values (771, 'Second', 2, 77, 1, ''), (772, 'First', 1, 77, 1, '')")
+        Click(MyProject.Forms.MDIParentFormNew.AddQuestions)
+        Dim form = MyProject.Forms.QuestionBankCreationForm
+        ' The subject list as BindSubjects binds it (its table is hidden), and the user picks subject 77.
+        Dim subjects As New DataTable
+        subjects.Columns.Add("SubjectID", GetType(Integer))
+        subjects.Columns.Add("SubjectName")
+        subjects.Rows.Add(77, "Subject")
+        form.ChapterComboBox.DisplayMember = "SubjectName"
+        form.ChapterComboBox.ValueMember = "SubjectID"
+        form.ChapterComboBox.DataSource = subjects
+        ' The lessons are listed; the question types that are bound next stop at their hidden table.
+        Dim picked = Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ChapterComboBox, {EventArgs.Empty})
+        Assert.That(picked, Throws.InnerException.With.Property("StackTrace").Contains("BindQuestionTypes"))
+        Assert.That(form.LessonComboBox.Items.Cast(Of DataRowView).Select(Function(r) r("LessonName")), Iz.EqualTo({"First", "Second"}))
+        form.Close()
+    End Sub
+
+    <Test>
     Public Sub TheSearchBoxTakesDigitsOnly()
         Dim form As New QuestionBankCreationForm
         For Each key In {"7"c, "0"c, "9"c, ChrW(8), "a"c, "/"c}

@@ -56,7 +56,21 @@ Public Class VerificationTests
             Assert.That(Loaded(), Iz.EqualTo({600 + setting + 1}))
         Next
         MyProject.Forms.QuestionBankCreationForm.Close()
-        Main.StartVerificationRibbonButton.Enabled = True
+    End Sub
+
+    <Test>
+    Public Sub StartVerificationCanBeUsedAgainAfterTheWorkspaceIsClosed()
+        Assert.That(Answering(Sub() Click(Main.StartVerificationRibbonButton)), Iz.EqualTo({"Choose the lessons to verify in the verification settings"}))
+        Assert.That(Main.StartVerificationRibbonButton.Enabled)
+        ChooseInSettings(0)
+        Answering(Sub() Click(Main.StartVerificationRibbonButton))
+        Assert.That(Main.StartVerificationRibbonButton.Enabled, Iz.False)
+        MyProject.Forms.QuestionBankCreationForm.Close()
+        Assert.That(Main.StartVerificationRibbonButton.Enabled)
+        ChooseInSettings(1)
+        Answering(Sub() Click(Main.StartVerificationRibbonButton))
+        Assert.That(Loaded(), Iz.EqualTo({602}))
+        MyProject.Forms.QuestionBankCreationForm.Close()
     End Sub
 
     <Test>

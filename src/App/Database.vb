@@ -89,7 +89,7 @@ Module Database
     ''' DataSet tables the selects fill.
     ''' </summary>
     Public tLessons As String = "Lessons"
-    Public tLessons_Subjects As String = "Lessons_Subjects"
+    Public tLessons_Subjects As String = StringTable.ReadString(12590)
     Public tbQuestionBank As String = "tbQuestionBank"
     Public tQuestions As String = strDatabaseName & ".MULTIPLECHOICEQUESTION"
     Public tSetsHeaderMap As String = "SetsHeaderMap"
