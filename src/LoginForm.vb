@@ -55,7 +55,7 @@ Public Class LoginForm
         Database.ErrorTitle = If(UserNameComboBox.SelectedValue = 1, StringTable.ReadString(61408), StringTable.ReadString(66751))
         If UserNameComboBox.SelectedValue = 1 Then
             MDIParentFormNew.ShowTabsForRole()
-            LearningPerformanceForm1.Close()
+            LearningPerformanceForm1.Dispose()
             LearningPerformanceForm1.MdiParent = MDIParentFormNew
             LearningPerformanceForm1.Show()
             If (PasswordTextBox.Text.ToString.Trim.Length > 0 And Database.ErrorTitle = "") Then
@@ -105,7 +105,7 @@ Public Class LoginForm
         Else
             If UserBL.VerifyUserLogin = True Then
                 MDIParentFormNew.ShowTabsForRole()
-                LearningPerformanceForm1.Close()
+                LearningPerformanceForm1.Dispose()
                 LearningPerformanceForm1.MdiParent = MDIParentFormNew
                 LearningPerformanceForm1.Show()
                 Me.Close()

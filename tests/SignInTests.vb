@@ -120,6 +120,33 @@ Public Class SignInTests
     End Sub
 
     <Test>
+    Public Sub AfterAChangeOfUserTheHomeWindowIsTheNewUsers()
+        AddUser("first-user", "pw1")
+        AddUser("second-user", "pw2")
+        Dim second = UserId("second-user")
+        Sql("delete from DB_CREATOR.QUESTIONATTEMPT where USERID = " & second & " or QUEATTEMPTID in (91, 92)")
+        Sql("insert into DB_CREATOR.QUESTIONATTEMPT values (91, " & second & ", 1, 'Right', ''), (92, " & second & ", 2, 'Wrong', '')")
+        Dim login = ShowLogin()
+        login.UserNameComboBox.SelectedValue = UserId("first-user").ToString
+        login.PasswordTextBox.Text = "pw1"
+        Answering(Sub() login.LoginButton.PerformClick())
+        Assert.That(MyProject.Forms.LearningPerformanceForm1.LabelUserName.Text, Iz.EqualTo("first-user"))
+        ' A plain user's Activate is refused and the sign-in dialog is shown again.
+        Answering(Sub() Click(MyProject.Forms.MDIParentFormNew.Activate_RibbonButton), onForm:=
+            Sub(f)
+                Dim dialog = TryCast(f, LoginForm)
+                If dialog Is Nothing Then Return
+                Activate(dialog)
+                dialog.UserNameComboBox.SelectedValue = second.ToString
+                dialog.PasswordTextBox.Text = "pw2"
+                dialog.LoginButton.PerformClick()
+            End Sub)
+        Dim home = MyProject.Forms.LearningPerformanceForm1
+        Assert.That(home.LabelUserName.Text, Iz.EqualTo("second-user"))
+        Assert.That(home.Chart1.ChartGroups(0).ChartData.SeriesList.Select(Function(s) home.Chart1.SeriesValue(s)), Iz.EqualTo({2, 2, 1, 1, 0}))
+    End Sub
+
+    <Test>
     Public Sub PerformanceCountsAreTheSignedInUsers()
         OpenDatabase()
         Sql("delete from DB_CREATOR.QUESTIONATTEMPT")

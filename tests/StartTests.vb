@@ -30,6 +30,61 @@ Public Class StartTests
         Assert.That(main.StartExam.Text, Iz.Not.Empty)
     End Sub
 
+    <Test>
+    Public Sub AtTheStartingSizeEveryPracticeItemCanBeScrolledIntoViewAndClicked()
+        OpenDatabase()
+        Dim main = Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew
+        Assert.That(main.ClientSize.Width, Iz.EqualTo(1000))
+        Database.PageSize = 41
+        Sql("delete from setting where UserID = 41")
+        Sql("insert into setting (UserID, AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList) values (41, 0, 'show all status', '5')")
+        main.C1Ribbon1.SelectedTab = main.PracticeTab
+        Dim panel = DirectCast(main.PracticeTab.Controls(0), ScrollableControl)
+        Dim dialogs As New List(Of Form)
+        For Each group As Control In panel.Controls
+            For Each item As Control In group.Controls(0).Controls
+                If TypeOf item Is C1.Win.C1Ribbon.RibbonSeparator Then Continue For
+                ' As the scroll bar brings the item's group into view.
+                panel.ScrollControlIntoView(group)
+                Pump()
+                ' The control under the item's middle, found from the main window down as the mouse finds it.
+                Dim point = item.PointToScreen(New Point(item.Width \ 2, item.Height \ 2))
+                Dim hit As Control = main
+                Do
+                    Dim child = hit.GetChildAtPoint(hit.PointToClient(point), GetChildAtPointSkip.Invisible)
+                    If child Is Nothing Then Exit Do
+                    hit = child
+                Loop
+                Assert.That(hit, Iz.SameAs(item), item.Text)
+                Answering(Sub() Click(hit), onForm:=
+                    Sub(f)
+                        dialogs.Add(f)
+                        If f.Modal Then f.Close()
+                    End Sub)
+                If hit Is main.StartLearningButton Then Assert.That(Computer_Question_Bank.My.MyProject.Forms.PracticeForm.Created)
+            Next
+        Next
+        Assert.That(dialogs.Select(Function(f) f.GetType()), Has.Member(GetType(PracticeSettingsForm)))
+        Assert.That(Computer_Question_Bank.My.MyProject.Forms.PracticeForm.Created, Iz.False, "End practice")
+        Computer_Question_Bank.My.MyProject.Forms.LearningPerformanceForm1.Close()
+    End Sub
+
+    <Test>
+    Public Sub AfterASignInThatHidesTabsTheSelectedTabShowsItsOwnPage()
+        OpenDatabase()
+        Dim main = Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew
+        For Each ribbonTab In {main.MastersRibbonTab, main.AdminQuestionVerificationRibbonTab, main.About_RibbonTab}
+            Database.ErrorTitle = StringTable.ReadString(61408)
+            main.ShowTabsForRole()
+            main.C1Ribbon1.SelectedTab = ribbonTab
+            Database.ErrorTitle = StringTable.ReadString(66751)
+            main.ShowTabsForRole()
+            Pump()
+            Dim shown = main.C1Ribbon1.TabPages.Cast(Of Control).Where(Function(p) p.Visible)
+            Assert.That(shown, Iz.EqualTo({main.C1Ribbon1.SelectedTab}), ribbonTab.Text)
+        Next
+    End Sub
+
     Friend Shared Function SourceFolder() As String
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
         While Not Directory.Exists(Path.Combine(dir, "src"))

@@ -21,7 +21,7 @@ Namespace C1.Win.C1Ribbon
 
         Public Sub New()
             Dock = DockStyle.Top
-            Height = 96
+            Height = 130
         End Sub
 
         Public Property ApplicationMenuHolder As RibbonApplicationMenu
@@ -49,6 +49,10 @@ Namespace C1.Win.C1Ribbon
                 Next
                 TabPages.Insert(index, tab)
             End If
+            ' Mono's TabControl then shows no page, or another one, until a tab is selected again.
+            For Each page As TabPage In TabPages
+                CType(page, Control).Visible = page Is SelectedTab
+            Next
         End Sub
     End Class
 
@@ -72,7 +76,7 @@ Namespace C1.Win.C1Ribbon
         Inherits TabPage
 
         Friend Ribbon As C1Ribbon
-        Private ReadOnly _panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False}
+        Private ReadOnly _panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True}
         Public ReadOnly Property Groups As New RibbonItemCollection(_panel.Controls)
 
         Public Sub New()

@@ -29,6 +29,7 @@ Namespace C1.Win.C1Sizer
 
         Private Sub Remember(ByVal parent As Control)
             For Each c As Control In parent.Controls
+                If TypeOf c Is C1Ribbon.C1Ribbon Then Continue For
                 If c.Dock = DockStyle.None Then _bounds(c) = c.Bounds
                 Remember(c)
             Next
