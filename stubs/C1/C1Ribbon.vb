@@ -49,7 +49,8 @@ Namespace C1.Win.C1Ribbon
                 Next
                 TabPages.Insert(index, tab)
             End If
-            ' Mono's TabControl then shows no page, or another one, until a tab is selected again.
+            ' Mono's TabControl then shows no page, or another one, until a tab is selected again: the marked tab's
+            ' page alone is shown.
             For Each page As TabPage In TabPages
                 CType(page, Control).Visible = page Is SelectedTab
             Next
