@@ -50,6 +50,7 @@ Partial Public Class MDIParentFormNew
 
     Private Sub ShowHomeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartVerificationRibbonButton.Click
         QuestionBankCreationForm.MdiParent = Me
+        QuestionBankCreationForm.DeleteButton.Visible = False
         QuestionBankCreationForm.Show()
         If Not QuestionBankCreationForm.LoadQuestionsForVerification() Then Exit Sub
 

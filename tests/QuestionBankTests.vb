@@ -50,6 +50,10 @@ Public Class QuestionBankTests
         Assert.That(CInt(Scalar("select count(*) from DB_CREATOR.DONOTEXISTINDATABASE where LESSONID = 40")), Iz.EqualTo(0))
         Click(MyProject.Forms.MDIParentFormNew.AddQuestions)
         Assert.That(form.DeleteButton.Visible, Iz.False)
+        ' The open screen becomes the verification workspace, which has no Delete button.
+        Click(MyProject.Forms.MDIParentFormNew.DeleteQuestion)
+        Answering(Sub() Click(MyProject.Forms.MDIParentFormNew.StartVerificationRibbonButton))
+        Assert.That(form.Created And Not form.DeleteButton.Visible)
         form.Close()
     End Sub
 

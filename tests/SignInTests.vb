@@ -147,6 +147,35 @@ Public Class SignInTests
     End Sub
 
     <Test>
+    Public Sub TheMainWindowResizesAfterTheHomeWindowIsClosed()
+        AddUser("resize-user", "pw")
+        ' A new main window, signed in at its Load as the program starts, so the home window is open then.
+        MyProject.Forms.MDIParentFormNew = Nothing
+        Database.Connection.Close()
+        Try
+            Answering(Sub() MyProject.Forms.MDIParentFormNew.Show(), onForm:=
+                Sub(f)
+                    Dim login = TryCast(f, LoginForm)
+                    If login Is Nothing Then Return
+                    Activate(login)
+                    login.UserNameComboBox.SelectedValue = UserId("resize-user").ToString
+                    login.PasswordTextBox.Text = "pw"
+                    login.LoginButton.PerformClick()
+                End Sub)
+        Catch stopped As InvalidCastException When stopped.StackTrace.Contains("SoftwareExpiryStatus")
+        End Try
+        Dim main = MyProject.Forms.MDIParentFormNew
+        MyProject.Forms.LearningPerformanceForm1.Close()
+        Dim start = main.Size
+        Errors.Clear()
+        main.Size = New Size(1280, 1000)
+        main.Size = start
+        Pump()
+        Assert.That(Errors, Iz.Empty)
+        Assert.That(main.ClientSize.Width, Iz.EqualTo(1000))
+    End Sub
+
+    <Test>
     Public Sub PerformanceCountsAreTheSignedInUsers()
         OpenDatabase()
         Sql("delete from DB_CREATOR.QUESTIONATTEMPT")

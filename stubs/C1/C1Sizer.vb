@@ -29,7 +29,8 @@ Namespace C1.Win.C1Sizer
 
         Private Sub Remember(ByVal parent As Control)
             For Each c As Control In parent.Controls
-                If TypeOf c Is C1Ribbon.C1Ribbon Then Continue For
+                ' A window opened inside an MDI parent is its own form, not one of the parent's controls.
+                If TypeOf c Is C1Ribbon.C1Ribbon OrElse TypeOf c Is Form Then Continue For
                 If c.Dock = DockStyle.None Then _bounds(c) = c.Bounds
                 Remember(c)
             Next
