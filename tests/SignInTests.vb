@@ -152,18 +152,12 @@ Public Class SignInTests
         ' A new main window, signed in at its Load as the program starts, so the home window is open then.
         MyProject.Forms.MDIParentFormNew = Nothing
         Database.Connection.Close()
-        Try
-            Answering(Sub() MyProject.Forms.MDIParentFormNew.Show(), onForm:=
-                Sub(f)
-                    Dim login = TryCast(f, LoginForm)
-                    If login Is Nothing Then Return
-                    Activate(login)
-                    login.UserNameComboBox.SelectedValue = UserId("resize-user").ToString
-                    login.PasswordTextBox.Text = "pw"
-                    login.LoginButton.PerformClick()
-                End Sub)
-        Catch stopped As InvalidCastException When stopped.StackTrace.Contains("SoftwareExpiryStatus")
-        End Try
+        ShowMainWindow(Sub(login)
+                           Activate(login)
+                           login.UserNameComboBox.SelectedValue = UserId("resize-user").ToString
+                           login.PasswordTextBox.Text = "pw"
+                           login.LoginButton.PerformClick()
+                       End Sub)
         Dim main = MyProject.Forms.MDIParentFormNew
         MyProject.Forms.LearningPerformanceForm1.Close()
         Dim start = main.Size

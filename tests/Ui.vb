@@ -14,13 +14,20 @@ Module Ui
         _opened = True
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
         AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
-        ' The main window as the program shows it: its Load opens the connection and shows the
-        ' sign-in dialog, which is closed here; tests sign in where they need to.
-        ' Its Shown event then runs the expiry check, which reads the hidden end date and stops there.
+        ' The sign-in dialog is closed here; tests sign in where they need to.
+        ShowMainWindow(Sub(login) login.Close())
+    End Sub
+
+    ''' <summary>
+    ''' Shows the main window as the program does: its Load opens the connection and shows the sign-in dialog,
+    ''' which is handed to signIn. Its Shown event then runs the expiry check, which reads the hidden end date
+    ''' and stops there.
+    ''' </summary>
+    Sub ShowMainWindow(ByVal signIn As Action(Of Computer_Question_Bank.LoginForm))
         Try
             Answering(Sub() Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew.Show(), onForm:=
                 Sub(f)
-                    If TypeOf f Is Computer_Question_Bank.LoginForm Then f.Close()
+                    If TypeOf f Is Computer_Question_Bank.LoginForm Then signIn(f)
                 End Sub)
         Catch stopped As InvalidCastException When stopped.StackTrace.Contains("SoftwareExpiryStatus")
         End Try
