@@ -2,6 +2,8 @@ Imports App
 
 Public Class LoginForm
     Dim UserBL As New UserMasterClass
+    ' Set by the first activation of each showing, which fills the user list.
+    Dim UserListLoaded As Boolean
 
     Private Sub SelectUsers()
 
@@ -227,6 +229,9 @@ Public Class LoginForm
     End Sub
     Private Sub LoginForm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
+        ' Coming back from a message box or the forgot-password dialog keeps the chosen user.
+        If UserListLoaded Then Exit Sub
+        UserListLoaded = True
         SelectUsers()
         ClearUserLog()
 
@@ -238,5 +243,8 @@ Public Class LoginForm
 
     End Sub
 
+    Private Sub LoginForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        UserListLoaded = False
+    End Sub
 
 End Class

@@ -44,6 +44,9 @@ Public Class SignInTests
         form.PasswordTextBox.Text = "wrong"
         Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.EqualTo({"Invalid Login Name or Password ..!"}))
         Assert.That(form.IsDisposed, Iz.False)
+        ' The dialog is activated again when the message box closes; the chosen user stays.
+        Assert.That(Activate(form), Iz.Null)
+        Assert.That(form.UserNameComboBox.SelectedValue, Iz.EqualTo(UserId("signin-user").ToString))
         form.PasswordTextBox.Text = "secret"
         Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.Empty)
         Assert.That(form.IsDisposed)
