@@ -85,7 +85,7 @@ Public Class BookmarkClass
         ' The UserID column is filled from Database.PageSize, and the list query below filters on
         ' that same value.
         Database.Command.Parameters.AddWithValue("UserID", Database.PageSize.ToString)
-        Database.Command.Parameters.AddWithValue("BookmarkedDate", Now.ToLongTimeString)
+        Database.Command.Parameters.AddWithValue("BookmarkedDate", Now)
         ' This returns True only when exactly one row was written.
         If Database.Command.ExecuteNonQuery = 1 Then
             Database.Command.Parameters.Clear()
@@ -141,7 +141,7 @@ Public Class BookmarkClass
         Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.AddWithValue("BookmarkName", _BookmarkName.ToString)
         Database.DeleteCommand.Parameters.AddWithValue("AboutBookmark", _AboutBookmark.ToString)
-        Database.DeleteCommand.Parameters.AddWithValue("BookmarkedDate", Now.ToLongTimeString)
+        Database.DeleteCommand.Parameters.AddWithValue("BookmarkedDate", Now)
         Database.DeleteCommand.Parameters.AddWithValue("BookmarkID", _BookmarkID)
         If Database.DeleteCommand.ExecuteNonQuery = 1 Then
             Database.DeleteCommand.Parameters.Clear()

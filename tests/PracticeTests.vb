@@ -121,11 +121,14 @@ Public Class PracticeTests
         bookmarks.NoteTextBox.Text = "look again"
         bookmarks.AddButton.PerformClick()
         Assert.That(bookmarks.BookmarksGrid.Rows.Count, Iz.EqualTo(1))
+        ' The bookmark's date is stored with it, when it is added and when it is renamed.
+        Assert.That(Scalar("select BookmarkedDate from Bookmark_Table where UserID = 21"), Does.StartWith(Today.ToString("yyyy-MM-dd")))
         Click(Main.FirstQuestion)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bookmarks.BookmarksGrid, {New DataGridViewCellEventArgs(0, 0)})
         bookmarks.NameTextBox.Text = "renamed"
         bookmarks.RenameButton.PerformClick()
         Assert.That(Scalar("select BookmarkName from Bookmark_Table where UserID = 21"), Iz.EqualTo("renamed"))
+        Assert.That(Scalar("select BookmarkedDate from Bookmark_Table where UserID = 21"), Does.StartWith(Today.ToString("yyyy-MM-dd")))
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bookmarks.BookmarksGrid, {New DataGridViewCellEventArgs(0, 0)})
         bookmarks.OpenButton.PerformClick()
         Assert.That(Practice.CurrentQuestionID, Iz.EqualTo(marked))
