@@ -49,7 +49,7 @@ Public Class UploadModifiedQuestionOnlineForm
         End Try
 
 
-        Database.InsertCommand.CommandText = "SELECT * FROM online_modified_questions_list_table WHERE teacher_access_code LIKE @teacher_access_code"
+        Database.InsertCommand.CommandText = "SELECT * FROM online_modified_questions_list_table WHERE teacher_access_code = @teacher_access_code"
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
         Database.InsertCommand.Parameters.Clear()
@@ -90,7 +90,7 @@ Public Class UploadModifiedQuestionOnlineForm
     End Function
 
     Private Sub UploadButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadButton.Click
-        UploadWorker.RunWorkerAsync()
+        If Not UploadWorker.IsBusy Then UploadWorker.RunWorkerAsync()
     End Sub
 
     Private Sub UploadWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles UploadWorker.DoWork
@@ -99,10 +99,10 @@ Public Class UploadModifiedQuestionOnlineForm
             MsgBox("Please Connect To Internet First!", MsgBoxStyle.Exclamation, Database.DialogTitle)
             Exit Sub
         Else
-            Me.UploadButton.Enabled = False
+            Invoke(Sub() Me.UploadButton.Enabled = False)
             If Database.DataSet.Tables("onlineteachertable").Rows.Count = 0 Then
                 Dim res = MsgBox("No Modified Questions, Use 'Load The Modified Questions From Online' Button To Check New Online Modified Questions", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Database.DialogTitle)
-                Me.UploadButton.Enabled = False
+                Invoke(Sub() Me.UploadButton.Enabled = False)
                 Exit Sub
 
             End If
@@ -149,9 +149,12 @@ Public Class UploadModifiedQuestionOnlineForm
             Dim OnlineInsertQuestionSQL As String
             Dim i As Integer = 0
             Dim noofrowsaffected As Integer
+            ' The list rows are deleted only together with the inserts below.
+            Dim UploadTransaction As MySqlTransaction = ConnectionOnline.BeginTransaction()
+            CommandOnline.Transaction = UploadTransaction
 
 
-            OnlineInsertQuestionSQL = "DELETE FROM online_modified_questions_list_table WHERE teacher_access_code LIKE @teacher_access_code"
+            OnlineInsertQuestionSQL = "DELETE FROM online_modified_questions_list_table WHERE teacher_access_code = @teacher_access_code"
             CommandOnline.Connection = ConnectionOnline
             CommandOnline.CommandText = OnlineInsertQuestionSQL
             CommandOnline.Parameters.AddWithValue("@teacher_access_code", OnlineAccessCode)
@@ -166,15 +169,15 @@ Public Class UploadModifiedQuestionOnlineForm
                 toughness = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("toughness").ToString
                 questiontext = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("questiontext").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
                 correct_answer = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("correct_answer").ToString
-                answer_a = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_a").ToString
+                answer_a = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_a").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
                 answer_b = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_b").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
-                answer_c = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_c").ToString
+                answer_c = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_c").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
                 answer_d = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_d").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
-                answer_e = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_e").ToString
+                answer_e = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_e").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
                 answer_f = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_f").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
-                answer_g = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_g").ToString
+                answer_g = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_g").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
                 answer_h = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_h").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
-                answer_i = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_i").ToString
+                answer_i = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("answer_i").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
                 chapter = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("chapter").ToString
                 board = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("board").ToString
                 details_note = Database.DataSet.Tables("onlineteachertable").Rows(i).Item("details_note").ToString.Replace(">", " >").Replace("<", "< ").Replace(Chr(10), " [Next Line] ")
@@ -190,7 +193,7 @@ Public Class UploadModifiedQuestionOnlineForm
                 "VALUES (@questionid,@questiontext,@answer_a,@answer_b,@answer_c,@answer_d,@answer_e,@answer_f,@answer_g,@answer_h,@answer_i,@correct_answer,@details_note,@link,@qtype,@answerstatus,@chapter,@toughness,@board,@standard,@year,@photoname,@teacher_access_code)"
 
 
-                Me.UploadStatusLabel.Text = "In Progress Uploading Modified Question No # " & questionid.ToString
+                Invoke(Sub() Me.UploadStatusLabel.Text = "In Progress Uploading Modified Question No # " & questionid.ToString)
 
                 CommandOnline.Connection = ConnectionOnline
                 CommandOnline.CommandText = OnlineInsertQuestionSQL
@@ -222,14 +225,18 @@ Public Class UploadModifiedQuestionOnlineForm
                 CommandOnline.Parameters.Clear()
 
             Next
+            UploadTransaction.Commit()
 
-            Me.UploadStatusLabel.Text = ""
+            Invoke(Sub() Me.UploadStatusLabel.Text = "")
             Dim res2 = MsgBox("Modified Questions Uploaded Successfully", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Database.DialogTitle)
 
         Catch ex As Exception
             MsgBox("Unknown Error Occured While Uploading Online Modified Questions", MsgBoxStyle.Critical, Database.DialogTitle)
-            Me.UploadStatusLabel.Text = ""
+            Invoke(Sub() Me.UploadStatusLabel.Text = "")
             Exit Sub
+        Finally
+            ' Closing the connection also rolls back the upload's transaction if it was not committed.
+            ConnectionOnline.Close()
         End Try
 
 

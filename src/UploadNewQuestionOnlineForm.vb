@@ -10,8 +10,8 @@ Public Class UploadNewQuestionOnlineForm
     ''' </summary>
     Private NewRecordBeganAt As Integer = 0
     Private Sub UploadNewQuestionOnlineForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' DoWork below sets StatusLabel and UploadButton from the worker thread. With this off,
-        ' those calls raise no cross-thread exception.
+        ' DoWork below hands its changes of StatusLabel, UploadButton and the grid to this thread
+        ' through Invoke.
         Control.CheckForIllegalCrossThreadCalls = False
         StatusLabel.Text = ""
     End Sub
@@ -55,6 +55,8 @@ Public Class UploadNewQuestionOnlineForm
             Catch ext As Exception
                 MsgBox("There are network errors. Please try again later.", MsgBoxStyle.OkOnly)
                 Exit Sub
+            Finally
+                onlineConnection.Close()
             End Try
         Else
             MsgBox("This computer is not connected to the internet :(. Please connect to the internet and try this operation again.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Database.DialogTitle)
@@ -115,10 +117,10 @@ Public Class UploadNewQuestionOnlineForm
             MsgBox("This computer is not connected to the internet :(. Please connect to the internet and try this operation again.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Database.DialogTitle)
             Exit Sub
         Else
-            UploadButton.Enabled = False
+            Invoke(Sub() UploadButton.Enabled = False)
             If Database.DataSet.Tables("NewlyAddedQuestions").Rows.Count = 0 Then
                 MsgBox("There are no new questions recorded lately!" & vbNewLine & "No questions will be uploaded.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Database.DialogTitle)
-                UploadButton.Enabled = False
+                Invoke(Sub() UploadButton.Enabled = False)
                 Exit Sub
             End If
         End If
@@ -196,7 +198,7 @@ Public Class UploadNewQuestionOnlineForm
                 Dim insertQuestionToOnlineDBQuery = "INSERT INTO OnlineQuestionsDB VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, " & _
                 "@p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22)"
 
-                StatusLabel.Text = "So Far, So Good Uploaded :D ->> " & TempRecordIndex.ToString
+                Invoke(Sub() StatusLabel.Text = "So Far, So Good Uploaded :D ->> " & TempRecordIndex.ToString)
 
                 onlineCommand.Connection = onlineConnection
                 onlineCommand.CommandText = insertQuestionToOnlineDBQuery
@@ -216,16 +218,18 @@ Public Class UploadNewQuestionOnlineForm
                 Next
                 Dim result = onlineCommand.ExecuteNonQuery
             Next
-            StatusLabel.Text = ""
+            onlineConnection.Close()
+            Invoke(Sub() StatusLabel.Text = "")
             MsgBox("New Records Succesfully Uploaded!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Database.DialogTitle)
             ' Reloading reads the new online maximum, so the questions just uploaded drop out of
             ' the grid.
-            LoadQuestions()
+            Invoke(Sub() LoadQuestions())
         Catch ext As Exception
             ' No transaction wraps the loop, so rows inserted before the failure are not rolled
             ' back by this code.
+            onlineConnection.Close()
             MsgBox("Records Upload Not Complete Successfully. Internal Network Error. Please Try again.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Database.DialogTitle)
-            StatusLabel.Text = ""
+            Invoke(Sub() StatusLabel.Text = "")
             Exit Sub
         End Try
 
