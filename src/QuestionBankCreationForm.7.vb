@@ -113,8 +113,8 @@ Partial Public Class QuestionBankCreationForm
     End Sub
 
     ''' <summary>
-    ''' In KeyPress, setting Handled to True drops the character. Keys with character codes 47 to 56
-    ''' inclusive are dropped, and every other key reaches the control.
+    ''' In KeyPress, setting Handled to True drops the character. Only the digits (character codes
+    ''' 48 to 57) and Backspace reach the control; every other key is dropped.
     ''' </summary>
     Private Sub AllowOnlyDigitKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchIdTextBox.KeyPress
         If Not (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Or e.KeyChar = Chr(Keys.Back)) Then

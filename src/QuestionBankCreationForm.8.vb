@@ -309,9 +309,8 @@ Partial Public Class QuestionBankCreationForm
             FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
             QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(104155), 14)
         ElseIf ModuleComboBox.SelectedIndex = 2 Then
-            ' For index 2 only the text box changes, so the grid keeps the font from an earlier
-            ' choice.
             FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+            QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(109542), 14)
         End If
 
     End Sub

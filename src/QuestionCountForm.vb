@@ -42,7 +42,7 @@ Public Class QuestionCountForm
         ' run before that level's child select, and never inside a loop over a table it refills.
         For Each UniversityRow In Database.DataSet.Tables(UniversityTableName).Rows
             UniversityTreeNode = New TreeNode
-            UniversityTreeNode.Text = UniversityRow("UniversityName").ToString.Trim & " ( " & CountTotalQuestionsForTheUniversity(UniversityRow("UniversityID")).ToString.Trim
+            UniversityTreeNode.Text = UniversityRow("UniversityName").ToString.Trim & " ( " & CountTotalQuestionsForTheUniversity(UniversityRow("UniversityID")).ToString.Trim & " )"
             Dim UniversityNodeIndex As Integer = QuestionCountTreeView.Nodes.Add(UniversityTreeNode)
             ' SNo follows the index of the university node just added, because the tree starts
             ' empty and nodes are only appended.
@@ -51,26 +51,26 @@ Public Class QuestionCountForm
             Dim selectCourseStatus As Boolean = Course_Object.selectCoursesOfTheUniversity()
             For Each CourseRow In Database.DataSet.Tables(CoursesTableName).Rows
                 CourseTibeNode = New TreeNode
-                CourseTibeNode.Text = CourseRow(FieldName_Name).ToString.Trim & " ( " & CountTotalQuestionsForTheCourse(CourseRow(FieldName_ID)).ToString.Trim
+                CourseTibeNode.Text = CourseRow(FieldName_Name).ToString.Trim & " ( " & CountTotalQuestionsForTheCourse(CourseRow(FieldName_ID)).ToString.Trim & " )"
                 UniversityTreeNode.Nodes.Add(CourseTibeNode)
                 Subject_Object.propCourseID = CourseRow(FieldName_ID)
                 Dim selectSubjectStatus As Boolean = Subject_Object.selectSubjectsOfTheCourse()
                 For Each SubjectRow In Database.DataSet.Tables(SubjectTableName).Rows
                     SubjectTreeNode = New TreeNode
-                    SubjectTreeNode.Text = SubjectRow(FieldName_Name).ToString.Trim & " ( " & CountTotalQuestionsForTheSubject(SubjectRow(FieldName_ID)).ToString.Trim
+                    SubjectTreeNode.Text = SubjectRow(FieldName_Name).ToString.Trim & " ( " & CountTotalQuestionsForTheSubject(SubjectRow(FieldName_ID)).ToString.Trim & " )"
                     Dim SubjectNodeIndex As Integer = CourseTibeNode.Nodes.Add(SubjectTreeNode)
                     Lesson_Object.propSubjectID = SubjectRow(FieldName_ID)
                     Dim selectLessonStatus As Boolean = Lesson_Object.selectLessonsOfTheSubject()
                     For Each LessonRow In Database.DataSet.Tables(LessonTableName).Rows
                         LessonTreeNode = New TreeNode
-                        LessonTreeNode.Text = LessonRow(FieldName_Title).ToString.Trim & " ( " & CountTotalQuestionsForTheLesson(LessonRow(Database.fLessonID)).ToString.Trim
+                        LessonTreeNode.Text = LessonRow(FieldName_Title).ToString.Trim & " ( " & CountTotalQuestionsForTheLesson(LessonRow(Database.fLessonID)).ToString.Trim & " )"
                         Dim LessonNodeIndex As Integer = SubjectTreeNode.Nodes.Add(LessonTreeNode)
                         Dim selectQueTypetStatus As Boolean = QuestionType_Object.selectQuestionTypes()
                         For Each QuestionTypeRow In Database.DataSet.Tables(QuestionTypeTableName).Rows
                             QuestionTypeTreeNode = New TreeNode
                             ' The trimmed type name picks the count. A name that matches none of
                             ' the helper's known names shows 0.
-                            QuestionTypeTreeNode.Text = QuestionTypeRow(FieldName_QueTypeName).ToString.Trim & " ( " & CountTotalQuestionsForTheQueTypeOfLesson(LessonRow(Database.fLessonID), QuestionTypeRow(FieldName_QueTypeName).ToString.Trim).ToString.Trim
+                            QuestionTypeTreeNode.Text = QuestionTypeRow(FieldName_QueTypeName).ToString.Trim & " ( " & CountTotalQuestionsForTheQueTypeOfLesson(LessonRow(Database.fLessonID), QuestionTypeRow(FieldName_QueTypeName).ToString.Trim).ToString.Trim & " )"
                             Dim QueTypeNodeIndex As Integer = LessonTreeNode.Nodes.Add(QuestionTypeTreeNode)
                         Next
                     Next
