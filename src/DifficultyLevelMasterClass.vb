@@ -121,12 +121,12 @@ Public Class DifficultyLevelMasterClass
     'Delete
     Public Function DeleteDifficultyLevel() As Boolean
 
-        App.Database.SelectCommand.CommandText = "UPDATE DifficultyLevels SET DifficultyLevelID = " & dDifficultyLevelID.ToString _
-              & " WHERE DifficultyLevelID = " & dDifficultyLevelID.ToString() _
-              & " AND " & dDifficultyLevelID.ToString _
-              & "not IN(SELECT DifficultyLevelID FROM Question_Paper  WHERE DifficultyLevelID=" & dDifficultyLevelID.ToString _
-              & ") AND DifficultyLevelID not IN(SELECT DifficultyLevelID FROM Question_Bank  WHERE DifficultyLevelID=" & dDifficultyLevelID.ToString _
-              & ")"
+        ' Counts the question papers and questions that still use this level.
+        App.Database.SelectCommand.CommandText = "SELECT (SELECT COUNT(*) FROM Question_Paper WHERE DifficultyLevelID = ?)" _
+              & " + (SELECT COUNT(*) FROM Question_Bank WHERE DifficultyLevelID = ?)"
+        App.Database.SelectCommand.Parameters.Clear()
+        App.Database.SelectCommand.Parameters.AddWithValue("DifficultyLevelID", dDifficultyLevelID)
+        App.Database.SelectCommand.Parameters.AddWithValue("DifficultyLevelID", dDifficultyLevelID)
 
         App.Database.SelectCommand.CommandType = CommandType.Text
 

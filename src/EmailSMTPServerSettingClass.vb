@@ -160,6 +160,7 @@ Public Class EmailSMTPServerSettingClass
 
         Dim pdiRi As Integer = Database.DataAdapter.Fill(Database.DataSet, "SMTPServerSettings")
         Database.InsertCommand.Parameters.Clear()
+        Return True
     End Function
     '------------------------------------------------------------------------------------
     Public Function UpdateSMTPSetting() As Integer

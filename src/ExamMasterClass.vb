@@ -38,6 +38,8 @@ Public Class ExamMasterClass
 
         prmExamName.Value = pExamName
 
+        ' A call that threw earlier left its parameter on this shared command.
+        Database.Command.Parameters.Clear()
         Database.Command.Parameters.Add(prmExamName)
 
         ' Success means exactly one affected row; zero or several rows return False.
@@ -104,6 +106,7 @@ Public Class ExamMasterClass
         prmExamID.Value = pExamID
         prmExamName.Value = pExamName
 
+        Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.Add(prmExamID)
         Database.DeleteCommand.Parameters.Add(prmExamName)
 

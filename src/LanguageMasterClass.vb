@@ -55,8 +55,9 @@ Public Class LanguageMasterClass
                 intLanguageID = intLanguageID + 1
             End If
             Database.Command.Parameters.Clear()
-            Database.Command.CommandText = "Insert into tblLanguageMaster(LanguageID, LanguageName,UserID,EntryDate,EntryTime, isActive, isSys) values(" & intLanguageID.ToString & ", ?," & Database.PageSize.ToString & ",'" & Now.ToLongTimeString & "',1,0)"
+            Database.Command.CommandText = "Insert into tblLanguageMaster(LanguageID, LanguageName,UserID,EntryDate,EntryTime, isActive, isSys) values(" & intLanguageID.ToString & ", ?," & Database.PageSize.ToString & ",?,'" & Now.ToLongTimeString & "',1,0)"
             Database.Command.Parameters.Add(New SAParameter("LanguageName", strLanguageName))
+            Database.Command.Parameters.Add(New SAParameter("EntryDate", Now.Date))
             ' Success means exactly one row was inserted.
             If Database.Command.ExecuteNonQuery = 1 Then
                 Database.Command.Parameters.Clear()
@@ -125,6 +126,7 @@ Public Class LanguageMasterClass
 
         If Database.DataSet.Tables.Contains("tblExercise") Then Database.DataSet.Tables("tblExercise").Clear()
         Database.DataAdapter.Fill(Database.DataSet, "tblExercise")
+        Return True
     End Function
 
     ''' <summary>
@@ -182,9 +184,10 @@ Public Class LanguageMasterClass
             End If
         End If
 
-        Database.DeleteCommand.CommandText = "update tblLanguageMaster set LanguageName = ?, UserID = " & Database.PageSize.ToString & ", EntryDate = '" & Now.ToLongTimeString & "' where LanguageID = " & intLanguageID.ToString & ""
+        Database.DeleteCommand.CommandText = "update tblLanguageMaster set LanguageName = ?, UserID = " & Database.PageSize.ToString & ", EntryDate = ? where LanguageID = " & intLanguageID.ToString & ""
         Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.Add(New SAParameter("LanguageName", strLanguageName))
+        Database.DeleteCommand.Parameters.Add(New SAParameter("EntryDate", Now.Date))
         ' Success means exactly one row changed, so an unknown LanguageID returns False.
         If Database.DeleteCommand.ExecuteNonQuery = 1 Then
             Database.DeleteCommand.Parameters.Clear()

@@ -45,7 +45,7 @@ Public Class LessonMasterClass
                 .Parameters.AddWithValue("DisplayOrder", propDisplayOrder.ToString)
                 .Parameters.AddWithValue("SubjectID", propSubjectID.ToString)
                 .Parameters.AddWithValue("UserID", Database.PageSize.ToString)
-                .Parameters.AddWithValue("UpdatedAt", Now.ToLongTimeString)
+                .Parameters.AddWithValue("UpdatedAt", Now)
                 ' Success means exactly one row inserted; any other count returns False.
                 If .ExecuteNonQuery = 1 Then
                     .Parameters.Clear()
@@ -98,8 +98,9 @@ Public Class LessonMasterClass
     End Function
     Public Function CountVerifiedQuestionsForLessonID() As Integer
         With Database.InsertCommand
-            ' Verified means the verifier field has a non-empty value.
-            .CommandText = "Select Count(*) from " + Database.tQuestions + " where " + Database.fLessonID + "=" + propLessonID.ToString + " and len(" + Database.fVerifiedByUserID + ")>0;"
+            ' Verified means the verifier field has a non-empty value other than the not verified
+            ' (-9) and partially verified (-8) markers.
+            .CommandText = "Select Count(*) from " + Database.tQuestions + " where " + Database.fLessonID + "=" + propLessonID.ToString + " and len(" + Database.fVerifiedByUserID + ")>0 and " + Database.fVerifiedByUserID + " not in (-9,-8);"
             .CommandType = CommandType.Text
             .Connection = Database.Connection
             Database.DataAdapter.SelectCommand = Database.InsertCommand
@@ -144,12 +145,12 @@ Public Class LessonMasterClass
     Public Function DeleteLesson() As Boolean
         With Database.SelectCommand
             ' The lesson may be referenced by questions, set maps, set questions, question papers
-            ' or annotated questions; the delete runs only when the count read back is below 1.
-            .CommandText = "Select Count(*) from " + Database.tQuestions + " where " + Database.tQuestions + "." + Database.fLessonID + "=" + propLessonID.ToString + _
+            ' or annotated questions; the delete runs only when the largest count is below 1.
+            .CommandText = "Select Max(LessonCount) from (Select Count(*) as LessonCount from " + Database.tQuestions + " where " + Database.tQuestions + "." + Database.fLessonID + "=" + propLessonID.ToString + _
                 " union Select Count(*) from " + Database.tSetsHeaderMap + " where " + Database.tSetsHeaderMap + "." + Database.fLessonID + "=" + propLessonID.ToString + _
                 " union Select Count(*) from " + Database.tSet_Questions + " where " + Database.tSet_Questions + "." + Database.fLessonID + "=" + propLessonID.ToString + _
                 " union Select Count(*) from " + Database.tQuestionPapers + " group by " + Database.fLessonID + " having " + Database.fLessonID + "=" + propLessonID.ToString + _
-                " union Select Count(*) from " + Database.tAnnotatedQuestions + " where " + Database.tAnnotatedQuestions + "." + Database.fLessonID + "=" + propLessonID.ToString + ";"
+                " union Select Count(*) from " + Database.tAnnotatedQuestions + " where " + Database.tAnnotatedQuestions + "." + Database.fLessonID + "=" + propLessonID.ToString + ") as LessonCounts;"
 
 
             .CommandType = CommandType.Text
@@ -192,12 +193,13 @@ Public Class LessonMasterClass
                 End If
             End If
             .CommandText = "Update " + Database.tLessons + " set " + Database.fLessonName + "=?," + Database.fDisplayOrder + "=" + propDisplayOrder.ToString + _
-                "," + Database.fSubjectID + "=" + propSubjectID.ToString + "," + Database.fUpdatedByUserID + "=" + Database.PageSize.ToString + "," + Database.fUpdatedAt + "='" + Now.ToLongTimeString + "'" + _
+                "," + Database.fSubjectID + "=" + propSubjectID.ToString + "," + Database.fUpdatedByUserID + "=" + Database.PageSize.ToString + "," + Database.fUpdatedAt + "=?" + _
                 " where " + Database.fLessonID + "=" + propLessonID.ToString + ";"
-            ' The check's parameter is replaced so the single "?" in the update binds the new
-            ' name.
+            ' The check's parameter is replaced so the first "?" in the update binds the new
+            ' name and the second the time of the update.
             .Parameters.Clear()
             .Parameters.AddWithValue("LessonName", propLessonName)
+            .Parameters.AddWithValue("UpdatedAt", Now)
             If .ExecuteNonQuery = 1 Then
                 .Parameters.Clear()
                 Return True

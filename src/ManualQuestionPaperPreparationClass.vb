@@ -45,6 +45,7 @@ Public Class ManualQuestionPaperPreparationClass
         paramLessonIDList.Value = _propLessonIDList
         paramDifficultyLevelIDList.Value = _propDifficultyLevelIDList
 
+        App.Database.InsertCommand.Parameters.Clear()
         App.Database.InsertCommand.Parameters.Add(paramLessonIDList)
         App.Database.InsertCommand.Parameters.Add(paramDifficultyLevelIDList)
 
@@ -79,6 +80,7 @@ Public Class ManualQuestionPaperPreparationClass
         paramLessonIDList.Value = _propLessonIDList
         paramDifficultyLevelIDList.Value = _propDifficultyLevelIDList
 
+        App.Database.InsertCommand.Parameters.Clear()
         App.Database.InsertCommand.Parameters.Add(paramLessonIDList)
         App.Database.InsertCommand.Parameters.Add(paramDifficultyLevelIDList)
 
@@ -106,6 +108,7 @@ Public Class ManualQuestionPaperPreparationClass
         paramLessonIDList.Value = _propLessonIDList
         paramDifficultyLevelIDList.Value = _propDifficultyLevelIDList
 
+        App.Database.InsertCommand.Parameters.Clear()
         App.Database.InsertCommand.Parameters.Add(paramLessonIDList)
         App.Database.InsertCommand.Parameters.Add(paramDifficultyLevelIDList)
 
@@ -133,6 +136,7 @@ Public Class ManualQuestionPaperPreparationClass
         paramLessonIDList.Value = _propLessonIDList
         paramDifficultyLevelIDList.Value = _propDifficultyLevelIDList
 
+        App.Database.InsertCommand.Parameters.Clear()
         App.Database.InsertCommand.Parameters.Add(paramLessonIDList)
         App.Database.InsertCommand.Parameters.Add(paramDifficultyLevelIDList)
 
@@ -160,6 +164,7 @@ Public Class ManualQuestionPaperPreparationClass
         paramLessonIDList.Value = _propLessonIDList
         paramDifficultyLevelIDList.Value = _propDifficultyLevelIDList
 
+        App.Database.InsertCommand.Parameters.Clear()
         App.Database.InsertCommand.Parameters.Add(paramLessonIDList)
         App.Database.InsertCommand.Parameters.Add(paramDifficultyLevelIDList)
 

@@ -260,6 +260,7 @@ Public Class OnlineExamMasterClass
         Dim pTrueFalseQuesIDList As New SqlClient.SqlParameter("@pTrueFalseQuesIDList", SqlDbType.NVarChar, 2000)
 
 
+        pExamID.Value = Me.pExamID
         pExamName.Value = Me.pExamName
         pExamTitle.Value = Me.pExamTitle
         pExamTime.Value = Me.pExamTime
@@ -277,6 +278,7 @@ Public Class OnlineExamMasterClass
         pTrueFalseQuesIDList.Value = Me.pTrueFalseQuesIDList
 
         ' Parameters are matched to the procedure by name, not by the order they are added.
+        Database.DeleteCommand.Parameters.Add(pExamID)
         Dim A As Integer = Database.DeleteCommand.Parameters.Add(pExamName)
         Database.DeleteCommand.Parameters.Add(pExamTitle)
         Dim A1 As Integer = Database.DeleteCommand.Parameters.Add(pExamTime)

@@ -936,7 +936,7 @@ Public Class QuestionBankCreationClass
         cmdImportQuestion.CommandType = CommandType.Text
         cmdImportQuestion.Connection = Database.Connection
         Database.DataAdapter.SelectCommand = cmdImportQuestion
-        Return (cmdImportQuestion.ExecuteNonQuery() <> 0)
+        Return (cmdImportQuestion.ExecuteScalar() <> 0)
     End Function
 
     ''' <summary>

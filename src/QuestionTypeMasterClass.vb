@@ -81,6 +81,7 @@ Public Class QuestionTypeMasterClass
         End If
 
         Database.DataAdapter.Fill(Database.DataSet, StringTable.ReadString(27957))
+        Return True
 
 
     End Function

@@ -138,7 +138,7 @@ Public Class QuestionTypeNameMasterClass
         End If
 
         Database.DataAdapter.Fill(Database.DataSet, StringTable.ReadString(30499))
-
+        Return True
     End Function
 
     ''' <summary>

@@ -145,8 +145,7 @@ Public Class ReViewExamResultClass
         Database.Command.Parameters.Clear()
 
         ' Single quotes in the three text fields are doubled so each stays one SQL string literal.
-        ' Only the time of day from propExamDateTime is written, in the current culture's long
-        ' time format. Its date part does not appear in this text.
+        ' propExamDateTime is written with its date, in one format on every machine.
         Database.Command.CommandText = StringTable.ReadString(31632) & _
                                        _propExamAttemptID.ToString & _
                                        StringTable.ReadString(525) & _
@@ -160,7 +159,7 @@ Public Class ReViewExamResultClass
                                        StringTable.ReadString(525) & _
                                        Replace(_propExamAnswersList.ToString, "'", "''") & _
                                        StringTable.ReadString(525) & _
-                                       _propExamDateTime.ToLongTimeString & _
+                                       _propExamDateTime.ToString("yyyy-MM-dd HH:mm:ss") & _
                                        StringTable.ReadString(525) & _
                                        _propTotalQuestions.ToString & _
                                        StringTable.ReadString(525) & _
@@ -205,6 +204,7 @@ Public Class ReViewExamResultClass
         End If
 
         Dim intRecords As Integer = Database.DataAdapter.Fill(Database.DataSet, StringTable.ReadString(32278))
+        Return True
 
     End Function
 

@@ -82,6 +82,7 @@ Public Class SettingClassForPracticeModule
             ' duplicated rows on repeated calls.
             If Database.DataSet.Tables.Contains("AllSetting") Then Database.DataSet.Tables("AllSetting").Clear()
             Database.DataAdapter.Fill(Database.DataSet, "AllSetting")
+            Return True
 
         Catch ex As Exception
             ' Any failure, not only a lost connection, shows this message.

@@ -60,9 +60,11 @@ Public Class SubjectMasterClass
             psubjectid = psubjectid + 1
         End If
         Database.Command.Parameters.Clear()
-        Database.Command.CommandText = "insert into Subjects (ID,Name,CourseID,owner,lastupdatedby,lastupdated) values (" & psubjectid.ToString() & ",?," & pcourseid.ToString() & ",?,'2013-12-30 " & Now().ToLongTimeString() & "')"
+        Database.Command.CommandText = "insert into Subjects (ID,Name,CourseID,owner,lastupdatedby,lastupdated) values (" & psubjectid.ToString() & ",?," & pcourseid.ToString() & ",?,?,?)"
         Database.Command.Parameters.AddWithValue("name", psubjectname)
         Database.Command.Parameters.AddWithValue("owner", Database.PageSize.ToString())
+        Database.Command.Parameters.AddWithValue("lastupdatedby", Database.PageSize.ToString())
+        Database.Command.Parameters.AddWithValue("lastupdated", Now)
         If Database.Command.ExecuteNonQuery = 1 Then
             Database.Command.Parameters.Clear()
             Return True
@@ -78,6 +80,7 @@ Public Class SubjectMasterClass
         Database.DataAdapter.SelectCommand = Database.InsertCommand
         If Database.DataSet.Tables.Contains("subjects") Then Database.DataSet.Tables("subjects").Clear()
         Dim recordcount As Integer = Database.DataAdapter.Fill(Database.DataSet, "subjects")
+        Return True
     End Function
     Public Function selectSubjectsOfTheCourse() As Boolean
         Database.InsertCommand.CommandText = "select * from Subjects where CourseID=" & pcourseid.ToString() & " ORDER BY ID"
@@ -87,6 +90,7 @@ Public Class SubjectMasterClass
         If Database.DataSet.Tables.Contains("subjectsofcourse") Then Database.DataSet.Tables("subjectsofcourse").Clear()
         Dim recordcount As Integer = Database.DataAdapter.Fill(Database.DataSet, "subjectsofcourse")
         Database.InsertCommand.Parameters.Clear()
+        Return True
     End Function
     Public Function selectSubjectsOfTheCoursesOfTheUniversity() As Boolean
         Database.InsertCommand.CommandText = "select * from Subjects where CourseID in (" & pcourseidlist & ") ORDER BY ID"
@@ -96,6 +100,7 @@ Public Class SubjectMasterClass
         If Database.DataSet.Tables.Contains("subjectsofthecoursesoftheuniversity") Then Database.DataSet.Tables("subjectsofthecoursesoftheuniversity").Clear()
         Dim recordcount As Integer = Database.DataAdapter.Fill(Database.DataSet, "subjectsofthecoursesoftheuniversity")
         Database.InsertCommand.Parameters.Clear()
+        Return True
     End Function
     Public Function DeleteSubject() As Boolean
         Database.SelectCommand.CommandText = "select count() from Chapters where SubjectID=" & psubjectid.ToString() & ""
@@ -124,7 +129,7 @@ Public Class SubjectMasterClass
         If Database.DeleteCommand.ExecuteScalar < 1 Then
 
         Else
-            Database.DeleteCommand.CommandText = "select * from Subjects where name=? and ID<>" & psubjectid.ToString() & " and CourseID=" & pcourseid.ToString() & ""
+            Database.DeleteCommand.CommandText = "select * from Subjects where name=? and ID=" & psubjectid.ToString() & " and CourseID=" & pcourseid.ToString() & ""
             If Database.DeleteCommand.ExecuteScalar >= 1 Then
 
             Else
@@ -132,10 +137,11 @@ Public Class SubjectMasterClass
                 Return False
             End If
         End If
-        Database.DeleteCommand.CommandText = "update Subjects set Name=?,CourseID=" & pcourseid.ToString() & ",lastupdatedby=?,lastupdated='2013-12-20 " & Now().ToLongTimeString() & "' where ID=" & psubjectid.ToString() & ""
+        Database.DeleteCommand.CommandText = "update Subjects set Name=?,CourseID=" & pcourseid.ToString() & ",lastupdatedby=?,lastupdated=? where ID=" & psubjectid.ToString() & ""
         Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.AddWithValue("name", psubjectname)
         Database.DeleteCommand.Parameters.AddWithValue("lastupdatedby", Database.PageSize.ToString())
+        Database.DeleteCommand.Parameters.AddWithValue("lastupdated", Now)
         If Database.DeleteCommand.ExecuteNonQuery = 1 Then
             Database.DeleteCommand.Parameters.Clear()
             Return True

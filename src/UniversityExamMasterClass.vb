@@ -38,7 +38,7 @@ Public Class UniversityExamMasterClass
     Public Function InsertUniversityExam() As Boolean
 
         Database.Command.CommandText = StringTable.ReadString(36769) & _
-                                      _UniversityExamName & StringTable.ReadString(3827) & _
+                                      Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(3827) & _
                                       _CourseID.ToString & StringTable.ReadString(1272)
         Database.Command.CommandType = CommandType.Text
         Database.Command.Connection = Database.Connection
@@ -59,7 +59,7 @@ Public Class UniversityExamMasterClass
             Database.Command.Parameters.Clear()
 
             Database.Command.CommandText = StringTable.ReadString(37012) & _UniversityExamID.ToString & StringTable.ReadString(525) & _
-                                          _UniversityExamName & StringTable.ReadString(525) & _
+                                          Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(525) & _
                                           _CourseID.ToString & StringTable.ReadString(525) & _
                                           Database.PageSize.ToString & StringTable.ReadString(525) & _
                                           Now.ToLongTimeString & StringTable.ReadString(532)
@@ -137,7 +137,7 @@ Public Class UniversityExamMasterClass
 
 
         Database.DeleteCommand.CommandText = StringTable.ReadString(36769) & _
-                                        _UniversityExamName & StringTable.ReadString(3827) & _
+                                        Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(3827) & _
                                         _CourseID.ToString & StringTable.ReadString(1272)
 
         Database.DeleteCommand.CommandType = CommandType.Text
@@ -146,7 +146,7 @@ Public Class UniversityExamMasterClass
 
         Else
             Database.DeleteCommand.CommandText = StringTable.ReadString(36769) & _
-                                        _UniversityExamName & StringTable.ReadString(39034) & _
+                                        Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(39034) & _
                                         _UniversityExamID.ToString & StringTable.ReadString(3827) & _
                                         _CourseID.ToString & StringTable.ReadString(1272)
             If Database.DeleteCommand.ExecuteScalar() >= 1 Then
@@ -160,7 +160,7 @@ Public Class UniversityExamMasterClass
         End If
 
         Database.DeleteCommand.CommandText = StringTable.ReadString(39083) & _
-                                        _UniversityExamName & StringTable.ReadString(36447) & _
+                                        Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(36447) & _
                                         _CourseID.ToString & StringTable.ReadString(2456) & _
                                         Database.PageSize.ToString & StringTable.ReadString(2483) & _
                                         Now.ToLongTimeString & StringTable.ReadString(39186) & _

@@ -58,7 +58,7 @@ Public Class UniversityMasterClass
 
             ' The name parameter is rebound below, so clearing keeps it from being added twice.
             Database.Command.Parameters.Clear()
-            Database.Command.CommandText = "insert into UniversityMaster (UniversityID,UniversityName,UpdatedBy,UpdationDate,UpdationTime,Status)" & " values('" & _propUniversityID.ToString & "',?,'" & Database.PageSize.ToString & "','" & Now.ToLongTimeString & "','1')"
+            Database.Command.CommandText = "insert into UniversityMaster (UniversityID,UniversityName,UpdatedBy,UpdationDate,UpdationTime,Status)" & " values('" & _propUniversityID.ToString & "',?,'" & Database.PageSize.ToString & "',CURRENT DATE,'" & Now.ToLongTimeString & "','1')"
             SetNameParameter(Database.Command)
             If Database.Command.ExecuteNonQuery = 1 Then
                 Database.Command.Parameters.Clear()
@@ -96,7 +96,10 @@ Public Class UniversityMasterClass
 
     End Function
     Public Function DeleteCompany() As Boolean
-        Database.SelectCommand.CommandText = "select * from UniversityMaster where UniversityID='" & _propUniversityID.ToString & "'"
+        ' A university that still has courses is not deleted.
+        Database.SelectCommand.CommandText = "select count(*) from Courses where UniversityID=?"
+        Database.SelectCommand.Parameters.Clear()
+        Database.SelectCommand.Parameters.AddWithValue("UniversityID", _propUniversityID)
 
         Database.SelectCommand.CommandType = CommandType.Text
 

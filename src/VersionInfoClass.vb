@@ -51,7 +51,11 @@ Public Class VersionInfoClass
     End Function
 
     Function UpdateVersionInfo() As Boolean
-        Database.DeleteCommand.CommandText = "update tblVersionInfo set DBVersionNumber = " & dbVersionNumberValue & ",SoftVersionNumber = " & softVersionNumberValue & ",visitID = " & Database.PageSize.ToString() & ", dateOfAccess = '" & Now.ToLongTimeString() & "' where VersionID = 1 "
+        Database.DeleteCommand.CommandText = "update tblVersionInfo set DBVersionNumber = ?,SoftVersionNumber = ?,visitID = " & Database.PageSize.ToString() & ", dateOfAccess = ? where VersionID = 1 "
+        Database.DeleteCommand.Parameters.Clear()
+        Database.DeleteCommand.Parameters.AddWithValue("DBVersionNumber", CDec(dbVersionNumberValue))
+        Database.DeleteCommand.Parameters.AddWithValue("SoftVersionNumber", CDec(softVersionNumberValue))
+        Database.DeleteCommand.Parameters.AddWithValue("dateOfAccess", Now)
 
         Database.DeleteCommand.CommandType = CommandType.Text
         Database.DeleteCommand.Connection = Database.Connection
