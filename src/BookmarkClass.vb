@@ -82,9 +82,9 @@ Public Class BookmarkClass
         Database.Command.Parameters.AddWithValue("BookmarkName", If(_BookmarkName, ""))
         Database.Command.Parameters.AddWithValue("AboutBookmark", If(_AboutBookmark, ""))
         Database.Command.Parameters.AddWithValue("MarkedQuestionID", _MarkedQuestionID.ToString)
-        ' The UserID column is filled from Database.PageSize, and the list query below filters on
+        ' The UserID column is filled from Database.CurrentUserID, and the list query below filters on
         ' that same value.
-        Database.Command.Parameters.AddWithValue("UserID", Database.PageSize.ToString)
+        Database.Command.Parameters.AddWithValue("UserID", Database.CurrentUserID.ToString)
         Database.Command.Parameters.AddWithValue("BookmarkedDate", Now)
         ' This returns True only when exactly one row was written.
         If Database.Command.ExecuteNonQuery = 1 Then
@@ -101,7 +101,7 @@ Public Class BookmarkClass
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
         Database.InsertCommand.Parameters.Clear()
-        Database.InsertCommand.Parameters.AddWithValue("UserID", Database.PageSize)
+        Database.InsertCommand.Parameters.AddWithValue("UserID", Database.CurrentUserID)
         Database.DataAdapter.SelectCommand = Database.InsertCommand
         ' Fill appends to an existing table, so the old rows are cleared first to keep bookmarks
         ' from being listed twice.

@@ -121,8 +121,8 @@ Public Class CompanyMasterClass
             Database.Command.Parameters.AddWithValue("Pincode", If(_Pincode, ""))
             Database.Command.Parameters.AddWithValue("PhoneNo", If(_PhoneNo, ""))
             Database.Command.Parameters.AddWithValue("MobileNo", If(_MobileNo, ""))
-            ' This is the same Database.PageSize value that bookmark rows store as UserID.
-            Database.Command.Parameters.AddWithValue("UserID", Database.PageSize.ToString)
+            ' This is the same Database.CurrentUserID value that bookmark rows store as UserID.
+            Database.Command.Parameters.AddWithValue("UserID", Database.CurrentUserID.ToString)
             Database.Command.Parameters.AddWithValue("EdittedDate", Now.ToLongTimeString)
             If Database.Command.ExecuteNonQuery = 1 Then
                 Database.Command.Parameters.Clear()
@@ -191,7 +191,7 @@ Public Class CompanyMasterClass
         Database.DeleteCommand.Parameters.AddWithValue("Pincode", If(_Pincode, ""))
         Database.DeleteCommand.Parameters.AddWithValue("PhoneNo", If(_PhoneNo, ""))
         Database.DeleteCommand.Parameters.AddWithValue("MobileNo", If(_MobileNo, ""))
-        Database.DeleteCommand.Parameters.AddWithValue("UserID", Database.PageSize.ToString)
+        Database.DeleteCommand.Parameters.AddWithValue("UserID", Database.CurrentUserID.ToString)
         Database.DeleteCommand.Parameters.AddWithValue("EdittedDate", Now.ToLongTimeString)
         Database.DeleteCommand.Parameters.AddWithValue("CompanyID", _CompanyID)
         ' This also returns False when no row has this CompanyID.

@@ -73,10 +73,10 @@ Public Class DifficultyLevelMasterClass
             App.Database.Command.Parameters.Clear()
 
             ' The new ID is the highest ID plus one, e.g. a highest of 4 gives 5, and an empty
-            ' table gives 1. Values are positional: ID, name, PageSize, then the current time of
+            ' table gives 1. Values are positional: ID, name, CurrentUserID, then the current time of
             ' day as text.
             App.Database.Command.CommandText = "INSERT INTO DifficultyLevels VALUES(" & dDifficultyLevelID.ToString _
-                & ", ?, " & App.Database.PageSize.ToString & ", '" & DateAndTime.Now.ToLongTimeString & "')"
+                & ", ?, " & App.Database.CurrentUserID.ToString & ", '" & DateAndTime.Now.ToLongTimeString & "')"
 
             App.Database.Command.Parameters.AddWithValue("DifficultyLevel", If(dDifficultyLevel, ""))
 
@@ -182,7 +182,7 @@ Public Class DifficultyLevelMasterClass
             End If
         End If
 
-        App.Database.DeleteCommand.CommandText = "UPDATE DifficultyLevels SET DifficultyLevel =?, ModifiedBy = " & App.Database.PageSize.ToString _
+        App.Database.DeleteCommand.CommandText = "UPDATE DifficultyLevels SET DifficultyLevel =?, ModifiedBy = " & App.Database.CurrentUserID.ToString _
             & ", ModifiedOn = '" & DateAndTime.Now.ToLongTimeString & "'" _
             & " WHERE  DifficultyLevelID = " & dDifficultyLevelID.ToString & ""
 

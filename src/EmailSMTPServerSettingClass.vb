@@ -121,14 +121,14 @@ Public Class EmailSMTPServerSettingClass
             Database.Command.Parameters.Clear()
 
             ' Only server, port, user name and password are bound, in that order; the ID, both
-            ' flags and the Database.PageSize value go in as quoted text, and SysTime takes the
+            ' flags and the Database.CurrentUserID value go in as quoted text, and SysTime takes the
             ' current time.
             Database.Command.CommandText = "insert into SMTPServerSettings (SMTPServerSettingsID,SMTPServer,SMTPPort," & _
                                                                         "SMTPUserName,SMTPPassword,EnableSSL," & _
                                                                         "DefaultAccount,iUserID,SysTime) " & _
                                         "select  '" & m_iSMTPServerID.ToString & "',?,?," & _
                                                 "?,?,'" & m_iEnableSSL.ToString & "'," & _
-                                                "'" & m_iDefaultAccount.ToString & "','" & Database.PageSize.ToString & "','" & Now.ToLongTimeString & "'"
+                                                "'" & m_iDefaultAccount.ToString & "','" & Database.CurrentUserID.ToString & "','" & Now.ToLongTimeString & "'"
             AddParameter(Database.Command, m_strSMTPServer.ToString)
             AddParameter(Database.Command, m_strSMTPPort.ToString)
             AddParameter(Database.Command, m_strSMTPUserName.ToString)

@@ -45,7 +45,7 @@ Public Class ErrorsReportedClass
         Database.Command.Parameters.AddWithValue("errorMessage", message)
         Database.Command.Parameters.AddWithValue("SysDate", Now.ToShortDateString)
         Database.Command.Parameters.AddWithValue("SysTime", Now.ToLongTimeString)
-        Database.Command.Parameters.AddWithValue("iUserID", Database.PageSize)
+        Database.Command.Parameters.AddWithValue("iUserID", Database.CurrentUserID)
         Dim added As Integer = Database.Command.ExecuteNonQuery
         Database.Command.Parameters.Clear()
         Return added = 1
@@ -53,8 +53,8 @@ Public Class ErrorsReportedClass
     '------------------------------------------------------------------------------------
     Public Function selectErrorsReportedFromErrorsReportedTableForCurrentUser() As Boolean
 
-        ' Rows are matched by comparing iUserID with Database.PageSize as text, newest ID first.
-        Database.InsertCommand.CommandText = "Select * from ErrorsReported where iUserID='" & Database.PageSize.ToString & "' " & _
+        ' Rows are matched by comparing iUserID with Database.CurrentUserID as text, newest ID first.
+        Database.InsertCommand.CommandText = "Select * from ErrorsReported where iUserID='" & Database.CurrentUserID.ToString & "' " & _
                                                 "ORDER BY ErrorsReportedID DESC"
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection

@@ -16,7 +16,7 @@ Public Class ExamResultsForm
 
     Private Sub ExamResultsForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim results As New ReViewExamResultClass
-        results.propExamUserID = Database.PageSize
+        results.propExamUserID = Database.CurrentUserID
         results.SelectExamAttemptRecordsForSpecifiedUserID()
         ResultsGrid.DataSource = Database.DataSet.Tables(StringTable.ReadString(32278))
     End Sub

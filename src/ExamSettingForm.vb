@@ -14,10 +14,10 @@ Public Class ExamSettingForm
         ' Mono loads the dialog again each time it is shown, the box still ticked: no change, so no event.
         chkSelectAllLessons_CheckStateChanged(chkSelectAllLessons, EventArgs.Empty)
         fillComboBoxExamTime()
-        Database.LastUpdated = Now()
+        Database.ExamCreatedAt = Now()
         ' Spaces in the timestamp become underscores, for example "Exam 1/2/2020 10:00:00" becomes
         ' "Exam_1/2/2020_10:00:00".
-        txtExamName.Text = "Exam " + Database.LastUpdated.ToString().Replace(" ", "_")
+        txtExamName.Text = "Exam " + Database.ExamCreatedAt.ToString().Replace(" ", "_")
         txtMaximumQuestions.Text = "2"
     End Sub
 
@@ -149,9 +149,9 @@ Public Class ExamSettingForm
             Me.txtMaximumQuestions.Focus()
         Else
             ' Receives the ValueMember minutes string, for example "150" for "2.5 Hours".
-            Database.ScoreTotal = Me.cboExamTime.SelectedValue
+            Database.ExamTimeMinutes = Me.cboExamTime.SelectedValue
             Dim rnd As New Random 'This is used for the generating the random question
-            Database.SelectedAnswer = ""
+            Database.ExamQuestionIDList = ""
             Dim strNo As String = ""
             Dim objList As New List(Of Int32)
 
@@ -163,15 +163,15 @@ Public Class ExamSettingForm
                 Dim i As Int32 = rnd.Next(0, totalQuestions)
                 If Not objList.Contains(i) Then
                     objList.Add(i)
-                    Database.SelectedAnswer = (Database.SelectedAnswer) + "," & Database.DataSet.Tables(gv.multipleChoiceQuestion.tableName).Rows(i)(gv.multipleChoiceQuestion.questionID)
+                    Database.ExamQuestionIDList = (Database.ExamQuestionIDList) + "," & Database.DataSet.Tables(gv.multipleChoiceQuestion.tableName).Rows(i)(gv.multipleChoiceQuestion.questionID)
                 End If
             Loop Until (objList.Count = txtMaximumQuestionsValue)
             If lessonIDList.Trim.Length() > 0 Then
                 ' Drops the leading comma from the drawn IDs, so ",12,7" becomes "12,7".
-                Database.SelectedAnswer = Microsoft.VisualBasic.Right(Database.SelectedAnswer.Trim, Database.SelectedAnswer.Length - 1)
+                Database.ExamQuestionIDList = Microsoft.VisualBasic.Right(Database.ExamQuestionIDList.Trim, Database.ExamQuestionIDList.Length - 1)
             End If
 
-            LessonQuestionStore.propQuestionsIDList = Database.SelectedAnswer
+            LessonQuestionStore.propQuestionsIDList = Database.ExamQuestionIDList
             LessonQuestionStore.selectMultipleChoiceQuestionsForSpecifiedQuestionsIDList()
             Dim ansCol As DataColumn
             Dim ansIndexCol As DataColumn
@@ -189,7 +189,7 @@ Public Class ExamSettingForm
                 Database.DataSet.Tables(gv.multipleChoiceQuestion.tableName).Rows(intQuestions)(gv.multipleChoiceQuestion.studentAnswer) = gv.msgNotAnswered
                 Database.DataSet.Tables(gv.multipleChoiceQuestion.tableName).Rows(intQuestions)(gv.multipleChoiceQuestion.studentAnswerIndex) = gv.msgNot_Selected_Ans
             Next
-            Database.SubjectName = txtExamName.Text.ToString().Trim()
+            Database.ExamName = txtExamName.Text.ToString().Trim()
 
 
             ' The ribbon tab stays disabled while the exam window is open inside

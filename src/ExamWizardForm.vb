@@ -41,9 +41,9 @@ Public Class ExamWizardForm
     End Property
 
     Private Sub ExamWizardForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ExamNameLabel.Text = Database.SubjectName
+        ExamNameLabel.Text = Database.ExamName
         _startedAt = Now
-        _secondsLeft = Database.ScoreTotal * 60
+        _secondsLeft = Database.ExamTimeMinutes * 60
         ShowTimeLeft()
         CountdownTimer.Start()
         ShowQuestion(0)
@@ -140,13 +140,13 @@ Public Class ExamWizardForm
     Public Sub Submit()
         CountdownTimer.Stop()
         Dim counts = Score()
-        MsgBox("Right: " & counts(0) & "   Wrong: " & counts(1) & "   Not answered: " & counts(2), MsgBoxStyle.Information, Database.SubjectName)
+        MsgBox("Right: " & counts(0) & "   Wrong: " & counts(1) & "   Not answered: " & counts(2), MsgBoxStyle.Information, Database.ExamName)
         My.Forms.MDIParentFormNew.PracticeTab.Enabled = True
         Me.Close()
         Dim result As New ReViewExamResultClass
-        result.propExamUserID = Database.PageSize
-        result.propExamName = Database.SubjectName
-        result.propExamTimeDurationMinutes = Database.ScoreTotal
+        result.propExamUserID = Database.CurrentUserID
+        result.propExamName = Database.ExamName
+        result.propExamTimeDurationMinutes = Database.ExamTimeMinutes
         result.propExamQuestionsIDList = String.Join(",", Questions.Rows.Cast(Of DataRow).Select(Function(r) r(gv.multipleChoiceQuestion.questionID).ToString))
         result.propExamAnswersList = String.Join(",", Questions.Rows.Cast(Of DataRow).Select(Function(r) r(gv.multipleChoiceQuestion.studentAnswerIndex).ToString))
         result.propExamDateTime = _startedAt

@@ -55,7 +55,7 @@ Public Class LanguageMasterClass
                 intLanguageID = intLanguageID + 1
             End If
             Database.Command.Parameters.Clear()
-            Database.Command.CommandText = "Insert into tblLanguageMaster(LanguageID, LanguageName,UserID,EntryDate,EntryTime, isActive, isSys) values(" & intLanguageID.ToString & ", ?," & Database.PageSize.ToString & ",?,'" & Now.ToLongTimeString & "',1,0)"
+            Database.Command.CommandText = "Insert into tblLanguageMaster(LanguageID, LanguageName,UserID,EntryDate,EntryTime, isActive, isSys) values(" & intLanguageID.ToString & ", ?," & Database.CurrentUserID.ToString & ",?,'" & Now.ToLongTimeString & "',1,0)"
             Database.Command.Parameters.Add(New SAParameter("LanguageName", strLanguageName))
             Database.Command.Parameters.Add(New SAParameter("EntryDate", Now.Date))
             ' Success means exactly one row was inserted.
@@ -184,7 +184,7 @@ Public Class LanguageMasterClass
             End If
         End If
 
-        Database.DeleteCommand.CommandText = "update tblLanguageMaster set LanguageName = ?, UserID = " & Database.PageSize.ToString & ", EntryDate = ? where LanguageID = " & intLanguageID.ToString & ""
+        Database.DeleteCommand.CommandText = "update tblLanguageMaster set LanguageName = ?, UserID = " & Database.CurrentUserID.ToString & ", EntryDate = ? where LanguageID = " & intLanguageID.ToString & ""
         Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.Add(New SAParameter("LanguageName", strLanguageName))
         Database.DeleteCommand.Parameters.Add(New SAParameter("EntryDate", Now.Date))

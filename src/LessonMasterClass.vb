@@ -44,7 +44,7 @@ Public Class LessonMasterClass
                 .Parameters.AddWithValue("LessonName", propLessonName)
                 .Parameters.AddWithValue("DisplayOrder", propDisplayOrder.ToString)
                 .Parameters.AddWithValue("SubjectID", propSubjectID.ToString)
-                .Parameters.AddWithValue("UserID", Database.PageSize.ToString)
+                .Parameters.AddWithValue("UserID", Database.CurrentUserID.ToString)
                 .Parameters.AddWithValue("UpdatedAt", Now)
                 ' Success means exactly one row inserted; any other count returns False.
                 If .ExecuteNonQuery = 1 Then
@@ -193,7 +193,7 @@ Public Class LessonMasterClass
                 End If
             End If
             .CommandText = "Update " + Database.tLessons + " set " + Database.fLessonName + "=?," + Database.fDisplayOrder + "=" + propDisplayOrder.ToString + _
-                "," + Database.fSubjectID + "=" + propSubjectID.ToString + "," + Database.fUpdatedByUserID + "=" + Database.PageSize.ToString + "," + Database.fUpdatedAt + "=?" + _
+                "," + Database.fSubjectID + "=" + propSubjectID.ToString + "," + Database.fUpdatedByUserID + "=" + Database.CurrentUserID.ToString + "," + Database.fUpdatedAt + "=?" + _
                 " where " + Database.fLessonID + "=" + propLessonID.ToString + ";"
             ' The check's parameter is replaced so the first "?" in the update binds the new
             ' name and the second the time of the update.

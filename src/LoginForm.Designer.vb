@@ -106,7 +106,7 @@ Partial Class LoginForm
         '
         'LogoPictureBox
         '
-        Me.LogoPictureBox.Image = Global.App.Resources2.login
+        Me.LogoPictureBox.Image = Global.App.Resources.login
         Me.LogoPictureBox.Location = New System.Drawing.Point(0, 10)
         Me.LogoPictureBox.Name = "LogoPictureBox"
         Me.LogoPictureBox.Size = New System.Drawing.Size(164, 171)

@@ -49,17 +49,17 @@ Public Class LoginForm
             Dim fc As Boolean = UserNameComboBox.Focus()
             Exit Sub
         End If
-        Database.PageSize = UserNameComboBox.SelectedValue
+        Database.CurrentUserID = UserNameComboBox.SelectedValue
         UserBL.propUserID = UserNameComboBox.SelectedValue
-        Database.StatusText = UserBL.FindUserName()
+        Database.CurrentUserName = UserBL.FindUserName()
         UserBL.propUserID = UserNameComboBox.SelectedValue
         UserBL.propPassword = PasswordTextBox.Text.ToString.Trim
         Database.ErrorTitle = If(UserNameComboBox.SelectedValue = 1, StringTable.ReadString(61408), StringTable.ReadString(66751))
         If UserNameComboBox.SelectedValue = 1 Then
             MDIParentFormNew.ShowTabsForRole()
-            LearningPerformanceForm1.Dispose()
-            LearningPerformanceForm1.MdiParent = MDIParentFormNew
-            LearningPerformanceForm1.Show()
+            LearningPerformanceForm.Dispose()
+            LearningPerformanceForm.MdiParent = MDIParentFormNew
+            LearningPerformanceForm.Show()
             If (PasswordTextBox.Text.ToString.Trim.Length > 0 And Database.ErrorTitle = "") Then
                 MyConnection = New MySql.Data.MySqlClient.MySqlConnection
                 MyConnection = New MySql.Data.MySqlClient.MySqlConnection
@@ -107,9 +107,9 @@ Public Class LoginForm
         Else
             If UserBL.VerifyUserLogin = True Then
                 MDIParentFormNew.ShowTabsForRole()
-                LearningPerformanceForm1.Dispose()
-                LearningPerformanceForm1.MdiParent = MDIParentFormNew
-                LearningPerformanceForm1.Show()
+                LearningPerformanceForm.Dispose()
+                LearningPerformanceForm.MdiParent = MDIParentFormNew
+                LearningPerformanceForm.Show()
                 Me.Close()
             Else
                 Dim mg As MsgBoxResult = MsgBox("Invalid Login Name or Password ..!", MsgBoxStyle.Critical, Database.DialogTitle)

@@ -25,9 +25,9 @@ Partial Public Class MDIParentFormNew
     End Sub
 
     Private Sub PerformanceButtonOfLearningModule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PerformanceButtonOfLearningModule.Click
-        LearningPerformanceForm1.MdiParent = Me
-        LearningPerformanceForm1.Show()
-        LearningPerformanceForm1.Activate()
+        LearningPerformanceForm.MdiParent = Me
+        LearningPerformanceForm.Show()
+        LearningPerformanceForm.Activate()
     End Sub
 
     Private Sub StartExam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartExam.Click

@@ -36,7 +36,7 @@ Partial Class ProcessingForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.DimGray
-        Me.BackgroundImage = Global.App.Resources2.Processing
+        Me.BackgroundImage = Global.App.Resources.Processing
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(450, 72)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None

@@ -401,7 +401,7 @@ Public Class QuestionBankCreationClass
         cmdImportQuestion.Parameters.Clear()
         ' Seven "?" marks, in this order: question, answer A, B, C, D, correct answer, remark.
         ' They match the Add calls below. Integer fields are concatenated directly into the text.
-        ' ENTEREDBY receives Database.PageSize as quoted text. ENTRYDATE comes from the database
+        ' ENTEREDBY receives Database.CurrentUserID as quoted text. ENTRYDATE comes from the database
         ' server, while ENTRYTIME is the client clock formatted by the current culture, for
         ' example "2:05:09 PM" or "14:05:09".
         cmdImportQuestion.CommandText = "insert into " & strDatabaseName & ".MULTIPLECHOICEQUESTION (" & _
@@ -442,7 +442,7 @@ Public Class QuestionBankCreationClass
                                         _LessonID.ToString() & "," & _
                                         _DifficultyLevel.ToString() & "," & _
                                         _UniversityExamID.ToString() & "," & _
-                                        "'" & Database.PageSize.ToString() & "'," & _
+                                        "'" & Database.CurrentUserID.ToString() & "'," & _
                                         "CURRENT DATE," & _
                                         "'" & Now.ToLongTimeString() & "'" & _
                                         ")"
@@ -512,7 +512,7 @@ Public Class QuestionBankCreationClass
                                         _LessonID.ToString() & "," & _
                                         _DifficultyLevel.ToString() & "," & _
                                         _UniversityExamID.ToString() & "," & _
-                                        "'" & Database.PageSize.ToString() & "'," & _
+                                        "'" & Database.CurrentUserID.ToString() & "'," & _
                                         "CURRENT DATE," & _
                                         "'" & Now.ToLongTimeString() & "'" & _
                                         ")"
@@ -578,7 +578,7 @@ Public Class QuestionBankCreationClass
                                         _LessonID.ToString() & "," & _
                                         _DifficultyLevel.ToString() & "," & _
                                         _UniversityExamID.ToString() & "," & _
-                                        "'" & Database.PageSize.ToString() & "'," & _
+                                        "'" & Database.CurrentUserID.ToString() & "'," & _
                                         "CURRENT DATE," & _
                                         "'" & Now.ToLongTimeString() & "'" & _
                                         ")"
@@ -644,7 +644,7 @@ Public Class QuestionBankCreationClass
                                         _LessonID.ToString() & "," & _
                                         _DifficultyLevel.ToString() & "," & _
                                         _UniversityExamID.ToString() & "," & _
-                                        "'" & Database.PageSize.ToString() & "'," & _
+                                        "'" & Database.CurrentUserID.ToString() & "'," & _
                                         "CURRENT DATE," & _
                                         "'" & Now.ToLongTimeString() & "'" & _
                                         ")"
@@ -683,7 +683,7 @@ Public Class QuestionBankCreationClass
                                         "LESSONID, DifficultyLevel, UNIVERSITYEXAMID, ENTEREDBY, ENTRYDATE, ENTRYTIME) values (" & _
                                         _QuestionID.ToString() & ",?," & _QuestionLanguageID.ToString() & ",?," & _DescriptiveAnswerLanguageID.ToString() & "," & _
                                         _LessonID.ToString() & "," & _DifficultyLevel.ToString() & "," & _UniversityExamID.ToString() & "," & _
-                                        "'" & Database.PageSize.ToString() & "',CURRENT DATE,'" & Now.ToLongTimeString() & "')"
+                                        "'" & Database.CurrentUserID.ToString() & "',CURRENT DATE,'" & Now.ToLongTimeString() & "')"
         AddTextParameter(cmdImportQuestion, _DescriptiveQuestion)
         AddTextParameter(cmdImportQuestion, _DescriptiveAnswer)
         Dim inserted As Boolean = (cmdImportQuestion.ExecuteNonQuery() = 1)
@@ -749,7 +749,7 @@ Public Class QuestionBankCreationClass
     ''' </summary>
     Public Function selectMultipleChoiceQuestionsForSpecifiedLessionsIDListAndShowStatusSettings(ByVal ShowStatusSettings As Object) As Boolean
         If (ShowStatusSettings = "N/A") Then
-            ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.PageSize.ToString()
+            ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.UniversityExamID =" & Database.CurrentUserID.ToString()
         ElseIf (ShowStatusSettings = "All Verified Questions") Then
             ShowStatusSettings = " and " & strDatabaseName & ".MULTIPLECHOICEQUESTION.VERIFICATIONSTATUS > 0"
         Else
@@ -1072,7 +1072,7 @@ Public Class QuestionBankCreationClass
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.LESSONID = " & _LessonID.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.DifficultyLevel = " & _DifficultyLevel.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.UNIVERSITYEXAMID = " & _UniversityExamID.ToString() & _
-                                        "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTEREDBY = '" & Database.PageSize.ToString() & "'" & _
+                                        "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTEREDBY = '" & Database.CurrentUserID.ToString() & "'" & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTRYDATE = current date" & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTRYTIME = '" & Now.ToLongTimeString() & "'" & _
                                         " where " & strDatabaseName & ".MULTIPLECHOICEQUESTION.QUESTIONID = " & _QuestionID.ToString()
@@ -1102,11 +1102,11 @@ Public Class QuestionBankCreationClass
     Public Function UpdateVerificationStatusMultipleChoiceQuestion() As Boolean
         Dim cmdModifyQuestion As SACommand = Database.DeleteCommand
         cmdModifyQuestion.CommandText = "update " & strDatabaseName & ".MULTIPLECHOICEQUESTION set " & _
-                                        "" & strDatabaseName & ".MULTIPLECHOICEQUESTION.UserID = " & Database.PageSize.ToString() & _
+                                        "" & strDatabaseName & ".MULTIPLECHOICEQUESTION.UserID = " & Database.CurrentUserID.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.DifficultyLevel = " & _DifficultyLevel.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.VerificationStatus = " & _VerificationStatus.ToString() & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.VerificationStatusDescritpion = ?" & _
-                                        "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTEREDBY = '" & Database.PageSize.ToString() & "'" & _
+                                        "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTEREDBY = '" & Database.CurrentUserID.ToString() & "'" & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTRYDATE = current date" & _
                                         "," & strDatabaseName & ".MULTIPLECHOICEQUESTION.ENTRYTIME = '" & Now.ToLongTimeString() & "'" & _
                                         " where " & strDatabaseName & ".MULTIPLECHOICEQUESTION.QUESTIONID = " & _QuestionID.ToString()
@@ -1165,7 +1165,7 @@ Public Class QuestionBankCreationClass
                                         "," & t & ".LESSONID = " & _LessonID.ToString() & _
                                         "," & t & ".DifficultyLevel = " & _DifficultyLevel.ToString() & _
                                         "," & t & ".UNIVERSITYEXAMID = " & _UniversityExamID.ToString() & _
-                                        "," & t & ".ENTEREDBY = '" & Database.PageSize.ToString() & "'" & _
+                                        "," & t & ".ENTEREDBY = '" & Database.CurrentUserID.ToString() & "'" & _
                                         "," & t & ".ENTRYDATE = current date" & _
                                         "," & t & ".ENTRYTIME = '" & Now.ToLongTimeString() & "'" & _
                                         " where " & t & ".QUESTIONID = " & _QuestionID.ToString()
@@ -1178,7 +1178,7 @@ Public Class QuestionBankCreationClass
         Return updated
     End Function
     ''' <summary>
-    ''' Keeps one attempt row per QUESTIONID and user, where the user value is Database.PageSize. If
+    ''' Keeps one attempt row per QUESTIONID and user, where the user value is Database.CurrentUserID. If
     ''' a row exists and _AnswerStatus has text, that row's ANSWER and ENTRYTIME are overwritten. If
     ''' a row exists and _AnswerStatus is empty, nothing is written and False is returned. If no row
     ''' exists, a new one is inserted with QUEATTEMPTID one above the current maximum.
@@ -1188,7 +1188,7 @@ Public Class QuestionBankCreationClass
         Dim cmdImportQuestion As SACommand = Database.Command
         cmdImportQuestion.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT " & _
                                         "where " & strDatabaseName & ".QUESTIONATTEMPT.QUESTIONID = '" & _QuestionID.ToString() & "'" & _
-                                        " and " & strDatabaseName & ".QUESTIONATTEMPT.USERID = '" & Database.PageSize.ToString() & "'"
+                                        " and " & strDatabaseName & ".QUESTIONATTEMPT.USERID = '" & Database.CurrentUserID.ToString() & "'"
         cmdImportQuestion.CommandType = CommandType.Text
         cmdImportQuestion.Connection = Database.Connection
         If (cmdImportQuestion.ExecuteScalar() >= 1) Then
@@ -1200,7 +1200,7 @@ Public Class QuestionBankCreationClass
                                                 " SET " & strDatabaseName & ".QUESTIONATTEMPT.ANSWER = ?" & _
                                                 ", " & strDatabaseName & ".QUESTIONATTEMPT.ENTRYTIME ='" & Now.ToLongTimeString() & "'" & _
                                                 " where " & strDatabaseName & ".QuestionAttempt.QUESTIONID = " & _QuestionID.ToString() & _
-                                                " and " & strDatabaseName & ".QuestionAttempt.USERID = " & Database.PageSize.ToString()
+                                                " and " & strDatabaseName & ".QuestionAttempt.USERID = " & Database.CurrentUserID.ToString()
                 AddTextParameter(cmdImportQuestion, _AnswerStatus)
                 ' Both outcomes return True.
                 If (cmdImportQuestion.ExecuteScalar() >= 1) Then
@@ -1232,7 +1232,7 @@ Public Class QuestionBankCreationClass
                                             strDatabaseName & ".QUESTIONATTEMPT.ANSWER, " & _
                                             strDatabaseName & ".QUESTIONATTEMPT.ENTRYTIME) values (" & _
                                             _QueAttemptID.ToString() & "," & _
-                                            Database.PageSize.ToString() & "," & _
+                                            Database.CurrentUserID.ToString() & "," & _
                                             _QuestionID.ToString() & "," & _
                                             "?," & _
                                             "'" & Now.ToLongTimeString() & "'" & _
@@ -1255,7 +1255,7 @@ Public Class QuestionBankCreationClass
     Public Function UpdateQuestionAttemptStatusInMultipleChoiceQueAnsTable() As Boolean
         Dim cmdImportQuestion As SACommand = Database.DeleteCommand
         cmdImportQuestion.CommandText = "Update " & strDatabaseName & ".QUESTIONATTEMPT" & _
-                                        " SET " & strDatabaseName & ".QUESTIONATTEMPT.USERID = " & Database.PageSize.ToString() & _
+                                        " SET " & strDatabaseName & ".QUESTIONATTEMPT.USERID = " & Database.CurrentUserID.ToString() & _
                                         " , " & strDatabaseName & ".QUESTIONATTEMPT.ANSWER = ?" & _
                                         " where " & strDatabaseName & ".QUESTIONATTEMPT.QUESTIONID = " & _QuestionID.ToString()
         cmdImportQuestion.Parameters.Clear()
@@ -1271,7 +1271,7 @@ Public Class QuestionBankCreationClass
     ''' </summary>
     Public Function TotalQuestionsForCurrentUser() As Integer
         Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT where " & _
-                                                       strDatabaseName & ".QUESTIONATTEMPT.USERID = " & Database.PageSize.ToString()
+                                                       strDatabaseName & ".QUESTIONATTEMPT.USERID = " & Database.CurrentUserID.ToString()
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
         Return (Database.InsertCommand.ExecuteScalar())
@@ -1286,7 +1286,7 @@ Public Class QuestionBankCreationClass
     Public Function VisitedQuestionsForCurrentUser() As Integer
         Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT where " & _
                                                        strDatabaseName & ".QUESTIONATTEMPT.USERID = " & _
-                                                       Database.PageSize.ToString() & _
+                                                       Database.CurrentUserID.ToString() & _
                                                        " and " & strDatabaseName & ".QUESTIONATTEMPT.ANSWER <> 'N/A'"
 
         Database.InsertCommand.CommandType = CommandType.Text
@@ -1305,7 +1305,7 @@ Public Class QuestionBankCreationClass
     Public Function RightAnsweredQuestionsForCurrentUser() As Integer
         Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT where " & _
                                                        strDatabaseName & ".QUESTIONATTEMPT.USERID = " & _
-                                                       Database.PageSize.ToString() & _
+                                                       Database.CurrentUserID.ToString() & _
                                                        " and " & strDatabaseName & ".QUESTIONATTEMPT.ANSWER = 'Right'"
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
@@ -1318,7 +1318,7 @@ Public Class QuestionBankCreationClass
     Public Function WrongAnsweredQuestionsForCurrentUser() As Integer
         Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT where " & _
                                                        strDatabaseName & ".QUESTIONATTEMPT.USERID = " & _
-                                                       Database.PageSize.ToString() & _
+                                                       Database.CurrentUserID.ToString() & _
                                                        " and " & strDatabaseName & ".QUESTIONATTEMPT.ANSWER = 'Wrong'"
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection
@@ -1331,7 +1331,7 @@ Public Class QuestionBankCreationClass
     Public Function NotAnsweredQuestionsForCurrentUser() As Integer
         Database.InsertCommand.CommandText = "Select Count(*) from " & strDatabaseName & ".QUESTIONATTEMPT where " & _
                                                        strDatabaseName & ".QUESTIONATTEMPT.USERID = " & _
-                                                       Database.PageSize.ToString() & _
+                                                       Database.CurrentUserID.ToString() & _
                                                        " and " & strDatabaseName & ".QUESTIONATTEMPT.ANSWER = 'N/A'"
         Database.InsertCommand.CommandType = CommandType.Text
         Database.InsertCommand.Connection = Database.Connection

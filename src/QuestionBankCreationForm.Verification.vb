@@ -21,7 +21,7 @@ Partial Public Class QuestionBankCreationForm
             bar.Controls.AddRange({New Label With {.Text = "Verification status", .AutoSize = True}, VerificationStatusComboBox, VerificationDescriptionTextBox, SetVerificationStatusButton})
             Controls.Add(bar)
         End If
-        Dim settings = StudentcoursesAndCodeForm.LoadSettings()
+        Dim settings = VerificationSettingsForm.LoadSettings()
         _questionBank.propLessionsIDList = settings("LearningLessionsIDList").ToString
         If _questionBank.propLessionsIDList.Trim.Length = 0 Then
             MsgBox("Choose the lessons to verify in the verification settings", MsgBoxStyle.Information, Database.DialogTitle)

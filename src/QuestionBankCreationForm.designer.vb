@@ -499,7 +499,7 @@ Partial Class QuestionBankCreationForm
         '
         'MoveLastButton
         '
-        Me.MoveLastButton.BackgroundImage = App.Resources2.MoveLast
+        Me.MoveLastButton.BackgroundImage = App.Resources.MoveLast
         Me.MoveLastButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.MoveLastButton.Location = New System.Drawing.Point(181, 18)
         Me.MoveLastButton.Name = App.StringTable.ReadString(60709)
@@ -509,7 +509,7 @@ Partial Class QuestionBankCreationForm
         '
         'MoveNextButton
         '
-        Me.MoveNextButton.BackgroundImage = App.Resources2.MoveNext
+        Me.MoveNextButton.BackgroundImage = App.Resources.MoveNext
         Me.MoveNextButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.MoveNextButton.Location = New System.Drawing.Point(137, 18)
         Me.MoveNextButton.Name = App.StringTable.ReadString(60724)
@@ -519,7 +519,7 @@ Partial Class QuestionBankCreationForm
         '
         'MovePreviousButton
         '
-        Me.MovePreviousButton.BackgroundImage = App.Resources2.MovePrevious
+        Me.MovePreviousButton.BackgroundImage = App.Resources.MovePrevious
         Me.MovePreviousButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.MovePreviousButton.Location = New System.Drawing.Point(39, 18)
         Me.MovePreviousButton.Name = App.StringTable.ReadString(60739)
@@ -529,7 +529,7 @@ Partial Class QuestionBankCreationForm
         '
         'MoveFirstButton
         '
-        Me.MoveFirstButton.BackgroundImage = App.Resources2.MoveFirst
+        Me.MoveFirstButton.BackgroundImage = App.Resources.MoveFirst
         Me.MoveFirstButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.MoveFirstButton.Location = New System.Drawing.Point(6, 18)
         Me.MoveFirstButton.Name = App.StringTable.ReadString(60762)

@@ -88,51 +88,51 @@ Public Class QuestionCountForm
 
         Course_Object.propUniversityID = UniversityID
         Dim selectCoursesOfTheUniversityStatus As Boolean = Course_Object.selectCoursesOfTheUniversity()
-        Database.StatusMessage = ""
-        ' Database.StatusMessage holds the comma-joined course IDs at this point, replacing its
+        Database.CourseIDList = ""
+        ' Database.CourseIDList holds the comma-joined course IDs at this point, replacing its
         ' previous value.
         For Each CourseRow In Database.DataSet.Tables(CoursesTableName).Rows
-            Database.StatusMessage = Database.StatusMessage & Comma + CourseRow(FieldName_ID).ToString.Trim
+            Database.CourseIDList = Database.CourseIDList & Comma + CourseRow(FieldName_ID).ToString.Trim
         Next
-        If (Database.StatusMessage.Trim.Length > 0) Then
+        If (Database.CourseIDList.Trim.Length > 0) Then
             ' Drops the separator added before the first ID, assuming it is one character. For
             ' example, IDs 3 and 7 build ",3,7", which becomes "3,7".
-            Database.StatusMessage = Microsoft.VisualBasic.Right(Database.StatusMessage.Trim, Database.StatusMessage.Length - 1)
+            Database.CourseIDList = Microsoft.VisualBasic.Right(Database.CourseIDList.Trim, Database.CourseIDList.Length - 1)
         Else
             ' With no courses the list becomes NoID, so the next select never receives an empty
             ' list.
-            Database.StatusMessage = NoID
+            Database.CourseIDList = NoID
         End If
-        Subject_Object.propCourseIDList = Database.StatusMessage
+        Subject_Object.propCourseIDList = Database.CourseIDList
         Dim selectSubjectsOfTheCoursesOfTheUniversityStatus As Boolean = Subject_Object.selectSubjectsOfTheCoursesOfTheUniversity()
-        Database.UserName = ""
+        Database.SubjectIDList = ""
         For Each SubjectRow In Database.DataSet.Tables("subjectsofthecoursesoftheuniversity").Rows
-            ' Database.UserName holds the subject ID list at this point, replacing its previous
+            ' Database.SubjectIDList holds the subject ID list at this point, replacing its previous
             ' value.
-            Database.UserName = Database.UserName & Comma + SubjectRow(FieldName_ID).ToString.Trim
+            Database.SubjectIDList = Database.SubjectIDList & Comma + SubjectRow(FieldName_ID).ToString.Trim
         Next
-        If (Database.UserName.Trim.Length > 0) Then
+        If (Database.SubjectIDList.Trim.Length > 0) Then
 
-            Database.UserName = Microsoft.VisualBasic.Right(Database.UserName.Trim, Database.UserName.Length - 1)
+            Database.SubjectIDList = Microsoft.VisualBasic.Right(Database.SubjectIDList.Trim, Database.SubjectIDList.Length - 1)
 
         Else
-            Database.UserName = NoID
+            Database.SubjectIDList = NoID
         End If
-        Lesson_Object.propSubjectIDList = "(" & Database.UserName & ")"
+        Lesson_Object.propSubjectIDList = "(" & Database.SubjectIDList & ")"
         Dim selectLessonsOfSubjectsOfCoursesOfTheUniversityStatus As Boolean = Lesson_Object.selectLessonsOfSubjectsOfCoursesOfTheUniversity()
-        Database.Password = ""
+        Database.LessonIDList = ""
         For Each LessonRow In Database.DataSet.Tables(Database.tbQuestionBank).Rows
-            ' Database.Password holds the lesson ID list at this point, replacing its previous
+            ' Database.LessonIDList holds the lesson ID list at this point, replacing its previous
             ' value.
-            Database.Password = Database.Password & Comma + LessonRow(Database.fLessonID).ToString.Trim
+            Database.LessonIDList = Database.LessonIDList & Comma + LessonRow(Database.fLessonID).ToString.Trim
         Next
-        If (Database.Password.Trim.Length > 0) Then
-            Database.Password = Microsoft.VisualBasic.Right(Database.Password.Trim, Database.Password.Length - 1)
+        If (Database.LessonIDList.Trim.Length > 0) Then
+            Database.LessonIDList = Microsoft.VisualBasic.Right(Database.LessonIDList.Trim, Database.LessonIDList.Length - 1)
 
         Else
-            Database.Password = NoID
+            Database.LessonIDList = NoID
         End If
-        QuestionCount_Object.propLessonIDList = Database.Password
+        QuestionCount_Object.propLessonIDList = Database.LessonIDList
         ' The "ForTheUniversity" count methods are used at every level. The scope comes only from
         ' propLessonIDList, so it must be set first.
         Return (QuestionCount_Object.CountTotalMultipleChoiceQuestionForTheUniversity() + QuestionCount_Object.CountTotalTrueFalseQuestionForTheUniversity() + QuestionCount_Object.CountTotalMatchingColumnQuestionForTheUniversity() + QuestionCount_Object.CountTotalFillInTheBlanksQuestionForTheUniversity() + QuestionCount_Object.CountTotalDescriptiveQuestionForTheUniversity())
@@ -145,31 +145,31 @@ Public Class QuestionCountForm
         Subject_Object.propCourseID = CourseID
         Dim selectSubjectsOfTheCourseStatus As Boolean = Subject_Object.selectSubjectsOfTheCourse()
 
-        Database.UserName = ""
+        Database.SubjectIDList = ""
         For Each SubjectRow In Database.DataSet.Tables(SubjectTableName).Rows
-            Database.UserName = Database.UserName & Comma + SubjectRow(FieldName_ID).ToString.Trim
+            Database.SubjectIDList = Database.SubjectIDList & Comma + SubjectRow(FieldName_ID).ToString.Trim
         Next
-        If (Database.UserName.Trim.Length > 0) Then
+        If (Database.SubjectIDList.Trim.Length > 0) Then
 
-            Database.UserName = Microsoft.VisualBasic.Right(Database.UserName.Trim, Database.UserName.Length - 1)
+            Database.SubjectIDList = Microsoft.VisualBasic.Right(Database.SubjectIDList.Trim, Database.SubjectIDList.Length - 1)
 
         Else
-            Database.UserName = NoID
+            Database.SubjectIDList = NoID
         End If
-        Lesson_Object.propSubjectIDList = "(" & Database.UserName & ")"
+        Lesson_Object.propSubjectIDList = "(" & Database.SubjectIDList & ")"
         Dim selectLessonsOfSubjectsOfCoursesOfTheUniversityStatus As Boolean = Lesson_Object.selectLessonsOfSubjectsOfCoursesOfTheUniversity()
 
-        Database.Password = ""
+        Database.LessonIDList = ""
         For Each LessonRow In Database.DataSet.Tables(Database.tbQuestionBank).Rows
-            Database.Password = Database.Password & Comma + LessonRow(Database.fLessonID).ToString.Trim
+            Database.LessonIDList = Database.LessonIDList & Comma + LessonRow(Database.fLessonID).ToString.Trim
         Next
-        If (Database.Password.Trim.Length > 0) Then
-            Database.Password = Microsoft.VisualBasic.Right(Database.Password.Trim, Database.Password.Length - 1)
+        If (Database.LessonIDList.Trim.Length > 0) Then
+            Database.LessonIDList = Microsoft.VisualBasic.Right(Database.LessonIDList.Trim, Database.LessonIDList.Length - 1)
 
         Else
-            Database.Password = NoID
+            Database.LessonIDList = NoID
         End If
-        QuestionCount_Object.propLessonIDList = Database.Password
+        QuestionCount_Object.propLessonIDList = Database.LessonIDList
         Return (QuestionCount_Object.CountTotalMultipleChoiceQuestionForTheUniversity() + QuestionCount_Object.CountTotalTrueFalseQuestionForTheUniversity() + QuestionCount_Object.CountTotalMatchingColumnQuestionForTheUniversity() + QuestionCount_Object.CountTotalFillInTheBlanksQuestionForTheUniversity() + QuestionCount_Object.CountTotalDescriptiveQuestionForTheUniversity())
 
     End Function
@@ -179,16 +179,16 @@ Public Class QuestionCountForm
         ' Only the lesson level is needed here; the lesson list comes straight from the subject.
         Lesson_Object.propSubjectID = SubjectID
         Dim selectSubjectsOfTheCourseStatus As Boolean = Lesson_Object.selectLessonsOfTheSubject()
-        Database.Password = ""
+        Database.LessonIDList = ""
         For Each LessonRow In Database.DataSet.Tables(LessonTableName).Rows
-            Database.Password = Database.Password & Comma + LessonRow(Database.fLessonID).ToString.Trim
+            Database.LessonIDList = Database.LessonIDList & Comma + LessonRow(Database.fLessonID).ToString.Trim
         Next
-        If (Database.Password.Trim.Length > 0) Then
-            Database.Password = Microsoft.VisualBasic.Right(Database.Password.Trim, Database.Password.Length - 1)
+        If (Database.LessonIDList.Trim.Length > 0) Then
+            Database.LessonIDList = Microsoft.VisualBasic.Right(Database.LessonIDList.Trim, Database.LessonIDList.Length - 1)
         Else
-            Database.Password = NoID
+            Database.LessonIDList = NoID
         End If
-        QuestionCount_Object.propLessonIDList = Database.Password
+        QuestionCount_Object.propLessonIDList = Database.LessonIDList
         Return (QuestionCount_Object.CountTotalMultipleChoiceQuestionForTheUniversity() + QuestionCount_Object.CountTotalTrueFalseQuestionForTheUniversity() + QuestionCount_Object.CountTotalMatchingColumnQuestionForTheUniversity() + QuestionCount_Object.CountTotalFillInTheBlanksQuestionForTheUniversity() + QuestionCount_Object.CountTotalDescriptiveQuestionForTheUniversity())
 
     End Function
@@ -196,16 +196,16 @@ Public Class QuestionCountForm
     Function CountTotalQuestionsForTheLesson(ByVal LessonID As Integer)
 
         ' A single lesson ID is used as a one-item list, so no separator trimming is needed.
-        Database.Password = CType(LessonID, String)
-        QuestionCount_Object.propLessonIDList = Database.Password
+        Database.LessonIDList = CType(LessonID, String)
+        QuestionCount_Object.propLessonIDList = Database.LessonIDList
         Return (QuestionCount_Object.CountTotalMultipleChoiceQuestionForTheUniversity() + QuestionCount_Object.CountTotalTrueFalseQuestionForTheUniversity() + QuestionCount_Object.CountTotalMatchingColumnQuestionForTheUniversity() + QuestionCount_Object.CountTotalFillInTheBlanksQuestionForTheUniversity() + QuestionCount_Object.CountTotalDescriptiveQuestionForTheUniversity())
 
     End Function
     '####################################################################
     Function CountTotalQuestionsForTheQueTypeOfLesson(ByVal LessonID As Integer, ByVal QueType As String)
 
-        Database.Password = CType(LessonID, String)
-        QuestionCount_Object.propLessonIDList = Database.Password
+        Database.LessonIDList = CType(LessonID, String)
+        QuestionCount_Object.propLessonIDList = Database.LessonIDList
         ' Only these five exact names are counted, and each maps to one count method. Any other
         ' type name returns 0 rather than failing.
         If (QueType.ToString.Trim = "Multiple Choice Questions") Then

@@ -52,7 +52,7 @@ Public Class QuestionTypeMasterClass
             Database.Command.CommandText = _
                 StringTable.ReadString(27712) & intQuestionTypeID.ToString & StringTable.ReadString(525) & _
                 Replace(strQuestionType, "'", "''") & StringTable.ReadString(525) & _
-                Database.PageSize.ToString & StringTable.ReadString(525) & _
+                Database.CurrentUserID.ToString & StringTable.ReadString(525) & _
                 Now.ToLongTimeString & StringTable.ReadString(532)
 
 
@@ -137,7 +137,7 @@ Public Class QuestionTypeMasterClass
         'Update the Question Type Master Table
         Database.DeleteCommand.CommandText = _
             StringTable.ReadString(28278) & Replace(strQuestionType, "'", "''") & StringTable.ReadString(2456) & _
-            Database.PageSize.ToString & StringTable.ReadString(2483) & _
+            Database.CurrentUserID.ToString & StringTable.ReadString(2483) & _
             Now.ToLongTimeString & StringTable.ReadString(28365) & _
             intQuestionTypeID.ToString & StringTable.ReadString(1272)
 

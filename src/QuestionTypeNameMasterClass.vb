@@ -100,7 +100,7 @@ Public Class QuestionTypeNameMasterClass
                                            StringTable.ReadString(525) & _
                                            _propSubjectID.ToString & _
                                            StringTable.ReadString(525) & _
-                                           Database.PageSize.ToString & _
+                                           Database.CurrentUserID.ToString & _
                                            StringTable.ReadString(525) & _
                                            Now.ToLongTimeString & _
                                            StringTable.ReadString(532)
@@ -197,7 +197,7 @@ Public Class QuestionTypeNameMasterClass
         Database.DeleteCommand.CommandText = StringTable.ReadString(31365) & _
                                              Replace(_propQuestionTypeName, "'", "''") & _
                                              StringTable.ReadString(2456) & _
-                                             Database.PageSize.ToString & _
+                                             Database.CurrentUserID.ToString & _
                                              StringTable.ReadString(2483) & _
                                              Now.ToLongTimeString & _
                                              StringTable.ReadString(31468) & _

@@ -107,7 +107,7 @@ Partial Class RegisterNewUserForm
         '
         'LogoPictureBox
         '
-        Me.LogoPictureBox.Image = CType(App.Resources2.login, System.Drawing.Image)
+        Me.LogoPictureBox.Image = CType(App.Resources.login, System.Drawing.Image)
         Me.LogoPictureBox.Location = New System.Drawing.Point(2, 10)
         Me.LogoPictureBox.Name = "LogoPictureBox"
         Me.LogoPictureBox.Size = New System.Drawing.Size(164, 171)

@@ -1,7 +1,7 @@
 Imports App
 
 ''' <summary>
-''' Practice-module settings for the user whose ID is Database.PageSize. UpdateSetting writes the
+''' Practice-module settings for the user whose ID is Database.CurrentUserID. UpdateSetting writes the
 ''' fields back.
 ''' </summary>
 Public Class SettingClassForPracticeModule
@@ -39,7 +39,7 @@ Public Class SettingClassForPracticeModule
     Public Function InsertDefaultSettingForPracticeModule() As Boolean
         ' Positional insert that relies on the column order of setting: UserID first, then
         ' auto-check off, the status text and no lesson list.
-        Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList) VALUES ('" + Database.PageSize.ToString + "', 0, 'show all status', NULL)"
+        Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList) VALUES ('" + Database.CurrentUserID.ToString + "', 0, 'show all status', NULL)"
         Database.Command.CommandType = CommandType.Text
         Database.Command.Connection = Database.Connection
         Database.Command.Parameters.Clear()
@@ -63,7 +63,7 @@ Public Class SettingClassForPracticeModule
         Database.Command.CommandType = CommandType.Text
         Database.Command.Connection = Database.Connection
         Database.Command.Parameters.Clear()
-        Database.Command.Parameters.AddWithValue("UserID", Database.PageSize)
+        Database.Command.Parameters.AddWithValue("UserID", Database.CurrentUserID)
         Dim deleted As Integer = Database.Command.ExecuteNonQuery()
         Database.Command.Parameters.Clear()
         Return deleted > 0
@@ -73,7 +73,7 @@ Public Class SettingClassForPracticeModule
         Try
             ' The command named InsertCommand runs a SELECT here, and the adapter keeps it as its
             ' SelectCommand.
-            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList FROM setting WHERE UserID= " & Database.PageSize
+            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList FROM setting WHERE UserID= " & Database.CurrentUserID
             Database.InsertCommand.CommandType = CommandType.Text
             Database.InsertCommand.Connection = Database.Connection
             Database.DataAdapter.SelectCommand = Database.InsertCommand
@@ -96,7 +96,7 @@ Public Class SettingClassForPracticeModule
             ' order ShowStatus, then LearningLessionsIDList.
             Database.DeleteCommand.CommandText = "UPDATE setting SET AutoCheckCorrectAnswer= " & mintAutoCheckCorrectAnswer & ", " & _
                                       "ShowStatus= ?, LearningLessionsIDList= ?" & _
-                                      " WHERE UserID= " & Database.PageSize
+                                      " WHERE UserID= " & Database.CurrentUserID
             Database.DeleteCommand.CommandType = CommandType.Text
             Database.DeleteCommand.Connection = Database.Connection
             Database.DeleteCommand.Parameters.Clear()
@@ -159,7 +159,7 @@ Public Class SettingClassForVerificationModule
 
     Public Function InsertDefaultSettingForVerificationModule() As Boolean
         Try
-            Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowQuestions) VALUES (" & Database.PageSize & ", 1, 0)"
+            Database.Command.CommandText = "INSERT INTO setting (UserID, AutoCheckCorrectAnswer, ShowQuestions) VALUES (" & Database.CurrentUserID & ", 1, 0)"
             Database.Command.CommandType = CommandType.Text
             Database.Command.Connection = Database.Connection
             Database.Command.Parameters.Clear()
@@ -179,7 +179,7 @@ Public Class SettingClassForVerificationModule
 
     Public Function selectDefaultSettingForVerificationModule() As Boolean
         Try
-            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowQuestions, LearningLessionsIDList FROM setting WHERE UserID= " & Database.PageSize
+            Database.InsertCommand.CommandText = "SELECT AutoCheckCorrectAnswer, ShowQuestions, LearningLessionsIDList FROM setting WHERE UserID= " & Database.CurrentUserID
             Database.InsertCommand.CommandType = CommandType.Text
             Database.InsertCommand.Connection = Database.Connection
             Database.DataAdapter.SelectCommand = Database.InsertCommand
@@ -197,7 +197,7 @@ Public Class SettingClassForVerificationModule
         Try
             Database.DeleteCommand.CommandText = "UPDATE setting SET AutoCheckCorrectAnswer= " & mintAutoCheckCorrectAnswer & ", " & _
                                       "ShowQuestions= " & mintShowQuestionsSetting.ToString & ", LearningLessionsIDList= ?" & _
-                                      " WHERE UserID= " & Database.PageSize
+                                      " WHERE UserID= " & Database.CurrentUserID
             Database.DeleteCommand.CommandType = CommandType.Text
             Database.DeleteCommand.Connection = Database.Connection
             Database.DeleteCommand.Parameters.Clear()

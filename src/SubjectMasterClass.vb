@@ -62,8 +62,8 @@ Public Class SubjectMasterClass
         Database.Command.Parameters.Clear()
         Database.Command.CommandText = "insert into Subjects (ID,Name,CourseID,owner,lastupdatedby,lastupdated) values (" & psubjectid.ToString() & ",?," & pcourseid.ToString() & ",?,?,?)"
         Database.Command.Parameters.AddWithValue("name", psubjectname)
-        Database.Command.Parameters.AddWithValue("owner", Database.PageSize.ToString())
-        Database.Command.Parameters.AddWithValue("lastupdatedby", Database.PageSize.ToString())
+        Database.Command.Parameters.AddWithValue("owner", Database.CurrentUserID.ToString())
+        Database.Command.Parameters.AddWithValue("lastupdatedby", Database.CurrentUserID.ToString())
         Database.Command.Parameters.AddWithValue("lastupdated", Now)
         If Database.Command.ExecuteNonQuery = 1 Then
             Database.Command.Parameters.Clear()
@@ -140,7 +140,7 @@ Public Class SubjectMasterClass
         Database.DeleteCommand.CommandText = "update Subjects set Name=?,CourseID=" & pcourseid.ToString() & ",lastupdatedby=?,lastupdated=? where ID=" & psubjectid.ToString() & ""
         Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.AddWithValue("name", psubjectname)
-        Database.DeleteCommand.Parameters.AddWithValue("lastupdatedby", Database.PageSize.ToString())
+        Database.DeleteCommand.Parameters.AddWithValue("lastupdatedby", Database.CurrentUserID.ToString())
         Database.DeleteCommand.Parameters.AddWithValue("lastupdated", Now)
         If Database.DeleteCommand.ExecuteNonQuery = 1 Then
             Database.DeleteCommand.Parameters.Clear()

@@ -61,7 +61,7 @@ Public Class UniversityExamMasterClass
             Database.Command.CommandText = StringTable.ReadString(37012) & _UniversityExamID.ToString & StringTable.ReadString(525) & _
                                           Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(525) & _
                                           _CourseID.ToString & StringTable.ReadString(525) & _
-                                          Database.PageSize.ToString & StringTable.ReadString(525) & _
+                                          Database.CurrentUserID.ToString & StringTable.ReadString(525) & _
                                           Now.ToLongTimeString & StringTable.ReadString(532)
             If Database.Command.ExecuteNonQuery = 1 Then
                 Database.Command.Parameters.Clear()
@@ -162,7 +162,7 @@ Public Class UniversityExamMasterClass
         Database.DeleteCommand.CommandText = StringTable.ReadString(39083) & _
                                         Replace(_UniversityExamName, "'", "''") & StringTable.ReadString(36447) & _
                                         _CourseID.ToString & StringTable.ReadString(2456) & _
-                                        Database.PageSize.ToString & StringTable.ReadString(2483) & _
+                                        Database.CurrentUserID.ToString & StringTable.ReadString(2483) & _
                                         Now.ToLongTimeString & StringTable.ReadString(39186) & _
                                         _UniversityExamID.ToString & StringTable.ReadString(1272)
         Database.DeleteCommand.Parameters.Clear()

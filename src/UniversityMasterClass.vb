@@ -58,7 +58,7 @@ Public Class UniversityMasterClass
 
             ' The name parameter is rebound below, so clearing keeps it from being added twice.
             Database.Command.Parameters.Clear()
-            Database.Command.CommandText = "insert into UniversityMaster (UniversityID,UniversityName,UpdatedBy,UpdationDate,UpdationTime,Status)" & " values('" & _propUniversityID.ToString & "',?,'" & Database.PageSize.ToString & "',CURRENT DATE,'" & Now.ToLongTimeString & "','1')"
+            Database.Command.CommandText = "insert into UniversityMaster (UniversityID,UniversityName,UpdatedBy,UpdationDate,UpdationTime,Status)" & " values('" & _propUniversityID.ToString & "',?,'" & Database.CurrentUserID.ToString & "',CURRENT DATE,'" & Now.ToLongTimeString & "','1')"
             SetNameParameter(Database.Command)
             If Database.Command.ExecuteNonQuery = 1 Then
                 Database.Command.Parameters.Clear()
@@ -148,7 +148,7 @@ Public Class UniversityMasterClass
 
         ' The command still holds the parameter from the checks, so it is cleared and rebound
         ' below.
-        Database.DeleteCommand.CommandText = "update UniversityMaster set UniversityName=?,UpdatedBy='" & Database.PageSize.ToString & "',UpdationDate='" & Now.ToLongTimeString & "',Status='2'" & " where UniversityID='" & _propUniversityID.ToString & "'"
+        Database.DeleteCommand.CommandText = "update UniversityMaster set UniversityName=?,UpdatedBy='" & Database.CurrentUserID.ToString & "',UpdationDate='" & Now.ToLongTimeString & "',Status='2'" & " where UniversityID='" & _propUniversityID.ToString & "'"
         Database.DeleteCommand.Parameters.Clear()
         SetNameParameter(Database.DeleteCommand)
 

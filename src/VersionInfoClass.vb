@@ -51,7 +51,7 @@ Public Class VersionInfoClass
     End Function
 
     Function UpdateVersionInfo() As Boolean
-        Database.DeleteCommand.CommandText = "update tblVersionInfo set DBVersionNumber = ?,SoftVersionNumber = ?,visitID = " & Database.PageSize.ToString() & ", dateOfAccess = ? where VersionID = 1 "
+        Database.DeleteCommand.CommandText = "update tblVersionInfo set DBVersionNumber = ?,SoftVersionNumber = ?,visitID = " & Database.CurrentUserID.ToString() & ", dateOfAccess = ? where VersionID = 1 "
         Database.DeleteCommand.Parameters.Clear()
         Database.DeleteCommand.Parameters.AddWithValue("DBVersionNumber", CDec(dbVersionNumberValue))
         Database.DeleteCommand.Parameters.AddWithValue("SoftVersionNumber", CDec(softVersionNumberValue))

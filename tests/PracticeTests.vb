@@ -22,7 +22,7 @@ Public Class PracticeTests
             "(501, 5, 1, 'Q1', 'a', 'b', 'c', 'd', 'A', 'because', 1), (502, 5, 1, 'Q2', 'a', 'b', 'c', 'd', 'A', 'r', 1), (503, 5, 1, 'Q3', 'a', 'b', 'c', 'd', 'A', 'because', 2), (504, 5, 1, 'Q4', 'a', 'b', 'c', 'd', 'A', 'r', 0)")
         Sql("delete from setting where UserID in (21, 22)")
         Sql("delete from DB_CREATOR.QUESTIONATTEMPT where USERID in (21, 22)")
-        Database.PageSize = 21
+        Database.CurrentUserID = 21
     End Sub
 
     <TearDown>
@@ -55,7 +55,7 @@ Public Class PracticeTests
     End Property
 
     Private Function Attempt(ByVal questionID As Integer) As Object
-        Return Scalar("select ANSWER from DB_CREATOR.QUESTIONATTEMPT where USERID = " & Database.PageSize & " and QUESTIONID = " & questionID)
+        Return Scalar("select ANSWER from DB_CREATOR.QUESTIONATTEMPT where USERID = " & Database.CurrentUserID & " and QUESTIONID = " & questionID)
     End Function
 
     <Test>
@@ -106,7 +106,7 @@ Public Class PracticeTests
         Assert.That(Database.DataSet.Tables("MULTIPLECHOICEQUESTION").Rows.Count, Iz.EqualTo(1))
         Answering(Sub() Click(Main.SettingButtonOfLearningModule), onForm:=Settings(False, "Only Not Verified Questions"))
         Assert.That(Practice.CurrentQuestionID, Iz.EqualTo(504))
-        Database.PageSize = 22
+        Database.CurrentUserID = 22
         Assert.That(PracticeForm.LoadSettings()("ShowStatus"), Iz.EqualTo("show all status"))
     End Sub
 
@@ -132,12 +132,12 @@ Public Class PracticeTests
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bookmarks.BookmarksGrid, {New DataGridViewCellEventArgs(0, 0)})
         bookmarks.OpenButton.PerformClick()
         Assert.That(Practice.CurrentQuestionID, Iz.EqualTo(marked))
-        Database.PageSize = 22
+        Database.CurrentUserID = 22
         Dim other As New BookmarksForm
         Answering(Sub() other.Show())
         Assert.That(other.BookmarksGrid.Rows.Count, Iz.EqualTo(0))
         other.Close()
-        Database.PageSize = 21
+        Database.CurrentUserID = 21
         bookmarks = New BookmarksForm
         Answering(Sub() bookmarks.Show())
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bookmarks.BookmarksGrid, {New DataGridViewCellEventArgs(0, 0)})
@@ -159,7 +159,7 @@ Public Class PracticeTests
                 report.Close()
             End Sub)
         Assert.That(Scalar("select sLocation from ErrorsReported where iUserID = 21"), Iz.EqualTo("Practice QUESTIONID=503"))
-        Database.PageSize = 22
+        Database.CurrentUserID = 22
         Call New ErrorsReportedClass().selectErrorsReportedFromErrorsReportedTableForCurrentUser()
         Assert.That(Database.DataSet.Tables("ErrorsReported").Rows.Count, Iz.EqualTo(0))
     End Sub
@@ -172,7 +172,7 @@ Public Class PracticeTests
         Assert.That(Answering(Sub() Click(Main.ResetFactorySettingRibbonButton)), Iz.EqualTo({"The settings are back to their defaults"}))
         Assert.That(CInt(Scalar("select count(*) from setting where UserID = 21")), Iz.LessThanOrEqualTo(1))
         ' Both modules start again; the practice save then updates the user's one row.
-        Assert.That(StudentcoursesAndCodeForm.LoadSettings()("ShowQuestions"), Iz.EqualTo(0))
+        Assert.That(VerificationSettingsForm.LoadSettings()("ShowQuestions"), Iz.EqualTo(0))
         Answering(Sub() Click(Main.SettingButtonOfLearningModule), onForm:=Settings(True, "Only Not Verified Questions"))
         Assert.That(Scalar("select concat(count(*), '/', max(AutoCheckCorrectAnswer), '/', max(ShowStatus), '/', max(LearningLessionsIDList)) from setting where UserID = 21"), Iz.EqualTo("1/1/Only Not Verified Questions/5"))
         Dim settingsRow As New SettingClassForPracticeModule With {.propAutoCheckCorrectAnswer = 0, .propShowStatusSetting = "show all status", .propLearningLessionsIDList = "5"}

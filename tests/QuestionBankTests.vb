@@ -8,7 +8,7 @@ Public Class QuestionBankTests
     <SetUp>
     Public Sub EmptyLesson()
         OpenDatabase()
-        Database.PageSize = 1
+        Database.CurrentUserID = 1
         For Each table In {"MULTIPLECHOICEQUESTION", "TRUEFALSEQUESTION", "FILLINTHEBLANKSQUESTION", "MATCHINGCOLUMNSQUESTION", "DONOTEXISTINDATABASE"}
             Sql("delete from DB_CREATOR." & table & " where LESSONID = 40")
         Next

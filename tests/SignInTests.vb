@@ -51,9 +51,9 @@ Public Class SignInTests
         Assert.That(Answering(Sub() form.LoginButton.PerformClick()), Iz.Empty)
         Assert.That(form.IsDisposed)
         Dim main = MyProject.Forms.MDIParentFormNew
-        Assert.That(MyProject.Forms.LearningPerformanceForm1.MdiParent, Iz.SameAs(main))
-        Assert.That(Database.StatusText, Iz.EqualTo("signin-user"))
-        Assert.That(Database.PageSize, Iz.EqualTo(UserId("signin-user")))
+        Assert.That(MyProject.Forms.LearningPerformanceForm.MdiParent, Iz.SameAs(main))
+        Assert.That(Database.CurrentUserName, Iz.EqualTo("signin-user"))
+        Assert.That(Database.CurrentUserID, Iz.EqualTo(UserId("signin-user")))
         Assert.That(main.AdminDashboardRibbonTab.Visible, Iz.False)
         Assert.That(main.PracticeTab.Visible, Iz.True)
     End Sub
@@ -133,7 +133,7 @@ Public Class SignInTests
         login.UserNameComboBox.SelectedValue = UserId("first-user").ToString
         login.PasswordTextBox.Text = "pw1"
         Answering(Sub() login.LoginButton.PerformClick())
-        Assert.That(MyProject.Forms.LearningPerformanceForm1.LabelUserName.Text, Iz.EqualTo("first-user"))
+        Assert.That(MyProject.Forms.LearningPerformanceForm.LabelUserName.Text, Iz.EqualTo("first-user"))
         ' A plain user's Activate is refused and the sign-in dialog is shown again.
         Answering(Sub() Click(MyProject.Forms.MDIParentFormNew.Activate_RibbonButton), onForm:=
             Sub(f)
@@ -144,7 +144,7 @@ Public Class SignInTests
                 dialog.PasswordTextBox.Text = "pw2"
                 dialog.LoginButton.PerformClick()
             End Sub)
-        Dim home = MyProject.Forms.LearningPerformanceForm1
+        Dim home = MyProject.Forms.LearningPerformanceForm
         Assert.That(home.LabelUserName.Text, Iz.EqualTo("second-user"))
         Assert.That(home.Chart1.ChartGroups(0).ChartData.SeriesList.Select(Function(s) home.Chart1.SeriesValue(s)), Iz.EqualTo({2, 2, 1, 1, 0}))
     End Sub
@@ -162,7 +162,7 @@ Public Class SignInTests
                            login.LoginButton.PerformClick()
                        End Sub)
         Dim main = MyProject.Forms.MDIParentFormNew
-        MyProject.Forms.LearningPerformanceForm1.Close()
+        MyProject.Forms.LearningPerformanceForm.Close()
         Dim start = main.Size
         Errors.Clear()
         main.Size = New Size(1280, 1000)
@@ -177,8 +177,8 @@ Public Class SignInTests
         OpenDatabase()
         Sql("delete from DB_CREATOR.QUESTIONATTEMPT")
         Sql("insert into DB_CREATOR.QUESTIONATTEMPT values (1, 7, 1, 'Right', ''), (2, 7, 2, 'Wrong', ''), (3, 7, 3, 'N/A', ''), (4, 7, 4, '', ''), (5, 8, 1, 'Right', '')")
-        Database.PageSize = 7
-        Dim form As New LearningPerformanceForm1
+        Database.CurrentUserID = 7
+        Dim form As New LearningPerformanceForm
         Answering(Sub() form.Show())
         Dim series = form.Chart1.ChartGroups(0).ChartData.SeriesList
         Assert.That(series.Select(Function(s) form.Chart1.SeriesValue(s)), Iz.EqualTo({4, 3, 1, 1, 1}))

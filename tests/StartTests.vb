@@ -35,7 +35,7 @@ Public Class StartTests
         OpenDatabase()
         Dim main = Computer_Question_Bank.My.MyProject.Forms.MDIParentFormNew
         Assert.That(main.ClientSize.Width, Iz.EqualTo(1000))
-        Database.PageSize = 41
+        Database.CurrentUserID = 41
         Sql("delete from setting where UserID = 41")
         Sql("insert into setting (UserID, AutoCheckCorrectAnswer, ShowStatus, LearningLessionsIDList) values (41, 0, 'show all status', '5')")
         main.C1Ribbon1.SelectedTab = main.PracticeTab
@@ -66,7 +66,7 @@ Public Class StartTests
         Next
         Assert.That(dialogs.Select(Function(f) f.GetType()), Has.Member(GetType(PracticeSettingsForm)))
         Assert.That(Computer_Question_Bank.My.MyProject.Forms.PracticeForm.Created, Iz.False, "End practice")
-        Computer_Question_Bank.My.MyProject.Forms.LearningPerformanceForm1.Close()
+        Computer_Question_Bank.My.MyProject.Forms.LearningPerformanceForm.Close()
     End Sub
 
     <Test>

@@ -14,7 +14,7 @@ Public Class VerificationTests
     <SetUp>
     Public Sub Questions()
         OpenDatabase()
-        Database.PageSize = 31
+        Database.CurrentUserID = 31
         Sql("delete from setting where UserID = 31")
         Sql("delete from Lessons where LessonID = 60")
         Sql("insert into Lessons values (60, 'Verification lesson', 1, 8, 1, '')")
@@ -27,7 +27,7 @@ Public Class VerificationTests
     Private Sub ChooseInSettings(ByVal showQuestions As Integer)
         Answering(Sub() Click(Main.QueVerificationSettingRibbonButton), onForm:=
             Sub(f)
-                Dim dialog = DirectCast(f, StudentcoursesAndCodeForm)
+                Dim dialog = DirectCast(f, VerificationSettingsForm)
                 dialog.ShowQuestionsComboBox.SelectedIndex = showQuestions
                 For i = 0 To dialog.LessonsListBox.Items.Count - 1
                     dialog.LessonsListBox.SetItemChecked(i, DirectCast(dialog.LessonsListBox.Items(i), cValue).ShortName = "60")

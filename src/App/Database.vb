@@ -9,13 +9,13 @@ Namespace Global.App
 Module Database
 
     Public IsReady As Boolean
-    Public StatusMessage As String
-    Public UserName As String
-    Public Password As String
+    Public CourseIDList As String
+    Public SubjectIDList As String
+    Public LessonIDList As String
     Public ServerName As String
-    Public LastUpdated As Date
-    Public ScoreTotal As Integer
-    Public SubjectName As String
+    Public ExamCreatedAt As Date
+    Public ExamTimeMinutes As Integer
+    Public ExamName As String
     Public CorrectCount As Integer
     Public WrongCount As Integer
     Public AttemptCount As Integer
@@ -69,13 +69,13 @@ Module Database
 
     Public Answer As String = ""
 
-    Public SelectedAnswer As String = Nothing
+    Public ExamQuestionIDList As String = Nothing
 
     Public LastError As String = Nothing
 
-    Public PageSize As Integer = 1
+    Public CurrentUserID As Integer = 1
 
-    Public StatusText As String = StringTable.ReadString(135014)
+    Public CurrentUserName As String = StringTable.ReadString(135014)
 
     Public CurrentPage As String = 1
 

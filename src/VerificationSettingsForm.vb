@@ -3,7 +3,7 @@ Imports App
 ''' <summary>
 ''' Verification settings of the signed-in user: which questions the verification workspace shows, and the lessons.
 ''' </summary>
-Public Class StudentcoursesAndCodeForm
+Public Class VerificationSettingsForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents ShowQuestionsComboBox As New ComboBox With {.Location = New Point(12, 12), .Width = 300, .DropDownStyle = ComboBoxStyle.DropDownList}
@@ -37,7 +37,7 @@ Public Class StudentcoursesAndCodeForm
         Return Database.DataSet.Tables("defaultSetting").Rows(0)
     End Function
 
-    Private Sub StudentcoursesAndCodeForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub VerificationSettingsForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim settings = LoadSettings()
         _autoCheck = CInt(Val(settings("AutoCheckCorrectAnswer").ToString))
         ShowQuestionsComboBox.SelectedIndex = CInt(Val(settings("ShowQuestions").ToString))

@@ -6,10 +6,10 @@ Imports App
 ''' into the local Questions table, on the pattern of the upload forms (an internet check, then the
 ''' online server of Database.DefaultTitle).
 ''' </summary>
-Public Class ManageFinancialYearsForm
+Public Class DownloadNewQuestionOnlineForm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>False: new questions are inserted; True (ManageTermsAndSemestersForm): changed ones are updated.</summary>
+    ''' <summary>False: new questions are inserted; True (DownloadModifiedQuestionOnlineForm): changed ones are updated.</summary>
     Protected ChangedQuestions As Boolean
     Friend WithEvents QuestionsGrid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
     Friend WithEvents DownloadButton As New Button With {.Dock = DockStyle.Top, .Height = 30, .Text = "Check online for new questions"}

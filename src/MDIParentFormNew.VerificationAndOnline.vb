@@ -42,13 +42,11 @@ Partial Public Class MDIParentFormNew
         If EndDate > StartDate Then Return True Else Return False
     End Function
 
-    Private Sub OpenHelpDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles About_Developer_RibbonButton.Click
-        Dim query = "http://www.youtube.com/user/BrineNor/videos"
-        Dim webAddress As String = query
-        Process.Start(webAddress)
+    Private Sub About_Developer_RibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles About_Developer_RibbonButton.Click
+        Process.Start("http://www.youtube.com/user/BrineNor/videos")
     End Sub
 
-    Private Sub ShowHomeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartVerificationRibbonButton.Click
+    Private Sub StartVerificationRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartVerificationRibbonButton.Click
         QuestionBankCreationForm.MdiParent = Me
         QuestionBankCreationForm.DeleteButton.Visible = False
         QuestionBankCreationForm.Show()
@@ -57,23 +55,23 @@ Partial Public Class MDIParentFormNew
         StartVerificationRibbonButton.Enabled = False
     End Sub
 
-    Private Sub RunDefaultMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstQuestionRibbonButton_QueVerification.Click
+    Private Sub FirstQuestionRibbonButton_QueVerification_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstQuestionRibbonButton_QueVerification.Click
         QuestionBankCreationForm.MoveFirstButton.PerformClick()
     End Sub
 
-    Private Sub RunSecondMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousQuestionRibbonButton_QueVerification.Click
+    Private Sub PreviousQuestionRibbonButton_QueVerification_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousQuestionRibbonButton_QueVerification.Click
         QuestionBankCreationForm.MovePreviousButton.PerformClick()
     End Sub
 
-    Private Sub RunThirdMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextQuestionRibbonButton_QueVerification.Click
+    Private Sub NextQuestionRibbonButton_QueVerification_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextQuestionRibbonButton_QueVerification.Click
         QuestionBankCreationForm.MoveNextButton.PerformClick()
     End Sub
 
-    Private Sub RunFourthMenuAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastQuestionRibbonButton_QueVerification.Click
+    Private Sub LastQuestionRibbonButton_QueVerification_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastQuestionRibbonButton_QueVerification.Click
         QuestionBankCreationForm.MoveLastButton.PerformClick()
     End Sub
 
-    Private Sub SearchOnEnterKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GoToQuestionRibbonTextBox_QueVerification.KeyDown
+    Private Sub GoToQuestionRibbonTextBox_QueVerification_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GoToQuestionRibbonTextBox_QueVerification.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             QuestionBankCreationForm.SearchIdTextBox.Text = GoToQuestionRibbonTextBox_QueVerification.Text.Trim
@@ -81,7 +79,7 @@ Partial Public Class MDIParentFormNew
         End If
     End Sub
 
-    Private Sub FilterKeyPressInput(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles GoToQuestionRibbonTextBox_QueVerification.KeyPress
+    Private Sub GoToQuestionRibbonTextBox_QueVerification_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles GoToQuestionRibbonTextBox_QueVerification.KeyPress
         If e.KeyChar >= "0" And e.KeyChar <= "9" Or e.KeyChar = Chr(Keys.Back) Then
             e.Handled = False
         Else
@@ -89,26 +87,26 @@ Partial Public Class MDIParentFormNew
         End If
     End Sub
 
-    Private Sub CloseFormAndShowDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueVerificationSettingRibbonButton.Click
-        StudentcoursesAndCodeForm.Close()
-        Dim DialogResult = StudentcoursesAndCodeForm.ShowDialog()
+    Private Sub QueVerificationSettingRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueVerificationSettingRibbonButton.Click
+        VerificationSettingsForm.Close()
+        VerificationSettingsForm.ShowDialog()
     End Sub
 
-    Private Sub ShowQuestionBankForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineUploadNewQuestionsRibbonButton.Click
+    Private Sub OnlineUploadNewQuestionsRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineUploadNewQuestionsRibbonButton.Click
         UploadNewQuestionOnlineForm.MdiParent = Me
         UploadNewQuestionOnlineForm.Show()
     End Sub
 
-    Private Sub ShowReportForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineUploadModifiedQuestionsRibbonButton.Click
+    Private Sub OnlineUploadModifiedQuestionsRibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineUploadModifiedQuestionsRibbonButton.Click
         UploadModifiedQuestionOnlineForm.MdiParent = Me
         UploadModifiedQuestionOnlineForm.Show()
     End Sub
 
-    Private Sub ShowAdminForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineforNewQuestions_About_RibbonButton.Click
+    Private Sub CheckOnlineforNewQuestions_About_RibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineforNewQuestions_About_RibbonButton.Click
         If Database.ErrorTitle = StringTable.ReadString(61408) Then
 
-            ManageFinancialYearsForm.MdiParent = Me
-            ManageFinancialYearsForm.Show()
+            DownloadNewQuestionOnlineForm.MdiParent = Me
+            DownloadNewQuestionOnlineForm.Show()
         Else
 
             Dim Reply As MsgBoxResult = MsgBox("Access Denied. Only admin System users are allowed to manage the Financial Year records.", MsgBoxStyle.Information, Database.DialogTitle)
@@ -119,11 +117,11 @@ Partial Public Class MDIParentFormNew
     End Sub
 
 
-    Private Sub ShowUserForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineforUpdationsInExistingQuestions_About_RibbonButton.Click
+    Private Sub CheckOnlineforUpdationsInExistingQuestions_About_RibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOnlineforUpdationsInExistingQuestions_About_RibbonButton.Click
         If Database.ErrorTitle = StringTable.ReadString(61408) Then
 
-            ManageTermsAndSemestersForm.MdiParent = Me
-            ManageTermsAndSemestersForm.Show()
+            DownloadModifiedQuestionOnlineForm.MdiParent = Me
+            DownloadModifiedQuestionOnlineForm.Show()
         Else
 
             MsgBox("Access Denied. Only admin System users are allowed to manage the Terms and semesters", MsgBoxStyle.Information, Database.DialogTitle)
@@ -132,7 +130,7 @@ Partial Public Class MDIParentFormNew
     End Sub
 
 
-    Private Sub ShowSettingsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Activate_RibbonButton.Click
+    Private Sub Activate_RibbonButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Activate_RibbonButton.Click
         If Database.ErrorTitle = StringTable.ReadString(61408) Then
 
             UpdateTermRegistrationForm.MdiParent = Me

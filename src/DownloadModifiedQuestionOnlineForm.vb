@@ -2,8 +2,8 @@
 ''' Check online for changed questions: fetches the online server's versions of the questions the local
 ''' Questions table holds and updates them there.
 ''' </summary>
-Public Class ManageTermsAndSemestersForm
-    Inherits ManageFinancialYearsForm
+Public Class DownloadModifiedQuestionOnlineForm
+    Inherits DownloadNewQuestionOnlineForm
 
     Public Sub New()
         MyBase.New()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class LearningPerformanceForm1
+Partial Class LearningPerformanceForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class LearningPerformanceForm1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LearningPerformanceForm1))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LearningPerformanceForm))
         Me.Chart1 = New C1.Win.C1Chart.C1Chart()
         Me.BtnExit = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -97,7 +97,7 @@ Partial Class LearningPerformanceForm1
         Me.Label2.Text = "Personal Learning Performance Status"
         Me.Label2.Visible = False
         '
-        'LearningPerformanceForm1
+        'LearningPerformanceForm
         '
         Me.C1SizerLight1.SetAutoResize(Me, True)
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -111,7 +111,7 @@ Partial Class LearningPerformanceForm1
         Me.Controls.Add(Me.BtnExit)
         Me.Controls.Add(Me.Chart1)
         Me.MinimizeBox = False
-        Me.Name = "LearningPerformanceForm1"
+        Me.Name = "LearningPerformanceForm"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.Chart1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.C1SizerLight1, System.ComponentModel.ISupportInitialize).EndInit()

@@ -3,7 +3,7 @@ Imports C1.Win.C1Chart
 ''' <summary>
 ''' Shows the current user's question counts as five single-point chart series.
 ''' </summary>
-Public Class LearningPerformanceForm1
+Public Class LearningPerformanceForm
     Dim LessonQuestionStore As QuestionBankCreationClass = New QuestionBankCreationClass
     Dim TQ As Int32
     Dim VQ As Int32
@@ -15,7 +15,7 @@ Public Class LearningPerformanceForm1
 
     End Sub
     Private Sub ShowPersonalLearningPerformance()
-        LabelUserName.Text = App.Database.StatusText
+        LabelUserName.Text = App.Database.CurrentUserName
         ' These fields are used only for the rows, tooltips and labels built below.
         TQ = LessonQuestionStore.TotalQuestionsForCurrentUser
         VQ = LessonQuestionStore.VisitedQuestionsForCurrentUser
