@@ -139,10 +139,10 @@ Partial Public Class QuestionBankCreationForm
     ''' My.Forms.MDIParentFormNew creates the default instance if none exists yet. Activating it happens
     ''' before the list is bound and opened.
     ''' </summary>
-    Private Sub OnMultipleChoiceOptionsEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerComboBox.Enter
+    Private Sub OnMultipleChoiceOptionsEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MultipleChoiceDifficultyComboBox.Enter
         My.Forms.MDIParentFormNew.Activate()
         BindDifficultyLevels()
-        AnswerComboBox.DroppedDown = True
+        MultipleChoiceDifficultyComboBox.DroppedDown = True
 
     End Sub
 
@@ -157,20 +157,20 @@ Partial Public Class QuestionBankCreationForm
         DifficultyLevelComboBox4.DroppedDown = True
     End Sub
 
-    Private Sub OnDescriptiveTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveTypeComboBox.Enter
+    Private Sub OnDescriptiveTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveTypeDifficultyComboBox.Enter
         BindDifficultyLevels5()
-        DescriptiveTypeComboBox.DroppedDown = True
+        DescriptiveTypeDifficultyComboBox.DroppedDown = True
     End Sub
 
     ''' <summary>
     ''' Enter moves to the next field and Space opens a list. e.Handled is not set, so the key still
     ''' reaches the control that raised the event.
     ''' </summary>
-    Private Sub OnMultipleChoiceCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AnswerComboBox.KeyDown
+    Private Sub OnMultipleChoiceCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MultipleChoiceDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FirstSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            AnswerComboBox.DroppedDown = True
+            MultipleChoiceDifficultyComboBox.DroppedDown = True
         End If
     End Sub
 
@@ -192,29 +192,29 @@ Partial Public Class QuestionBankCreationForm
 
     Private Sub OnMatchingColumnsCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
-            FillInTheBlanksCheckBox.Focus()
+            MatchingColumnSelectedInExamCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
             DifficultyLevelComboBox4.DroppedDown = True
         End If
     End Sub
 
-    Private Sub OnDescriptiveCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveTypeComboBox.KeyDown
+    Private Sub OnDescriptiveCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveTypeDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             DescriptiveCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            DescriptiveTypeComboBox.DroppedDown = True
+            DescriptiveTypeDifficultyComboBox.DroppedDown = True
         End If
     End Sub
 
-    Private Sub OnMatchingTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchingTypeComboBox.Enter
-        MatchingTypeComboBox.DroppedDown = True
+    Private Sub OnMatchingTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrueFalseAnswerComboBox.Enter
+        TrueFalseAnswerComboBox.DroppedDown = True
     End Sub
 
-    Private Sub OnMultipleChoiceTypeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingTypeComboBox.KeyDown
+    Private Sub OnMultipleChoiceTypeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TrueFalseAnswerComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             DifficultyLevelComboBox2.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            MatchingTypeComboBox.DroppedDown = True
+            TrueFalseAnswerComboBox.DroppedDown = True
         End If
     End Sub
 
@@ -297,7 +297,7 @@ Partial Public Class QuestionBankCreationForm
 
     Private Sub OnTrueFalseKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SecondSectionSubjectComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SecondSectionAnswerTextBox.Focus()
+            TrueFalseRemarkTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
             SecondSectionSubjectComboBox.DroppedDown = True
         End If
@@ -311,7 +311,7 @@ Partial Public Class QuestionBankCreationForm
                 If SecondSectionEnabledCheckBox.Checked = True Then
                     SecondSectionSubjectComboBox.Focus()
                 Else
-                    SecondSectionAnswerTextBox.Focus()
+                    TrueFalseRemarkTextBox.Focus()
                 End If
             End If
     End Sub
@@ -321,21 +321,21 @@ Partial Public Class QuestionBankCreationForm
         BindUniversityExams()
     End Sub
 
-    Private Sub OnFillInTheBlanksKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FillInTheBlanksCheckBox.KeyDown
+    Private Sub OnFillInTheBlanksKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnSelectedInExamCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
-                If FillInTheBlanksCheckBox.Checked = True Then
-                    FillInTheBlanksCountComboBox.Focus()
+                If MatchingColumnSelectedInExamCheckBox.Checked = True Then
+                    MatchingColumnUniversityExamComboBox.Focus()
                 Else
-                    FillInTheBlanksTextBox.Focus()
+                    MatchingColumnRemarkTextBox.Focus()
                 End If
             End If
     End Sub
 
-    Private Sub OnFillInTheBlanksTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FillInTheBlanksCountComboBox.KeyDown
+    Private Sub OnFillInTheBlanksTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnUniversityExamComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
-            FillInTheBlanksTextBox.Focus()
+            MatchingColumnRemarkTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            FillInTheBlanksCountComboBox.DroppedDown = True
+            MatchingColumnUniversityExamComboBox.DroppedDown = True
         End If
     End Sub
 
@@ -376,11 +376,11 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnFillInTheBlanksCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FillInTheBlanksCheckBox.CheckedChanged
-        If FillInTheBlanksCheckBox.Checked = True Then
-            FillInTheBlanksCountComboBox.Enabled = True
+    Private Sub OnFillInTheBlanksCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchingColumnSelectedInExamCheckBox.CheckedChanged
+        If MatchingColumnSelectedInExamCheckBox.Checked = True Then
+            MatchingColumnUniversityExamComboBox.Enabled = True
         Else
-            FillInTheBlanksCountComboBox.Enabled = False
+            MatchingColumnUniversityExamComboBox.Enabled = False
         End If
     End Sub
 

@@ -5,9 +5,9 @@ Partial Public Class QuestionBankCreationForm
 
         ' Uses Or, so every SelectedIndex is read. Any combo still at -1 (nothing chosen) stops
         ' the entry with a warning and sends focus back to the first selector.
-        If ChapterComboBox2.SelectedIndex < 0 Or SectionComboBox.SelectedIndex < 0 Or ChapterComboBox.SelectedIndex < 0 Or LessonComboBox.SelectedIndex < 0 Or QuestionTypeComboBox.SelectedIndex < 0 Then
+        If UniversityNameComboBox.SelectedIndex < 0 Or CourseNameComboBox.SelectedIndex < 0 Or SubjectNameComboBox.SelectedIndex < 0 Or LessonComboBox.SelectedIndex < 0 Or QuestionTypeComboBox.SelectedIndex < 0 Then
             MsgBox(App.StringTable.ReadString(108083), MsgBoxStyle.Exclamation, App.Database.DialogTitle)
-            ChapterComboBox2.Focus()
+            UniversityNameComboBox.Focus()
             Exit Sub
         End If
 
@@ -28,14 +28,14 @@ Partial Public Class QuestionBankCreationForm
         ' Only the branch for the current Tag enables and unlocks its section. Controls in other
         ' sections are left as they were.
         If Me.Tag = App.StringTable.ReadString(109202) Then
-            App.Database.EnableControl(FirstKeywordTextBox)
-            App.Database.EnableControl(FirstSectionAnswerTextBox)
-            App.Database.EnableControl(FirstSectionQuestionTextBox)
-            App.Database.EnableControl(FirstSectionHintTextBox)
-            App.Database.EnableControl(ChoicesTextBox)
+            App.Database.EnableControl(MultipleChoiceQuestionTextBox)
+            App.Database.EnableControl(AnswerATextBox)
+            App.Database.EnableControl(AnswerBTextBox)
+            App.Database.EnableControl(AnswerCTextBox)
+            App.Database.EnableControl(AnswerDTextBox)
             App.Database.EnableControl(ExplanationTextBox)
-            App.Database.EnableControl(DifficultyComboBox)
-            App.Database.EnableControl(AnswerComboBox)
+            App.Database.EnableControl(MultipleChoiceAnswerComboBox)
+            App.Database.EnableControl(MultipleChoiceDifficultyComboBox)
 
             ' The level combo follows the section checkbox at this moment only. Changing the
             ' checkbox later does not pass through here.
@@ -48,26 +48,26 @@ Partial Public Class QuestionBankCreationForm
             FirstSectionEnabledCheckBox.Enabled = True
             FirstSectionDeleteButton.Enabled = True
 
-            FirstKeywordTextBox.ReadOnly = False
-            FirstSectionAnswerTextBox.ReadOnly = False
-            FirstSectionQuestionTextBox.ReadOnly = False
-            FirstSectionHintTextBox.ReadOnly = False
-            ChoicesTextBox.ReadOnly = False
+            MultipleChoiceQuestionTextBox.ReadOnly = False
+            AnswerATextBox.ReadOnly = False
+            AnswerBTextBox.ReadOnly = False
+            AnswerCTextBox.ReadOnly = False
+            AnswerDTextBox.ReadOnly = False
             ExplanationTextBox.ReadOnly = False
 
-            FirstKeywordTextBox.Focus()
+            MultipleChoiceQuestionTextBox.Focus()
 
         ElseIf Me.Tag = App.StringTable.ReadString(109255) Then
             App.Database.EnableControl(SecondSectionQuestionTextBox)
-            App.Database.EnableControl(MatchingTypeComboBox)
-            App.Database.EnableControl(SecondSectionAnswerTextBox)
+            App.Database.EnableControl(TrueFalseAnswerComboBox)
+            App.Database.EnableControl(TrueFalseRemarkTextBox)
             App.Database.EnableControl(DifficultyLevelComboBox2)
 
             SecondSectionEnabledCheckBox.Enabled = True
             SecondSectionDeleteButton.Enabled = True
 
             SecondSectionQuestionTextBox.ReadOnly = False
-            SecondSectionAnswerTextBox.ReadOnly = False
+            TrueFalseRemarkTextBox.ReadOnly = False
 
             SecondSectionQuestionTextBox.Focus()
 
@@ -90,27 +90,27 @@ Partial Public Class QuestionBankCreationForm
 
 
         ElseIf Me.Tag = App.StringTable.ReadString(109353) Then
-            App.Database.EnableControl(ThirdSectionNumberTextBox)
-            App.Database.EnableControl(ThirdSectionQuestionTextBox)
-            App.Database.EnableControl(FillInTheBlanksTextBox)
+            App.Database.EnableControl(MatchingColumnQuestionTextBox)
+            App.Database.EnableControl(MatchingColumnAnswerTextBox)
+            App.Database.EnableControl(MatchingColumnRemarkTextBox)
             App.Database.EnableControl(DifficultyLevelComboBox4)
 
-            FillInTheBlanksCheckBox.Enabled = True
+            MatchingColumnSelectedInExamCheckBox.Enabled = True
             ThirdSectionDeleteButton.Enabled = True
 
-            ThirdSectionNumberTextBox.ReadOnly = False
-            ThirdSectionQuestionTextBox.ReadOnly = False
-            FillInTheBlanksTextBox.ReadOnly = False
+            MatchingColumnQuestionTextBox.ReadOnly = False
+            MatchingColumnAnswerTextBox.ReadOnly = False
+            MatchingColumnRemarkTextBox.ReadOnly = False
 
 
-            ThirdSectionNumberTextBox.Focus()
+            MatchingColumnQuestionTextBox.Focus()
 
 
         ElseIf Me.Tag = App.StringTable.ReadString(109406) Then
 
             App.Database.EnableControl(FifthSectionQuestionTextBox)
             App.Database.EnableControl(FifthSectionAnswerTextBox)
-            App.Database.EnableControl(DescriptiveTypeComboBox)
+            App.Database.EnableControl(DescriptiveTypeDifficultyComboBox)
 
             DescriptiveCheckBox.Enabled = True
             FifthSectionDeleteButton.Enabled = True
@@ -147,25 +147,25 @@ Partial Public Class QuestionBankCreationForm
         _currentIndex = 0
     End Sub
 
-    Private Sub SetPasteTargetQuestion(sender As System.Object, e As System.EventArgs) Handles FirstKeywordTextBox.Enter
+    Private Sub SetPasteTargetQuestion(sender As System.Object, e As System.EventArgs) Handles MultipleChoiceQuestionTextBox.Enter
         ' _maxQuestions picks the field the next paste fills: 0 is the keyword box with the full
         ' split when SecondOptionCheckBox is checked, and 1 to 4 are the single fields.
         _maxQuestions = 0
     End Sub
 
-    Private Sub SetPasteTargetAnswerOne(sender As System.Object, e As System.EventArgs) Handles FirstSectionAnswerTextBox.Enter
+    Private Sub SetPasteTargetAnswerOne(sender As System.Object, e As System.EventArgs) Handles AnswerATextBox.Enter
         _maxQuestions = 1
     End Sub
 
-    Private Sub SetPasteTargetAnswerTwo(sender As System.Object, e As System.EventArgs) Handles FirstSectionQuestionTextBox.Enter
+    Private Sub SetPasteTargetAnswerTwo(sender As System.Object, e As System.EventArgs) Handles AnswerBTextBox.Enter
         _maxQuestions = 2
     End Sub
 
-    Private Sub SetPasteTargetAnswerThree(sender As System.Object, e As System.EventArgs) Handles FirstSectionHintTextBox.Enter
+    Private Sub SetPasteTargetAnswerThree(sender As System.Object, e As System.EventArgs) Handles AnswerCTextBox.Enter
         _maxQuestions = 3
     End Sub
 
-    Private Sub SetPasteTargetAnswerFour(sender As System.Object, e As System.EventArgs) Handles ChoicesTextBox.Enter
+    Private Sub SetPasteTargetAnswerFour(sender As System.Object, e As System.EventArgs) Handles AnswerDTextBox.Enter
         _maxQuestions = 4
     End Sub
 
@@ -191,7 +191,7 @@ Partial Public Class QuestionBankCreationForm
                 ' nothing until a target is chosen again.
                 Select Case _maxQuestions
                     Case 0
-                        FirstKeywordTextBox.Focus()
+                        MultipleChoiceQuestionTextBox.Focus()
 
                         If SecondOptionCheckBox.Checked Then
                             ClipboardText = Clipboard.GetText.Trim
@@ -200,19 +200,19 @@ Partial Public Class QuestionBankCreationForm
                             ' marker at position 10 keeps 8 characters, and Mid then resumes at
                             ' position 13. If the marker is missing, Left gets a length of -2 and
                             ' throws, which ends the paste.
-                            FirstKeywordTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109494)) - 2).Trim
+                            MultipleChoiceQuestionTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109494)) - 2).Trim
                             ' Resuming at pos + 3 skips three characters counted from the marker's
                             ' start. Each marker is cut this way, in this fixed order, so the
                             ' clipboard text must contain them in the same order.
                             ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109494)) + 3).Trim
 
-                            FirstSectionAnswerTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109499)) - 2).Trim
+                            AnswerATextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109499)) - 2).Trim
                             ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109499)) + 3).Trim
 
-                            FirstSectionQuestionTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109504)) - 2).Trim
+                            AnswerBTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109504)) - 2).Trim
                             ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109504)) + 3).Trim
 
-                            FirstSectionHintTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109509)) - 2).Trim
+                            AnswerCTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109509)) - 2).Trim
                             ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109509)) + 3).Trim
 
                             ' The difficulty markers are tried in this order and the first one
@@ -220,24 +220,24 @@ Partial Public Class QuestionBankCreationForm
                             ' marker is kept. If no marker is found, Choices and difficulty stay
                             ' unchanged and all remaining text becomes the explanation.
                             If InStr(ClipboardText, App.StringTable.ReadString(109514)) > 0 Then
-                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109514)) - 1).Trim
+                                AnswerDTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109514)) - 1).Trim
                                 ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109514)) + 3).Trim
-                                DifficultyComboBox.Text = App.StringTable.ReadString(61450)
+                                MultipleChoiceAnswerComboBox.Text = App.StringTable.ReadString(61450)
 
                             ElseIf InStr(ClipboardText, App.StringTable.ReadString(109521)) > 0 Then
-                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109521)) - 1).Trim
+                                AnswerDTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109521)) - 1).Trim
                                 ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109521)) + 3).Trim
-                                DifficultyComboBox.Text = App.StringTable.ReadString(61453)
+                                MultipleChoiceAnswerComboBox.Text = App.StringTable.ReadString(61453)
 
                             ElseIf InStr(ClipboardText, App.StringTable.ReadString(109528)) > 0 Then
-                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109528)) - 1).Trim
+                                AnswerDTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109528)) - 1).Trim
                                 ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109528)) + 3).Trim
-                                DifficultyComboBox.Text = App.StringTable.ReadString(61456)
+                                MultipleChoiceAnswerComboBox.Text = App.StringTable.ReadString(61456)
 
                             ElseIf InStr(ClipboardText, App.StringTable.ReadString(109535)) > 0 Then
-                                ChoicesTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109535)) - 1).Trim
+                                AnswerDTextBox.Text = Microsoft.VisualBasic.Left(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109535)) - 1).Trim
                                 ClipboardText = Microsoft.VisualBasic.Mid(ClipboardText, InStr(ClipboardText, App.StringTable.ReadString(109535)) + 3).Trim
-                                DifficultyComboBox.Text = App.StringTable.ReadString(61459)
+                                MultipleChoiceAnswerComboBox.Text = App.StringTable.ReadString(61459)
 
                             End If
 
@@ -249,44 +249,44 @@ Partial Public Class QuestionBankCreationForm
                             Try
                                 ' Setting index 0 throws when the answer list is empty. That error
                                 ' is ignored so the explanation box still gets focus.
-                                AnswerComboBox.SelectedIndex = 0
+                                MultipleChoiceDifficultyComboBox.SelectedIndex = 0
                             Catch ex As Exception
                             End Try
                             ExplanationTextBox.Focus()
                         Else
-                            FirstKeywordTextBox.Text = Clipboard.GetText
+                            MultipleChoiceQuestionTextBox.Text = Clipboard.GetText
                             ' Moves focus forward to the next control in tab order.
                             Me.ProcessTabKey(True)
                             Clipboard.Clear()
                         End If
 
                     Case 1
-                        FirstSectionAnswerTextBox.Focus()
-                        FirstSectionAnswerTextBox.Text = Clipboard.GetText
+                        AnswerATextBox.Focus()
+                        AnswerATextBox.Text = Clipboard.GetText
                         Me.ProcessTabKey(True)
                         Clipboard.Clear()
 
                     Case 2
-                        FirstSectionQuestionTextBox.Focus()
-                        FirstSectionQuestionTextBox.Text = Clipboard.GetText
+                        AnswerBTextBox.Focus()
+                        AnswerBTextBox.Text = Clipboard.GetText
                         Me.ProcessTabKey(True)
                         Clipboard.Clear()
 
                     Case 3
-                        FirstSectionHintTextBox.Focus()
-                        FirstSectionHintTextBox.Text = Clipboard.GetText
+                        AnswerCTextBox.Focus()
+                        AnswerCTextBox.Text = Clipboard.GetText
                         Me.ProcessTabKey(True)
                         Clipboard.Clear()
 
                     Case 4
-                        ChoicesTextBox.Focus()
-                        ChoicesTextBox.Text = Clipboard.GetText
+                        AnswerDTextBox.Focus()
+                        AnswerDTextBox.Text = Clipboard.GetText
                         Me.ProcessTabKey(True)
                         Clipboard.Clear()
 
                     Case 5
-                        DifficultyComboBox.Focus()
-                        DifficultyComboBox.Text = Clipboard.GetText
+                        MultipleChoiceAnswerComboBox.Focus()
+                        MultipleChoiceAnswerComboBox.Text = Clipboard.GetText
                         Me.ProcessTabKey(True)
                         Clipboard.Clear()
 
@@ -303,13 +303,13 @@ Partial Public Class QuestionBankCreationForm
         ' Index 0, 1 or 2 picks the font family. Any other index, including -1, leaves the fonts
         ' unchanged.
         If ModuleComboBox.SelectedIndex = 0 Then
-            FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
+            MultipleChoiceQuestionTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
             QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(46841), 14)
         ElseIf ModuleComboBox.SelectedIndex = 1 Then
-            FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
+            MultipleChoiceQuestionTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
             QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(104155), 14)
         ElseIf ModuleComboBox.SelectedIndex = 2 Then
-            FirstKeywordTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+            MultipleChoiceQuestionTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
             QuestionsGrid.RowsDefaultCellStyle.Font = New Font(App.StringTable.ReadString(109542), 14)
         End If
 
@@ -317,21 +317,21 @@ Partial Public Class QuestionBankCreationForm
 
     Private Sub ApplyOptionFontSize(sender As System.Object, e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If CategoryComboBox.SelectedIndex = 0 Then
-            FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
+            AnswerATextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
         ElseIf CategoryComboBox.SelectedIndex = 1 Then
-            FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
+            AnswerATextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
         ElseIf CategoryComboBox.SelectedIndex = 2 Then
-            FirstSectionAnswerTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+            AnswerATextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
         End If
     End Sub
 
     Private Sub ApplyAnswerFontSize(sender As System.Object, e As System.EventArgs) Handles LevelComboBox.SelectedIndexChanged
         If LevelComboBox.SelectedIndex = 0 Then
-            FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
+            AnswerBTextBox.Font = New Font(App.StringTable.ReadString(46841), 18)
         ElseIf LevelComboBox.SelectedIndex = 1 Then
-            FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
+            AnswerBTextBox.Font = New Font(App.StringTable.ReadString(104155), 18)
         ElseIf LevelComboBox.SelectedIndex = 2 Then
-            FirstSectionQuestionTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
+            AnswerBTextBox.Font = New Font(App.StringTable.ReadString(109542), 18)
         End If
     End Sub
 End Class

@@ -24,12 +24,12 @@ Partial Public Class QuestionBankCreationForm
         _questionBank.propLessonID = ValueOf(LessonComboBox)
         Dim kind As String = QuestionTypeComboBox.Text.Trim
         If kind = StringTable.ReadString(73811) Then
-            _questionBank.propMultipleChoiceQuestion = FirstKeywordTextBox.Text.Trim
-            _questionBank.propAnswerA = FirstSectionAnswerTextBox.Text.Trim
-            _questionBank.propAnswerB = FirstSectionQuestionTextBox.Text.Trim
-            _questionBank.propAnswerC = FirstSectionHintTextBox.Text.Trim
-            _questionBank.propAnswerD = ChoicesTextBox.Text.Trim
-            _questionBank.propCorrectAnswer = DifficultyComboBox.Text.Trim
+            _questionBank.propMultipleChoiceQuestion = MultipleChoiceQuestionTextBox.Text.Trim
+            _questionBank.propAnswerA = AnswerATextBox.Text.Trim
+            _questionBank.propAnswerB = AnswerBTextBox.Text.Trim
+            _questionBank.propAnswerC = AnswerCTextBox.Text.Trim
+            _questionBank.propAnswerD = AnswerDTextBox.Text.Trim
+            _questionBank.propCorrectAnswer = MultipleChoiceAnswerComboBox.Text.Trim
             _questionBank.propRemark = ExplanationTextBox.Text.Trim
             _questionBank.propQuestionLanguageID = ValueOf(ModuleComboBox)
             _questionBank.propAnswerALanguageID = ValueOf(CategoryComboBox)
@@ -37,12 +37,12 @@ Partial Public Class QuestionBankCreationForm
             _questionBank.propAnswerCLanguageID = ValueOf(StatusComboBox)
             _questionBank.propAnswerDLanguageID = ValueOf(ChoicesFontSizeComboBox)
             _questionBank.propRemarkLanguageID = ValueOf(HintFontSizeComboBox)
-            _questionBank.propDifficultyLevel = ValueOf(AnswerComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(MultipleChoiceDifficultyComboBox)
             _questionBank.propUniversityExamID = ExamOf(FirstSectionEnabledCheckBox, FirstSectionLevelComboBox)
         ElseIf kind = StringTable.ReadString(73842) Then
             _questionBank.propTrueFalseQuestion = SecondSectionQuestionTextBox.Text.Trim
-            _questionBank.propCorrectAnswer = If(MatchingTypeComboBox.SelectedIndex = 0, StringTable.ReadString(107927), MatchingTypeComboBox.Text.Trim)
-            _questionBank.propRemark = SecondSectionAnswerTextBox.Text.Trim
+            _questionBank.propCorrectAnswer = If(TrueFalseAnswerComboBox.SelectedIndex = 0, StringTable.ReadString(107927), TrueFalseAnswerComboBox.Text.Trim)
+            _questionBank.propRemark = TrueFalseRemarkTextBox.Text.Trim
             _questionBank.propQuestionLanguageID = ValueOf(TrueFalseModuleComboBox)
             _questionBank.propRemarkLanguageID = ValueOf(TrueFalseFontSizeComboBox)
             _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox2)
@@ -57,21 +57,21 @@ Partial Public Class QuestionBankCreationForm
             _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox3)
             _questionBank.propUniversityExamID = ExamOf(FourthSectionEnabledCheckBox, FourthSectionLevelComboBox)
         ElseIf kind = StringTable.ReadString(73863) Then
-            _questionBank.propMatchingColumnQuestion = ThirdSectionNumberTextBox.Text.Trim
-            _questionBank.propMatchingAnswer = ThirdSectionQuestionTextBox.Text.Trim
-            _questionBank.propRemark = FillInTheBlanksTextBox.Text.Trim
+            _questionBank.propMatchingColumnQuestion = MatchingColumnQuestionTextBox.Text.Trim
+            _questionBank.propMatchingAnswer = MatchingColumnAnswerTextBox.Text.Trim
+            _questionBank.propRemark = MatchingColumnRemarkTextBox.Text.Trim
             _questionBank.propQuestionLanguageID = ValueOf(MatchingModuleComboBox)
             _questionBank.propMatchingAnswerLanguageID = ValueOf(MatchingColumnsTypeComboBox)
             _questionBank.propRemarkLanguageID = ValueOf(MatchingFontSizeComboBox)
             _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox4)
-            _questionBank.propUniversityExamID = ExamOf(FillInTheBlanksCheckBox, FillInTheBlanksCountComboBox)
+            _questionBank.propUniversityExamID = ExamOf(MatchingColumnSelectedInExamCheckBox, MatchingColumnUniversityExamComboBox)
         ElseIf kind = StringTable.ReadString(73929) Then
             _questionBank.propDescriptiveQuestion = FifthSectionQuestionTextBox.Text.Trim
             _questionBank.propDescriptiveAnswer = FifthSectionAnswerTextBox.Text.Trim
             _questionBank.propRemark = ""
             _questionBank.propQuestionLanguageID = ValueOf(DescriptiveModuleComboBox)
             _questionBank.propDescriptiveAnswerLanguageID = ValueOf(DescriptiveAnswerTypeComboBox)
-            _questionBank.propDifficultyLevel = ValueOf(DescriptiveTypeComboBox)
+            _questionBank.propDifficultyLevel = ValueOf(DescriptiveTypeDifficultyComboBox)
             _questionBank.propUniversityExamID = ExamOf(DescriptiveCheckBox, DescriptiveCountComboBox)
         End If
     End Sub
@@ -81,7 +81,7 @@ Partial Public Class QuestionBankCreationForm
     ''' at most as many as the number box says, then loads the lesson's questions back.
     ''' </summary>
     Private Sub RefreshQuestionGrid()
-        Dim words = FirstKeywordTextBox.Text.ToUpper.Split({" "c, ","c, "."c, "?"c}, StringSplitOptions.RemoveEmptyEntries).Distinct.ToList()
+        Dim words = MultipleChoiceQuestionTextBox.Text.ToUpper.Split({" "c, ","c, "."c, "?"c}, StringSplitOptions.RemoveEmptyEntries).Distinct.ToList()
         _questionBank.selectSimilarMultipleChoiceQuestions()
         Dim similar = Database.DataSet.Tables("MULTIPLECHOICEQUESTION").Rows.Cast(Of DataRow) _
             .Select(Function(r) New With {.ID = r("QUESTIONID"), .Question = r("QUESTION").ToString,
@@ -137,16 +137,16 @@ Partial Public Class QuestionBankCreationForm
         ValidateAndLoadNextQuestion()
     End Sub
 
-    Private Sub ChapterComboBox2_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChapterComboBox2.SelectionChangeCommitted
+    Private Sub UniversityNameComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles UniversityNameComboBox.SelectionChangeCommitted
         BindCourses()
     End Sub
 
-    Private Sub SectionComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles SectionComboBox.SelectionChangeCommitted
+    Private Sub CourseNameComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CourseNameComboBox.SelectionChangeCommitted
         BindSubjects()
         BindUniversityExams()
     End Sub
 
-    Private Sub ChapterComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChapterComboBox.SelectionChangeCommitted
+    Private Sub SubjectNameComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubjectNameComboBox.SelectionChangeCommitted
         BindLessons()
         BindQuestionTypes()
     End Sub

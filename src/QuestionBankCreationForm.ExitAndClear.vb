@@ -5,22 +5,12 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents DeleteButton As System.Windows.Forms.Button
     Friend WithEvents CreateButton As System.Windows.Forms.Button
     Friend WithEvents AddButton As System.Windows.Forms.Button
-    Friend WithEvents DifficultyComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents MatchingTypeComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents FirstSectionQuestionTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FirstSectionAnswerTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FirstKeywordTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ChoicesTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FirstSectionHintTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SecondSectionQuestionTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ThirdSectionQuestionTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ThirdSectionNumberTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FourthSectionQuestionTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FourthSectionAnswerTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FifthSectionAnswerTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FirstSectionEnabledCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents SecondSectionEnabledCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents FillInTheBlanksCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents FourthSectionEnabledCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents DescriptiveCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents FifthSectionQuestionTextBox As System.Windows.Forms.TextBox
@@ -30,8 +20,6 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents FourthSectionDeleteButton As System.Windows.Forms.Button
     Friend WithEvents FifthSectionDeleteButton As System.Windows.Forms.Button
     Friend WithEvents ExplanationTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondSectionAnswerTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FillInTheBlanksTextBox As System.Windows.Forms.TextBox
     Friend WithEvents FourthSectionHintTextBox As System.Windows.Forms.TextBox
 
 #Region " CODES FOR THE QUESTION BANK CREATION MODULE "
@@ -49,43 +37,43 @@ Partial Public Class QuestionBankCreationForm
     ''' </summary>
     Private Sub ClearAllFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearButton.Click
         ' Setting Text to Nothing on a TextBox leaves it holding an empty string, not Nothing.
-        FirstKeywordTextBox.Text = Nothing : FirstSectionAnswerTextBox.Text = Nothing
-        FirstSectionQuestionTextBox.Text = Nothing : FirstSectionHintTextBox.Text = Nothing
-        ChoicesTextBox.Text = Nothing : ExplanationTextBox.Text = Nothing
+        MultipleChoiceQuestionTextBox.Text = Nothing : AnswerATextBox.Text = Nothing
+        AnswerBTextBox.Text = Nothing : AnswerCTextBox.Text = Nothing
+        AnswerDTextBox.Text = Nothing : ExplanationTextBox.Text = Nothing
         ' An index of -1 removes the current selection without removing any items from the list.
-        DifficultyComboBox.SelectedIndex = -1 : AnswerComboBox.SelectedIndex = -1
+        MultipleChoiceAnswerComboBox.SelectedIndex = -1 : MultipleChoiceDifficultyComboBox.SelectedIndex = -1
         ' The box is disabled before it is unticked. If it was ticked, unticking raises
         ' CheckedChanged, so any handler runs while the box is already disabled.
         FirstSectionEnabledCheckBox.Enabled = False : FirstSectionEnabledCheckBox.Checked = False
         FirstSectionDeleteButton.Enabled = False
 
-        Call App.Database.DisableControl(FirstKeywordTextBox) : Call App.Database.DisableControl(FirstSectionAnswerTextBox)
-        Call App.Database.DisableControl(FirstSectionQuestionTextBox) : Call App.Database.DisableControl(FirstSectionHintTextBox)
-        Call App.Database.DisableControl(ChoicesTextBox) : Call App.Database.DisableControl(ExplanationTextBox)
-        Call App.Database.DisableControl(DifficultyComboBox) : Call App.Database.DisableControl(AnswerComboBox)
+        Call App.Database.DisableControl(MultipleChoiceQuestionTextBox) : Call App.Database.DisableControl(AnswerATextBox)
+        Call App.Database.DisableControl(AnswerBTextBox) : Call App.Database.DisableControl(AnswerCTextBox)
+        Call App.Database.DisableControl(AnswerDTextBox) : Call App.Database.DisableControl(ExplanationTextBox)
+        Call App.Database.DisableControl(MultipleChoiceAnswerComboBox) : Call App.Database.DisableControl(MultipleChoiceDifficultyComboBox)
         ' This combo box is only passed to DisableControl. Its selection is not reset here.
         Call App.Database.DisableControl(FirstSectionLevelComboBox)
 
         ' Second section follows the same pattern as the first: clear, untick and disable, then
         ' lock.
-        SecondSectionQuestionTextBox.Text = Nothing : MatchingTypeComboBox.SelectedIndex = -1
-        SecondSectionAnswerTextBox.Text = Nothing : DifficultyLevelComboBox2.SelectedIndex = -1
+        SecondSectionQuestionTextBox.Text = Nothing : TrueFalseAnswerComboBox.SelectedIndex = -1
+        TrueFalseRemarkTextBox.Text = Nothing : DifficultyLevelComboBox2.SelectedIndex = -1
         SecondSectionEnabledCheckBox.Enabled = False : SecondSectionEnabledCheckBox.Checked = False
         SecondSectionDeleteButton.Enabled = False
 
-        Call App.Database.DisableControl(SecondSectionQuestionTextBox) : Call App.Database.DisableControl(MatchingTypeComboBox)
-        Call App.Database.DisableControl(SecondSectionAnswerTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox2)
+        Call App.Database.DisableControl(SecondSectionQuestionTextBox) : Call App.Database.DisableControl(TrueFalseAnswerComboBox)
+        Call App.Database.DisableControl(TrueFalseRemarkTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox2)
         Call App.Database.DisableControl(SecondSectionSubjectComboBox)
 
         ' Third section follows the same pattern.
-        ThirdSectionNumberTextBox.Text = Nothing : ThirdSectionQuestionTextBox.Text = Nothing
-        FillInTheBlanksTextBox.Text = Nothing : DifficultyLevelComboBox4.SelectedIndex = -1
-        FillInTheBlanksCheckBox.Enabled = False : FillInTheBlanksCheckBox.Checked = False
+        MatchingColumnQuestionTextBox.Text = Nothing : MatchingColumnAnswerTextBox.Text = Nothing
+        MatchingColumnRemarkTextBox.Text = Nothing : DifficultyLevelComboBox4.SelectedIndex = -1
+        MatchingColumnSelectedInExamCheckBox.Enabled = False : MatchingColumnSelectedInExamCheckBox.Checked = False
         ThirdSectionDeleteButton.Enabled = False
 
-        Call App.Database.DisableControl(ThirdSectionNumberTextBox) : Call App.Database.DisableControl(ThirdSectionQuestionTextBox)
-        Call App.Database.DisableControl(FillInTheBlanksTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox4)
-        Call App.Database.DisableControl(FillInTheBlanksCountComboBox)
+        Call App.Database.DisableControl(MatchingColumnQuestionTextBox) : Call App.Database.DisableControl(MatchingColumnAnswerTextBox)
+        Call App.Database.DisableControl(MatchingColumnRemarkTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox4)
+        Call App.Database.DisableControl(MatchingColumnUniversityExamComboBox)
 
         ' Fourth section follows the same pattern.
         FourthSectionQuestionTextBox.Text = Nothing : FourthSectionAnswerTextBox.Text = Nothing
@@ -100,12 +88,12 @@ Partial Public Class QuestionBankCreationForm
         ' Fifth section follows the same pattern. It has no hint field, so only the question,
         ' answer and type are cleared.
         FifthSectionQuestionTextBox.Text = Nothing : FifthSectionAnswerTextBox.Text = Nothing
-        DescriptiveTypeComboBox.SelectedIndex = -1
+        DescriptiveTypeDifficultyComboBox.SelectedIndex = -1
         DescriptiveCheckBox.Enabled = False : DescriptiveCheckBox.Checked = False
         FifthSectionDeleteButton.Enabled = False
 
         Call App.Database.DisableControl(FifthSectionQuestionTextBox) : Call App.Database.DisableControl(FifthSectionAnswerTextBox)
-        Call App.Database.DisableControl(DescriptiveTypeComboBox) : Call App.Database.DisableControl(DescriptiveCountComboBox)
+        Call App.Database.DisableControl(DescriptiveTypeDifficultyComboBox) : Call App.Database.DisableControl(DescriptiveCountComboBox)
 
         ' Add is the only action left enabled, so the next entry has to start there. Create, Edit
         ' and Delete stay off until something turns them back on.

@@ -4,19 +4,13 @@ Partial Public Class QuestionBankCreationForm
 #Region " Class Level Variables "
 #End Region
 
-    Friend WithEvents ChapterComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents SectionComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ChapterComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents QuestionTypeComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents LessonComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents AnswerComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents DifficultyLevelComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents DifficultyLevelComboBox3 As System.Windows.Forms.ComboBox
     Friend WithEvents DifficultyLevelComboBox4 As System.Windows.Forms.ComboBox
-    Friend WithEvents DescriptiveTypeComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents FirstSectionLevelComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents SecondSectionSubjectComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents FillInTheBlanksCountComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents FourthSectionLevelComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents DescriptiveCountComboBox As System.Windows.Forms.ComboBox
 
@@ -29,43 +23,43 @@ Partial Public Class QuestionBankCreationForm
         result = _universityMaster.selectUniversitys
         ' Columns are picked by position here and in the other single-table lists. Column 0 must
         ' stay the id and column 1 the name, or shown text and kept value swap.
-        ChapterComboBox2.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(36596)).Columns(1).ToString
-        ChapterComboBox2.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(36596)).Columns(0).ToString
+        UniversityNameComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(36596)).Columns(1).ToString
+        UniversityNameComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(36596)).Columns(0).ToString
         ' DataSource is set after both members, so the list binds once with the right text and id.
         ' Set first, items would bind before the members are in place, and SelectedValue could
         ' briefly be a whole row instead of an id.
-        ChapterComboBox2.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(36596))
+        UniversityNameComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(36596))
 
     End Sub
     ''' <summary>
-    ''' Loads courses for the university selected in ChapterComboBox2. Run it again after the
+    ''' Loads courses for the university selected in UniversityNameComboBox. Run it again after the
     ''' university changes, or the course list keeps the old university's courses.
     ''' </summary>
     Private Sub BindCourses()
         ' With no selection, SelectedValue is Nothing and CInt gives 0, so courses are queried for
         ' id 0. Before ValueMember is set, SelectedValue is a row view and CInt throws.
-        _courseMaster.propUniversityID = CInt(ChapterComboBox2.SelectedValue)
+        _courseMaster.propUniversityID = CInt(UniversityNameComboBox.SelectedValue)
         _courseMaster.selectCoursesOfTheUniversity()
-        SectionComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(3525)).Columns(1).ToString
-        SectionComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(3525)).Columns(0).ToString
-        SectionComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(3525))
+        CourseNameComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(3525)).Columns(1).ToString
+        CourseNameComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(3525)).Columns(0).ToString
+        CourseNameComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(3525))
     End Sub
     ''' <summary>
-    ''' Reads the course from SectionComboBox, so BindCourses must run first.
+    ''' Reads the course from CourseNameComboBox, so BindCourses must run first.
     ''' </summary>
     Private Sub BindSubjects()
-        _subjectMaster.propCourseID = CInt(SectionComboBox.SelectedValue)
+        _subjectMaster.propCourseID = CInt(CourseNameComboBox.SelectedValue)
         _subjectMaster.selectSubjectsOfTheCourse()
-        ChapterComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(35918)).Columns(1).ToString
-        ChapterComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(35918)).Columns(0).ToString
-        ChapterComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(35918))
+        SubjectNameComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(35918)).Columns(1).ToString
+        SubjectNameComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(35918)).Columns(0).ToString
+        SubjectNameComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(35918))
     End Sub
     ''' <summary>
-    ''' Also keyed on the course in SectionComboBox, so it depends on BindCourses just as
+    ''' Also keyed on the course in CourseNameComboBox, so it depends on BindCourses just as
     ''' BindSubjects does.
     ''' </summary>
     Private Sub BindUniversityExams()
-        _universityExamMaster.propCourseID = CInt(SectionComboBox.SelectedValue)
+        _universityExamMaster.propCourseID = CInt(CourseNameComboBox.SelectedValue)
         Dim result As Boolean
         result = _universityExamMaster.selectUniversityExamsOfTheCourse()
         ' These columns are looked up by name, so this table's column order doesn't matter here.
@@ -77,9 +71,9 @@ Partial Public Class QuestionBankCreationForm
         SecondSectionSubjectComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(66788)).ToString
         SecondSectionSubjectComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(54214)).ToString
         SecondSectionSubjectComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(38193))
-        FillInTheBlanksCountComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(66788)).ToString
-        FillInTheBlanksCountComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(54214)).ToString
-        FillInTheBlanksCountComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(38193))
+        MatchingColumnUniversityExamComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(66788)).ToString
+        MatchingColumnUniversityExamComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(54214)).ToString
+        MatchingColumnUniversityExamComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(38193))
         FourthSectionLevelComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(66788)).ToString
         FourthSectionLevelComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(38193)).Columns(App.StringTable.ReadString(54214)).ToString
         FourthSectionLevelComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(38193))
@@ -89,10 +83,10 @@ Partial Public Class QuestionBankCreationForm
 
     End Sub
     ''' <summary>
-    ''' Reads the subject from ChapterComboBox, so BindSubjects must run first.
+    ''' Reads the subject from SubjectNameComboBox, so BindSubjects must run first.
     ''' </summary>
     Private Sub BindLessons()
-        _lessonMaster.propSubjectID = CInt(ChapterComboBox.SelectedValue)
+        _lessonMaster.propSubjectID = CInt(SubjectNameComboBox.SelectedValue)
         _lessonMaster.selectLessonsOfTheSubject()
         LessonComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(12590)).Columns(1).ToString
         LessonComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(12590)).Columns(0).ToString
@@ -114,9 +108,9 @@ Partial Public Class QuestionBankCreationForm
     Private Sub BindDifficultyLevels()
         _difficultyLevelMaster.selectDifficultyLevels()
         ' Trim applies to the column name used as DisplayMember, not to the shown values.
-        AnswerComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
-        AnswerComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
-        AnswerComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
+        MultipleChoiceDifficultyComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
+        MultipleChoiceDifficultyComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
+        MultipleChoiceDifficultyComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
 
     End Sub
     Private Sub BindDifficultyLevels2()
@@ -145,9 +139,9 @@ Partial Public Class QuestionBankCreationForm
     Private Sub BindDifficultyLevels5()
         Dim result As Boolean
         result = _difficultyLevelMaster.selectDifficultyLevels()
-        DescriptiveTypeComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
-        DescriptiveTypeComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
-        DescriptiveTypeComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
+        DescriptiveTypeDifficultyComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
+        DescriptiveTypeDifficultyComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
+        DescriptiveTypeDifficultyComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
     End Sub
 
 End Class

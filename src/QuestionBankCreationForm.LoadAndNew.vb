@@ -18,9 +18,9 @@ Partial Public Class QuestionBankCreationForm
         EditButton.Enabled = False
         DeleteButton.Enabled = False
         CreateButton.Enabled = False
-        ' ChapterComboBox2 is the first selection checked on Proceed and the control focus returns
+        ' UniversityNameComboBox is the first selection checked on Proceed and the control focus returns
         ' to when a selection is missing.
-        ChapterComboBox2.Focus()
+        UniversityNameComboBox.Focus()
     End Sub
 
     Private Sub ProceedButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddButton.Click
@@ -30,9 +30,9 @@ Partial Public Class QuestionBankCreationForm
         Clipboard.Clear()
         ' All five selections are required; SelectedIndex is -1 when nothing is chosen. The other
         ' lookup combos on the form are not part of this check.
-        If ChapterComboBox2.SelectedIndex < 0 Or SectionComboBox.SelectedIndex < 0 Or ChapterComboBox.SelectedIndex < 0 Or LessonComboBox.SelectedIndex < 0 Or QuestionTypeComboBox.SelectedIndex < 0 Then
+        If UniversityNameComboBox.SelectedIndex < 0 Or CourseNameComboBox.SelectedIndex < 0 Or SubjectNameComboBox.SelectedIndex < 0 Or LessonComboBox.SelectedIndex < 0 Or QuestionTypeComboBox.SelectedIndex < 0 Then
             MsgBox(StringTable.ReadString(108083), MsgBoxStyle.Exclamation, Database.DialogTitle)
-            ChapterComboBox2.Focus()
+            UniversityNameComboBox.Focus()
             Exit Sub
         End If
         ' Maps the displayed question type to the tag that picks the input section below. The
@@ -54,42 +54,42 @@ Partial Public Class QuestionBankCreationForm
         ' focus goes to its first field. Only the chosen section is touched, so the others keep
         ' whatever state they had.
         If Me.Tag = StringTable.ReadString(108164) Then
-            Database.EnableControl(FirstKeywordTextBox)
-            Database.EnableControl(FirstSectionAnswerTextBox)
-            Database.EnableControl(FirstSectionQuestionTextBox)
-            Database.EnableControl(FirstSectionHintTextBox)
-            Database.EnableControl(ChoicesTextBox)
+            Database.EnableControl(MultipleChoiceQuestionTextBox)
+            Database.EnableControl(AnswerATextBox)
+            Database.EnableControl(AnswerBTextBox)
+            Database.EnableControl(AnswerCTextBox)
+            Database.EnableControl(AnswerDTextBox)
             Database.EnableControl(ExplanationTextBox)
-            Database.EnableControl(DifficultyComboBox)
-            Database.EnableControl(AnswerComboBox)
+            Database.EnableControl(MultipleChoiceAnswerComboBox)
+            Database.EnableControl(MultipleChoiceDifficultyComboBox)
             FirstSectionEnabledCheckBox.Enabled = True
             FirstSectionDeleteButton.Enabled = True
-            FirstKeywordTextBox.ReadOnly = False
-            FirstSectionAnswerTextBox.ReadOnly = False
-            FirstSectionQuestionTextBox.ReadOnly = False
-            FirstSectionHintTextBox.ReadOnly = False
-            ChoicesTextBox.ReadOnly = False
+            MultipleChoiceQuestionTextBox.ReadOnly = False
+            AnswerATextBox.ReadOnly = False
+            AnswerBTextBox.ReadOnly = False
+            AnswerCTextBox.ReadOnly = False
+            AnswerDTextBox.ReadOnly = False
             ExplanationTextBox.ReadOnly = False
-            FirstKeywordTextBox.Text = Nothing
-            FirstSectionAnswerTextBox.Text = Nothing
-            FirstSectionQuestionTextBox.Text = Nothing
-            FirstSectionHintTextBox.Text = Nothing
-            ChoicesTextBox.Text = Nothing
+            MultipleChoiceQuestionTextBox.Text = Nothing
+            AnswerATextBox.Text = Nothing
+            AnswerBTextBox.Text = Nothing
+            AnswerCTextBox.Text = Nothing
+            AnswerDTextBox.Text = Nothing
             ExplanationTextBox.Text = Nothing
             ' Focus returns False when the control cannot take focus, for example when it is
             ' disabled or hidden.
-            Dim focused As Boolean = FirstKeywordTextBox.Focus
+            Dim focused As Boolean = MultipleChoiceQuestionTextBox.Focus
         ElseIf Me.Tag = StringTable.ReadString(108215) Then
             Database.EnableControl(SecondSectionQuestionTextBox)
-            Database.EnableControl(MatchingTypeComboBox)
-            Database.EnableControl(SecondSectionAnswerTextBox)
+            Database.EnableControl(TrueFalseAnswerComboBox)
+            Database.EnableControl(TrueFalseRemarkTextBox)
             Database.EnableControl(DifficultyLevelComboBox2)
             SecondSectionEnabledCheckBox.Enabled = True
             SecondSectionDeleteButton.Enabled = True
             SecondSectionQuestionTextBox.ReadOnly = False
-            SecondSectionAnswerTextBox.ReadOnly = False
+            TrueFalseRemarkTextBox.ReadOnly = False
             SecondSectionQuestionTextBox.Text = Nothing
-            SecondSectionAnswerTextBox.Text = Nothing
+            TrueFalseRemarkTextBox.Text = Nothing
             SecondSectionQuestionTextBox.Focus()
         ElseIf Me.Tag = StringTable.ReadString(108256) Then
             Database.EnableControl(FourthSectionQuestionTextBox)
@@ -106,23 +106,23 @@ Partial Public Class QuestionBankCreationForm
             FourthSectionHintTextBox.Text = Nothing
             FourthSectionQuestionTextBox.Focus()
         ElseIf Me.Tag = StringTable.ReadString(108309) Then
-            Database.EnableControl(ThirdSectionNumberTextBox)
-            Database.EnableControl(ThirdSectionQuestionTextBox)
-            Database.EnableControl(FillInTheBlanksTextBox)
+            Database.EnableControl(MatchingColumnQuestionTextBox)
+            Database.EnableControl(MatchingColumnAnswerTextBox)
+            Database.EnableControl(MatchingColumnRemarkTextBox)
             Database.EnableControl(DifficultyLevelComboBox4)
-            FillInTheBlanksCheckBox.Enabled = True
+            MatchingColumnSelectedInExamCheckBox.Enabled = True
             ThirdSectionDeleteButton.Enabled = True
-            ThirdSectionNumberTextBox.ReadOnly = False
-            ThirdSectionQuestionTextBox.ReadOnly = False
-            FillInTheBlanksTextBox.ReadOnly = False
-            ThirdSectionNumberTextBox.Text = Nothing
-            ThirdSectionQuestionTextBox.Text = Nothing
-            FillInTheBlanksTextBox.Text = Nothing
-            ThirdSectionNumberTextBox.Focus()
+            MatchingColumnQuestionTextBox.ReadOnly = False
+            MatchingColumnAnswerTextBox.ReadOnly = False
+            MatchingColumnRemarkTextBox.ReadOnly = False
+            MatchingColumnQuestionTextBox.Text = Nothing
+            MatchingColumnAnswerTextBox.Text = Nothing
+            MatchingColumnRemarkTextBox.Text = Nothing
+            MatchingColumnQuestionTextBox.Focus()
         ElseIf Me.Tag = StringTable.ReadString(108360) Then
             Database.EnableControl(FifthSectionQuestionTextBox)
             Database.EnableControl(FifthSectionAnswerTextBox)
-            Database.EnableControl(DescriptiveTypeComboBox)
+            Database.EnableControl(DescriptiveTypeDifficultyComboBox)
             DescriptiveCheckBox.Enabled = True
             FifthSectionDeleteButton.Enabled = True
             ' Set after the EnableControl call above, so this is the Enabled value the descriptive

@@ -41,13 +41,13 @@ Partial Public Class QuestionBankCreationForm
                     ' an item already in the bound list. Keep this order, so each value is set
                     ' before the next list is bound.
                     BindUniversities()
-                    ChapterComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(50314))
+                    UniversityNameComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(50314))
 
                     BindCourses()
-                    SectionComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(50276))
+                    CourseNameComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(50276))
 
                     BindSubjects()
-                    ChapterComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(69519))
+                    SubjectNameComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(69519))
 
                     BindLessons()
                     LessonComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(12393)).Rows(i).Item(StringTable.ReadString(54197))
@@ -65,39 +65,39 @@ Partial Public Class QuestionBankCreationForm
                 End If
             Next
             'Filling the Interface
-            If ChapterComboBox2.SelectedIndex >= 0 And SectionComboBox.SelectedIndex >= 0 And ChapterComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
+            If UniversityNameComboBox.SelectedIndex >= 0 And CourseNameComboBox.SelectedIndex >= 0 And SubjectNameComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
                 ' Any other question type passes the check above but leaves the fields untouched,
                 ' and no message is shown.
                 If (QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73811)) Then
 
-                    Database.EnableControl(FirstKeywordTextBox)
-                    Database.EnableControl(FirstSectionAnswerTextBox)
-                    Database.EnableControl(FirstSectionQuestionTextBox)
-                    Database.EnableControl(FirstSectionHintTextBox)
-                    Database.EnableControl(ChoicesTextBox)
+                    Database.EnableControl(MultipleChoiceQuestionTextBox)
+                    Database.EnableControl(AnswerATextBox)
+                    Database.EnableControl(AnswerBTextBox)
+                    Database.EnableControl(AnswerCTextBox)
+                    Database.EnableControl(AnswerDTextBox)
                     Database.EnableControl(ExplanationTextBox)
 
                     ' These boxes stay read-only after being enabled, so the stored text can be
                     ' seen but not changed here.
-                    FirstKeywordTextBox.ReadOnly = True
-                    FirstSectionAnswerTextBox.ReadOnly = True
-                    FirstSectionQuestionTextBox.ReadOnly = True
-                    FirstSectionHintTextBox.ReadOnly = True
-                    ChoicesTextBox.ReadOnly = True
+                    MultipleChoiceQuestionTextBox.ReadOnly = True
+                    AnswerATextBox.ReadOnly = True
+                    AnswerBTextBox.ReadOnly = True
+                    AnswerCTextBox.ReadOnly = True
+                    AnswerDTextBox.ReadOnly = True
                     ExplanationTextBox.ReadOnly = True
 
-                    Database.DisableControl(DifficultyComboBox)
-                    Database.DisableControl(AnswerComboBox)
+                    Database.DisableControl(MultipleChoiceAnswerComboBox)
+                    Database.DisableControl(MultipleChoiceDifficultyComboBox)
 
                     'Populating all the questions textboxes here
 
-                    FirstKeywordTextBox.Text = Nothing
+                    MultipleChoiceQuestionTextBox.Text = Nothing
                     ' These are cleared first, so if a read below throws, no text from the
                     ' previous question is left showing.
-                    FirstSectionAnswerTextBox.Text = Nothing
-                    FirstSectionQuestionTextBox.Text = Nothing
-                    FirstSectionHintTextBox.Text = Nothing
-                    ChoicesTextBox.Text = Nothing
+                    AnswerATextBox.Text = Nothing
+                    AnswerBTextBox.Text = Nothing
+                    AnswerCTextBox.Text = Nothing
+                    AnswerDTextBox.Text = Nothing
                     ExplanationTextBox.Text = Nothing
 
 
@@ -106,18 +106,18 @@ Partial Public Class QuestionBankCreationForm
                     _questionBank.propQuestionID = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54841))
 
                     ' A null column gives an empty string through ToString.
-                    FirstKeywordTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(46431)).ToString.Trim
-                    FirstSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(53924)).ToString.Trim
-                    FirstSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(53974)).ToString.Trim
-                    FirstSectionHintTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54024)).ToString.Trim
-                    ChoicesTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54074)).ToString.Trim
+                    MultipleChoiceQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(46431)).ToString.Trim
+                    AnswerATextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(53924)).ToString.Trim
+                    AnswerBTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(53974)).ToString.Trim
+                    AnswerCTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54024)).ToString.Trim
+                    AnswerDTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54074)).ToString.Trim
                     ExplanationTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54151)).ToString.Trim
 
-                    DifficultyComboBox.SelectedItem = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54124)).ToString.Trim
+                    MultipleChoiceAnswerComboBox.SelectedItem = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(54124)).ToString.Trim
 
                     'Showing the interface 
                     BindDifficultyLevels()
-                    AnswerComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(51911))
+                    MultipleChoiceDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18552)).Rows(0).Item(StringTable.ReadString(51911))
 
                     ' A value above zero turns the first section on. Zero or less leaves it
                     ' unchecked and its level unset.

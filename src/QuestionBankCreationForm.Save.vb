@@ -12,57 +12,57 @@ Partial Public Class QuestionBankCreationForm
 
         ''VALIDATIONS
         'validate the combo box selections
-        If ChapterComboBox2.SelectedIndex >= 0 And SectionComboBox.SelectedIndex >= 0 And ChapterComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
+        If UniversityNameComboBox.SelectedIndex >= 0 And CourseNameComboBox.SelectedIndex >= 0 And SubjectNameComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
 
             ' The five type checks are separate If blocks compared against string-table text, so
             ' the combo box items must come from the same table. If the text matches none of them,
             ' no field checks run and the save below still goes ahead based on Me.Tag.
             If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73811) Then
                 'validate that the keyword is not empty.
-                If FirstKeywordTextBox.Text.Trim.Length = 0 Then
+                If MultipleChoiceQuestionTextBox.Text.Trim.Length = 0 Then
                     ' Trim makes a value of only spaces count as empty, here and in every other
                     ' text check.
                     MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    FirstKeywordTextBox.Focus()
+                    MultipleChoiceQuestionTextBox.Focus()
                     ' Each check exits on the first failure, so the order of the checks decides
                     ' which message and which control the user sees first. Nothing is saved until
                     ' every check for this kind passes.
                     Exit Sub
                 End If
                 'validate that the answer is not empty.
-                If FirstSectionAnswerTextBox.Text.Trim.Length = 0 Then
+                If AnswerATextBox.Text.Trim.Length = 0 Then
                     MsgBox(StringTable.ReadString(108480), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    FirstSectionAnswerTextBox.Focus()
+                    AnswerATextBox.Focus()
                     Exit Sub
                 End If
                 'validate that the question is not empty.
-                If FirstSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                If AnswerBTextBox.Text.Trim.Length = 0 Then
                     MsgBox(StringTable.ReadString(108545), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    FirstSectionQuestionTextBox.Focus()
+                    AnswerBTextBox.Focus()
                     Exit Sub
                 End If
                 'validate that the hint is not empty.
-                If FirstSectionHintTextBox.Text.Trim.Length = 0 Then
+                If AnswerCTextBox.Text.Trim.Length = 0 Then
                     MsgBox(StringTable.ReadString(108610), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    FirstSectionHintTextBox.Focus()
+                    AnswerCTextBox.Focus()
                     Exit Sub
                 End If
                 'validate that the choices are not empty.
-                If ChoicesTextBox.Text.Trim.Length = 0 Then
+                If AnswerDTextBox.Text.Trim.Length = 0 Then
                     MsgBox(StringTable.ReadString(108675), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    ChoicesTextBox.Focus()
+                    AnswerDTextBox.Focus()
                     Exit Sub
                 End If
                 'validate that a difficulty has been selected.
-                If DifficultyComboBox.SelectedIndex < 0 Then
+                If MultipleChoiceAnswerComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108740), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    DifficultyComboBox.Focus()
+                    MultipleChoiceAnswerComboBox.Focus()
                     Exit Sub
                 End If
                 'validate that an answer has been selected.
-                If AnswerComboBox.SelectedIndex < 0 Then
+                If MultipleChoiceDifficultyComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    AnswerComboBox.Focus()
+                    MultipleChoiceDifficultyComboBox.Focus()
                     Exit Sub
                 End If
 
@@ -81,9 +81,9 @@ Partial Public Class QuestionBankCreationForm
                 End If
                 ' For this kind the answer text box is not checked. Only the question, this combo
                 ' box and the difficulty must be set.
-                If MatchingTypeComboBox.SelectedIndex < 0 Then
+                If TrueFalseAnswerComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108906), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    MatchingTypeComboBox.Focus()
+                    TrueFalseAnswerComboBox.Focus()
                     Exit Sub
                 End If
                 If DifficultyLevelComboBox2.SelectedIndex < 0 Then
@@ -121,14 +121,14 @@ Partial Public Class QuestionBankCreationForm
 
             If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73863) Then
                 ' Only emptiness is checked here; the text is not parsed as a number.
-                If ThirdSectionNumberTextBox.Text.Trim.Length = 0 Then
+                If MatchingColumnQuestionTextBox.Text.Trim.Length = 0 Then
                     MsgBox(StringTable.ReadString(108413), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    ThirdSectionNumberTextBox.Focus()
+                    MatchingColumnQuestionTextBox.Focus()
                     Exit Sub
                 End If
-                If ThirdSectionQuestionTextBox.Text.Trim.Length = 0 Then
+                If MatchingColumnAnswerTextBox.Text.Trim.Length = 0 Then
                     MsgBox(StringTable.ReadString(108971), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    ThirdSectionQuestionTextBox.Focus()
+                    MatchingColumnAnswerTextBox.Focus()
                     Exit Sub
                 End If
                 If DifficultyLevelComboBox4.SelectedIndex < 0 Then
@@ -151,9 +151,9 @@ Partial Public Class QuestionBankCreationForm
                     Exit Sub
                 End If
 
-                If DescriptiveTypeComboBox.SelectedIndex < 0 Then
+                If DescriptiveTypeDifficultyComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    DescriptiveTypeComboBox.Focus()
+                    DescriptiveTypeDifficultyComboBox.Focus()
                     Exit Sub
                 End If
 
@@ -161,10 +161,10 @@ Partial Public Class QuestionBankCreationForm
             End If
 
         Else
-            ' One message covers all five selections. Focus goes to ChapterComboBox2 whichever of
+            ' One message covers all five selections. Focus goes to UniversityNameComboBox whichever of
             ' them is missing.
             MsgBox(StringTable.ReadString(108083), MsgBoxStyle.Exclamation, Database.DialogTitle)
-            ChapterComboBox2.Focus()
+            UniversityNameComboBox.Focus()
             Exit Sub
         End If
 
@@ -183,29 +183,29 @@ Partial Public Class QuestionBankCreationForm
                 MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
 
                 'reinitialize the inputs once the question is added.
-                FirstKeywordTextBox.Text = Nothing
-                FirstSectionAnswerTextBox.Text = Nothing
-                FirstSectionQuestionTextBox.Text = Nothing
-                FirstSectionHintTextBox.Text = Nothing
-                ChoicesTextBox.Text = Nothing
+                MultipleChoiceQuestionTextBox.Text = Nothing
+                AnswerATextBox.Text = Nothing
+                AnswerBTextBox.Text = Nothing
+                AnswerCTextBox.Text = Nothing
+                AnswerDTextBox.Text = Nothing
                 ' The explanation is cleared with the rest, although the checks above do not
                 ' require it.
                 ExplanationTextBox.Text = Nothing
                 ' Resetting SelectedIndex to -1 clears the choice, so the next question has to
                 ' pick a difficulty and answer again; the checks above reject -1.
-                DifficultyComboBox.SelectedIndex = -1
-                AnswerComboBox.SelectedIndex = -1
+                MultipleChoiceAnswerComboBox.SelectedIndex = -1
+                MultipleChoiceDifficultyComboBox.SelectedIndex = -1
 
                 ' The inputs are disabled after clearing, so the section stays empty and locked
                 ' until Add is pressed again.
-                Database.DisableControl(FirstKeywordTextBox)
-                Database.DisableControl(FirstSectionAnswerTextBox)
-                Database.DisableControl(FirstSectionQuestionTextBox)
-                Database.DisableControl(FirstSectionHintTextBox)
-                Database.DisableControl(ChoicesTextBox)
+                Database.DisableControl(MultipleChoiceQuestionTextBox)
+                Database.DisableControl(AnswerATextBox)
+                Database.DisableControl(AnswerBTextBox)
+                Database.DisableControl(AnswerCTextBox)
+                Database.DisableControl(AnswerDTextBox)
                 Database.DisableControl(ExplanationTextBox)
-                Database.DisableControl(DifficultyComboBox)
-                Database.DisableControl(AnswerComboBox)
+                Database.DisableControl(MultipleChoiceAnswerComboBox)
+                Database.DisableControl(MultipleChoiceDifficultyComboBox)
 
                 ' Insert paths also uncheck and lock the section's check box, its level or count
                 ' combo and its delete button. The update paths leave these as they were.
@@ -231,23 +231,23 @@ Partial Public Class QuestionBankCreationForm
                     insertInstructions = True
                     If _questionBank.InsertMultipleChoiceQuestion(insertInstructions) Then
                         MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
-                        FirstKeywordTextBox.Text = Nothing
-                        FirstSectionAnswerTextBox.Text = Nothing
-                        FirstSectionQuestionTextBox.Text = Nothing
-                        FirstSectionHintTextBox.Text = Nothing
-                        ChoicesTextBox.Text = Nothing
+                        MultipleChoiceQuestionTextBox.Text = Nothing
+                        AnswerATextBox.Text = Nothing
+                        AnswerBTextBox.Text = Nothing
+                        AnswerCTextBox.Text = Nothing
+                        AnswerDTextBox.Text = Nothing
                         ExplanationTextBox.Text = Nothing
-                        DifficultyComboBox.SelectedIndex = -1
-                        AnswerComboBox.SelectedIndex = -1
+                        MultipleChoiceAnswerComboBox.SelectedIndex = -1
+                        MultipleChoiceDifficultyComboBox.SelectedIndex = -1
 
-                        Database.DisableControl(FirstKeywordTextBox)
-                        Database.DisableControl(FirstSectionAnswerTextBox)
-                        Database.DisableControl(FirstSectionQuestionTextBox)
-                        Database.DisableControl(FirstSectionHintTextBox)
-                        Database.DisableControl(ChoicesTextBox)
+                        Database.DisableControl(MultipleChoiceQuestionTextBox)
+                        Database.DisableControl(AnswerATextBox)
+                        Database.DisableControl(AnswerBTextBox)
+                        Database.DisableControl(AnswerCTextBox)
+                        Database.DisableControl(AnswerDTextBox)
                         Database.DisableControl(ExplanationTextBox)
-                        Database.DisableControl(DifficultyComboBox)
-                        Database.DisableControl(AnswerComboBox)
+                        Database.DisableControl(MultipleChoiceAnswerComboBox)
+                        Database.DisableControl(MultipleChoiceDifficultyComboBox)
 
                         FirstSectionEnabledCheckBox.Enabled = False
                         FirstSectionEnabledCheckBox.Checked = False
@@ -264,11 +264,11 @@ Partial Public Class QuestionBankCreationForm
                     Else
                         ' The second attempt failed. The inputs are kept so the user can edit them
                         ' and press Create again.
-                        FirstKeywordTextBox.Focus()
+                        MultipleChoiceQuestionTextBox.Focus()
                     End If
                 Else
                     ' Answering No saves nothing and leaves the entered question untouched.
-                    FirstKeywordTextBox.Focus()
+                    MultipleChoiceQuestionTextBox.Focus()
                 End If
             End If
         ElseIf Me.Tag = StringTable.ReadString(108215) Then
@@ -277,13 +277,13 @@ Partial Public Class QuestionBankCreationForm
             If _questionBank.InsertTrueFalseQuestion() Then
                 MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
                 SecondSectionQuestionTextBox.Text = Nothing
-                SecondSectionAnswerTextBox.Text = Nothing
-                MatchingTypeComboBox.SelectedIndex = -1
+                TrueFalseRemarkTextBox.Text = Nothing
+                TrueFalseAnswerComboBox.SelectedIndex = -1
                 DifficultyLevelComboBox2.SelectedIndex = -1
 
                 Database.DisableControl(SecondSectionQuestionTextBox)
-                Database.DisableControl(SecondSectionAnswerTextBox)
-                Database.DisableControl(MatchingTypeComboBox)
+                Database.DisableControl(TrueFalseRemarkTextBox)
+                Database.DisableControl(TrueFalseAnswerComboBox)
                 Database.DisableControl(DifficultyLevelComboBox2)
 
                 SecondSectionEnabledCheckBox.Enabled = False
@@ -337,19 +337,19 @@ Partial Public Class QuestionBankCreationForm
 
             If _questionBank.InsertMatchingColumnsQuestion() Then
                 MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
-                ThirdSectionNumberTextBox.Text = Nothing
-                ThirdSectionQuestionTextBox.Text = Nothing
-                FillInTheBlanksTextBox.Text = Nothing
+                MatchingColumnQuestionTextBox.Text = Nothing
+                MatchingColumnAnswerTextBox.Text = Nothing
+                MatchingColumnRemarkTextBox.Text = Nothing
                 DifficultyLevelComboBox4.SelectedIndex = -1
 
-                Database.DisableControl(ThirdSectionNumberTextBox)
-                Database.DisableControl(ThirdSectionQuestionTextBox)
-                Database.DisableControl(FillInTheBlanksTextBox)
+                Database.DisableControl(MatchingColumnQuestionTextBox)
+                Database.DisableControl(MatchingColumnAnswerTextBox)
+                Database.DisableControl(MatchingColumnRemarkTextBox)
                 Database.DisableControl(DifficultyLevelComboBox4)
 
-                FillInTheBlanksCheckBox.Enabled = False
-                FillInTheBlanksCheckBox.Checked = False
-                FillInTheBlanksCountComboBox.Enabled = False
+                MatchingColumnSelectedInExamCheckBox.Enabled = False
+                MatchingColumnSelectedInExamCheckBox.Checked = False
+                MatchingColumnUniversityExamComboBox.Enabled = False
                 ThirdSectionDeleteButton.Enabled = False
 
                 'enable the add button so that the next question can be added
@@ -361,7 +361,7 @@ Partial Public Class QuestionBankCreationForm
                 AddButton.Focus()
             Else
                 MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                ThirdSectionNumberTextBox.Focus()
+                MatchingColumnQuestionTextBox.Focus()
             End If
         ElseIf Me.Tag = StringTable.ReadString(108360) Then
 
@@ -369,11 +369,11 @@ Partial Public Class QuestionBankCreationForm
                 MsgBox(StringTable.ReadString(49303), MsgBoxStyle.Information, Database.DialogTitle)
                 FifthSectionQuestionTextBox.Text = Nothing
                 FifthSectionAnswerTextBox.Text = Nothing
-                DescriptiveTypeComboBox.SelectedIndex = -1
+                DescriptiveTypeDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(FifthSectionQuestionTextBox)
                 Database.DisableControl(FifthSectionAnswerTextBox)
-                Database.DisableControl(DescriptiveTypeComboBox)
+                Database.DisableControl(DescriptiveTypeDifficultyComboBox)
 
                 DescriptiveCheckBox.Enabled = False
                 DescriptiveCheckBox.Checked = False
@@ -401,23 +401,23 @@ Partial Public Class QuestionBankCreationForm
                 MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
 
                 'reinitialize the inputs once the question is updated.
-                FirstKeywordTextBox.Text = Nothing
-                FirstSectionAnswerTextBox.Text = Nothing
-                FirstSectionQuestionTextBox.Text = Nothing
-                FirstSectionHintTextBox.Text = Nothing
-                ChoicesTextBox.Text = Nothing
+                MultipleChoiceQuestionTextBox.Text = Nothing
+                AnswerATextBox.Text = Nothing
+                AnswerBTextBox.Text = Nothing
+                AnswerCTextBox.Text = Nothing
+                AnswerDTextBox.Text = Nothing
                 ExplanationTextBox.Text = Nothing
-                DifficultyComboBox.SelectedIndex = -1
-                AnswerComboBox.SelectedIndex = -1
+                MultipleChoiceAnswerComboBox.SelectedIndex = -1
+                MultipleChoiceDifficultyComboBox.SelectedIndex = -1
 
-                Database.DisableControl(FirstKeywordTextBox)
-                Database.DisableControl(FirstSectionAnswerTextBox)
-                Database.DisableControl(FirstSectionQuestionTextBox)
-                Database.DisableControl(FirstSectionHintTextBox)
-                Database.DisableControl(ChoicesTextBox)
+                Database.DisableControl(MultipleChoiceQuestionTextBox)
+                Database.DisableControl(AnswerATextBox)
+                Database.DisableControl(AnswerBTextBox)
+                Database.DisableControl(AnswerCTextBox)
+                Database.DisableControl(AnswerDTextBox)
                 Database.DisableControl(ExplanationTextBox)
-                Database.DisableControl(DifficultyComboBox)
-                Database.DisableControl(AnswerComboBox)
+                Database.DisableControl(MultipleChoiceAnswerComboBox)
+                Database.DisableControl(MultipleChoiceDifficultyComboBox)
 
                 'enable the add button so that the next question can be added
                 AddButton.Enabled = True
@@ -428,19 +428,19 @@ Partial Public Class QuestionBankCreationForm
                 AddButton.Focus()
             Else
                 MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                FirstKeywordTextBox.Focus()
+                MultipleChoiceQuestionTextBox.Focus()
             End If
         ElseIf Me.Tag = StringTable.ReadString(109255) Then
             If _questionBank.UpdateTrueFalseQuestion() Then
                 MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
                 SecondSectionQuestionTextBox.Text = Nothing
-                SecondSectionAnswerTextBox.Text = Nothing
-                MatchingTypeComboBox.SelectedIndex = -1
+                TrueFalseRemarkTextBox.Text = Nothing
+                TrueFalseAnswerComboBox.SelectedIndex = -1
                 DifficultyLevelComboBox2.SelectedIndex = -1
 
                 Database.DisableControl(SecondSectionQuestionTextBox)
-                Database.DisableControl(SecondSectionAnswerTextBox)
-                Database.DisableControl(MatchingTypeComboBox)
+                Database.DisableControl(TrueFalseRemarkTextBox)
+                Database.DisableControl(TrueFalseAnswerComboBox)
                 Database.DisableControl(DifficultyLevelComboBox2)
 
                 'enable the add button so that the next question can be added
@@ -484,14 +484,14 @@ Partial Public Class QuestionBankCreationForm
 
             If _questionBank.UpdateMatchingColumnsQuestion() Then
                 MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
-                ThirdSectionNumberTextBox.Text = Nothing
-                ThirdSectionQuestionTextBox.Text = Nothing
-                FillInTheBlanksTextBox.Text = Nothing
+                MatchingColumnQuestionTextBox.Text = Nothing
+                MatchingColumnAnswerTextBox.Text = Nothing
+                MatchingColumnRemarkTextBox.Text = Nothing
                 DifficultyLevelComboBox4.SelectedIndex = -1
 
-                Database.DisableControl(ThirdSectionNumberTextBox)
-                Database.DisableControl(ThirdSectionQuestionTextBox)
-                Database.DisableControl(FillInTheBlanksTextBox)
+                Database.DisableControl(MatchingColumnQuestionTextBox)
+                Database.DisableControl(MatchingColumnAnswerTextBox)
+                Database.DisableControl(MatchingColumnRemarkTextBox)
                 Database.DisableControl(DifficultyLevelComboBox4)
 
                 'enable the add button so that the next question can be added
@@ -503,7 +503,7 @@ Partial Public Class QuestionBankCreationForm
                 AddButton.Focus()
             Else
                 MsgBox(StringTable.ReadString(109125), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                ThirdSectionNumberTextBox.Focus()
+                MatchingColumnQuestionTextBox.Focus()
             End If
 
         ElseIf Me.Tag = StringTable.ReadString(109406) Then
@@ -512,11 +512,11 @@ Partial Public Class QuestionBankCreationForm
                 MsgBox(StringTable.ReadString(49465), MsgBoxStyle.Information, Database.DialogTitle)
                 FifthSectionQuestionTextBox.Text = Nothing
                 FifthSectionAnswerTextBox.Text = Nothing
-                DescriptiveTypeComboBox.SelectedIndex = -1
+                DescriptiveTypeDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(FifthSectionQuestionTextBox)
                 Database.DisableControl(FifthSectionAnswerTextBox)
-                Database.DisableControl(DescriptiveTypeComboBox)
+                Database.DisableControl(DescriptiveTypeDifficultyComboBox)
 
                 'enable the add button so that the next question can be added
                 AddButton.Enabled = True

@@ -15,7 +15,7 @@ Partial Public Class QuestionBankCreationForm
     Private Sub ValidateAndLoadNextQuestion()
         ' All five filters must have a selection before any table is read. Otherwise the filter
         ' warning at the end is shown.
-        If ChapterComboBox2.SelectedIndex >= 0 And SectionComboBox.SelectedIndex >= 0 And ChapterComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
+        If UniversityNameComboBox.SelectedIndex >= 0 And CourseNameComboBox.SelectedIndex >= 0 And SubjectNameComboBox.SelectedIndex >= 0 And LessonComboBox.SelectedIndex >= 0 And QuestionTypeComboBox.SelectedIndex >= 0 Then
             ' The type is matched on trimmed text. A value matching none of the five branches does
             ' nothing and shows no warning.
             If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73811) Then
@@ -31,28 +31,28 @@ Partial Public Class QuestionBankCreationForm
                 If Database.DataSet.Tables(StringTable.ReadString(18354)).Rows.Count > 0 Then
                     ' Enabled but ReadOnly, so the text can be selected and scrolled while
                     ' browsing without changing the record.
-                    Database.EnableControl(FirstKeywordTextBox)
-                    Database.EnableControl(FirstSectionAnswerTextBox)
-                    Database.EnableControl(FirstSectionQuestionTextBox)
-                    Database.EnableControl(FirstSectionHintTextBox)
-                    Database.EnableControl(ChoicesTextBox)
+                    Database.EnableControl(MultipleChoiceQuestionTextBox)
+                    Database.EnableControl(AnswerATextBox)
+                    Database.EnableControl(AnswerBTextBox)
+                    Database.EnableControl(AnswerCTextBox)
+                    Database.EnableControl(AnswerDTextBox)
                     Database.EnableControl(ExplanationTextBox)
-                    FirstKeywordTextBox.ReadOnly = True
-                    FirstSectionAnswerTextBox.ReadOnly = True
-                    FirstSectionQuestionTextBox.ReadOnly = True
-                    FirstSectionHintTextBox.ReadOnly = True
-                    ChoicesTextBox.ReadOnly = True
+                    MultipleChoiceQuestionTextBox.ReadOnly = True
+                    AnswerATextBox.ReadOnly = True
+                    AnswerBTextBox.ReadOnly = True
+                    AnswerCTextBox.ReadOnly = True
+                    AnswerDTextBox.ReadOnly = True
                     ExplanationTextBox.ReadOnly = True
                     ' ComboBox has no ReadOnly property, so the combos are disabled instead.
-                    Database.DisableControl(DifficultyComboBox)
-                    Database.DisableControl(AnswerComboBox)
+                    Database.DisableControl(MultipleChoiceAnswerComboBox)
+                    Database.DisableControl(MultipleChoiceDifficultyComboBox)
                     ' Clearing first means a failure partway through the reads leaves blank boxes,
                     ' not values from the previously shown record.
-                    FirstKeywordTextBox.Text = Nothing
-                    FirstSectionAnswerTextBox.Text = Nothing
-                    FirstSectionQuestionTextBox.Text = Nothing
-                    FirstSectionHintTextBox.Text = Nothing
-                    ChoicesTextBox.Text = Nothing
+                    MultipleChoiceQuestionTextBox.Text = Nothing
+                    AnswerATextBox.Text = Nothing
+                    AnswerBTextBox.Text = Nothing
+                    AnswerCTextBox.Text = Nothing
+                    AnswerDTextBox.Text = Nothing
                     ExplanationTextBox.Text = Nothing
                     ' The index is zero-based and the shown number one-based: index 0 shows "1".
                     RecordNumberTextBox.Text = CStr(_currentIndex + 1)
@@ -61,20 +61,20 @@ Partial Public Class QuestionBankCreationForm
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54841)))
                     ' DBNull.ToString gives an empty string, so null cells show as blank boxes
                     ' rather than failing.
-                    FirstKeywordTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
-                    FirstSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53924)).ToString.Trim
-                    FirstSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53974)).ToString.Trim
-                    FirstSectionHintTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54024)).ToString.Trim
-                    ChoicesTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54074)).ToString.Trim
+                    MultipleChoiceQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    AnswerATextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53924)).ToString.Trim
+                    AnswerBTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53974)).ToString.Trim
+                    AnswerCTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54024)).ToString.Trim
+                    AnswerDTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54074)).ToString.Trim
                     ExplanationTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
-                    DifficultyComboBox.SelectedItem = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54124)).ToString.Trim
+                    MultipleChoiceAnswerComboBox.SelectedItem = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(54124)).ToString.Trim
                     ' The SelectedValue assignments below all run after this call, so keep new
                     ' ones after it.
                     Call BindDifficultyLevels()
                     ' SelectedValue needs the combo bound with a ValueMember. The raw cell object
                     ' is matched against the bound values, and a value not in the list leaves no
                     ' item selected.
-                    AnswerComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    MultipleChoiceDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     ModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(46448))
                     CategoryComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53939))
                     LevelComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(18354)).Rows(_currentIndex)(StringTable.ReadString(53989))
@@ -105,25 +105,25 @@ Partial Public Class QuestionBankCreationForm
                 End If
                 If Database.DataSet.Tables(StringTable.ReadString(23111)).Rows.Count > 0 Then
                     Database.EnableControl(SecondSectionQuestionTextBox)
-                    Database.EnableControl(SecondSectionAnswerTextBox)
+                    Database.EnableControl(TrueFalseRemarkTextBox)
                     SecondSectionQuestionTextBox.ReadOnly = True
-                    SecondSectionAnswerTextBox.ReadOnly = True
-                    Database.DisableControl(MatchingTypeComboBox)
+                    TrueFalseRemarkTextBox.ReadOnly = True
+                    Database.DisableControl(TrueFalseAnswerComboBox)
                     Database.DisableControl(DifficultyLevelComboBox2)
                     SecondSectionQuestionTextBox.Text = Nothing
-                    SecondSectionAnswerTextBox.Text = Nothing
+                    TrueFalseRemarkTextBox.Text = Nothing
                     RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     ' The ID column key is shared by all five tables, as are several other column
                     ' keys below, though each table maps them to different boxes.
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54841)))
                     SecondSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
-                    SecondSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
+                    TrueFalseRemarkTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
                     ' Index 0 only on an exact match after trimming. Empty or null cells fall to
                     ' index 1, so the combo needs at least two items.
                     If Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim = StringTable.ReadString(107927) Then
-                        MatchingTypeComboBox.SelectedIndex = 0
+                        TrueFalseAnswerComboBox.SelectedIndex = 0
                     Else
-                        MatchingTypeComboBox.SelectedIndex = 1
+                        TrueFalseAnswerComboBox.SelectedIndex = 1
                     End If
                     Call BindDifficultyLevels2()
                     DifficultyLevelComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(51911))
@@ -185,21 +185,21 @@ Partial Public Class QuestionBankCreationForm
                     _currentIndex = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows.Count - 1
                 End If
                 If Database.DataSet.Tables(StringTable.ReadString(23495)).Rows.Count > 0 Then
-                    Database.EnableControl(ThirdSectionNumberTextBox)
-                    Database.EnableControl(ThirdSectionQuestionTextBox)
-                    Database.EnableControl(FillInTheBlanksTextBox)
-                    ThirdSectionNumberTextBox.ReadOnly = True
-                    ThirdSectionQuestionTextBox.ReadOnly = True
-                    FillInTheBlanksTextBox.ReadOnly = True
+                    Database.EnableControl(MatchingColumnQuestionTextBox)
+                    Database.EnableControl(MatchingColumnAnswerTextBox)
+                    Database.EnableControl(MatchingColumnRemarkTextBox)
+                    MatchingColumnQuestionTextBox.ReadOnly = True
+                    MatchingColumnAnswerTextBox.ReadOnly = True
+                    MatchingColumnRemarkTextBox.ReadOnly = True
                     Database.DisableControl(DifficultyLevelComboBox4)
-                    ThirdSectionNumberTextBox.Text = Nothing
-                    ThirdSectionQuestionTextBox.Text = Nothing
-                    FillInTheBlanksTextBox.Text = Nothing
+                    MatchingColumnQuestionTextBox.Text = Nothing
+                    MatchingColumnAnswerTextBox.Text = Nothing
+                    MatchingColumnRemarkTextBox.Text = Nothing
                     RecordNumberTextBox.Text = CStr(_currentIndex + 1)
                     _questionBank.propQuestionID = CInt(Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54841)))
-                    ThirdSectionNumberTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
-                    ThirdSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
-                    FillInTheBlanksTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
+                    MatchingColumnQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
+                    MatchingColumnAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
+                    MatchingColumnRemarkTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
                     Call BindDifficultyLevels4()
                     DifficultyLevelComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     MatchingModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46448))
@@ -227,7 +227,7 @@ Partial Public Class QuestionBankCreationForm
                     Database.EnableControl(FifthSectionAnswerTextBox)
                     FifthSectionQuestionTextBox.ReadOnly = True
                     FifthSectionAnswerTextBox.ReadOnly = True
-                    Database.DisableControl(DescriptiveTypeComboBox)
+                    Database.DisableControl(DescriptiveTypeDifficultyComboBox)
                     FifthSectionQuestionTextBox.Text = Nothing
                     FifthSectionAnswerTextBox.Text = Nothing
                     RecordNumberTextBox.Text = CStr(_currentIndex + 1)
@@ -237,7 +237,7 @@ Partial Public Class QuestionBankCreationForm
                     FifthSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
                     Call BindDifficultyLevels5()
                     ' This takes the column the other branches put into their difficulty combo.
-                    DescriptiveTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    DescriptiveTypeDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     DescriptiveModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46448))
                     DescriptiveAnswerTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(109461))
                     AddButton.Enabled = True
@@ -252,9 +252,9 @@ Partial Public Class QuestionBankCreationForm
 
         Else
             ' The warning covers every missing filter at once, and focus returns to
-            ' ChapterComboBox2, the first one checked.
+            ' UniversityNameComboBox, the first one checked.
             Dim msgRslt = MsgBox(StringTable.ReadString(108083), MsgBoxStyle.Exclamation, Database.DialogTitle)
-            ChapterComboBox2.Focus()
+            UniversityNameComboBox.Focus()
         End If
 
     End Sub

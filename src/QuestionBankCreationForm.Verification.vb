@@ -52,7 +52,7 @@ Partial Public Class QuestionBankCreationForm
         End If
         _questionBank.propVerificationStatus = VerificationStatusComboBox.SelectedIndex
         _questionBank.propVerificationStatusDescription = VerificationDescriptionTextBox.Text.Trim
-        _questionBank.propDifficultyLevel = ValueOf(AnswerComboBox)
+        _questionBank.propDifficultyLevel = ValueOf(MultipleChoiceDifficultyComboBox)
         If _questionBank.UpdateVerificationStatusMultipleChoiceQuestion() Then
             MsgBox("Verification status saved", MsgBoxStyle.Information, Database.DialogTitle)
         Else

@@ -13,7 +13,7 @@ Partial Class QuestionBankCreationForm
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         DataGridViewCellStyle3 = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.ChapterComboBox = New System.Windows.Forms.ComboBox()
+        Me.SubjectNameComboBox = New System.Windows.Forms.ComboBox()
         Me.ChapterButton = New System.Windows.Forms.Button()
         Me.SelectionGroupBox = New System.Windows.Forms.GroupBox()
         Me.MaxQuestionsLabel = New System.Windows.Forms.Label()
@@ -33,10 +33,10 @@ Partial Class QuestionBankCreationForm
         Me.QuestionTypeLabel = New System.Windows.Forms.Label()
         Me.LessonLabel = New System.Windows.Forms.Label()
         Me.SectionButton = New System.Windows.Forms.Button()
-        Me.SectionComboBox = New System.Windows.Forms.ComboBox()
+        Me.CourseNameComboBox = New System.Windows.Forms.ComboBox()
         Me.ChapterLabel = New System.Windows.Forms.Label()
         Me.ChapterButton2 = New System.Windows.Forms.Button()
-        Me.ChapterComboBox2 = New System.Windows.Forms.ComboBox()
+        Me.UniversityNameComboBox = New System.Windows.Forms.ComboBox()
         Me.SectionLabel = New System.Windows.Forms.Label()
         Me.ChapterLabel2 = New System.Windows.Forms.Label()
         Me.NavigationGroupBox = New System.Windows.Forms.GroupBox()
@@ -57,9 +57,9 @@ Partial Class QuestionBankCreationForm
         Me.CategoryLabel = New System.Windows.Forms.Label()
         Me.LevelLabel = New System.Windows.Forms.Label()
         Me.DifficultyLabel = New System.Windows.Forms.Label()
-        Me.DifficultyComboBox = New System.Windows.Forms.ComboBox()
+        Me.MultipleChoiceAnswerComboBox = New System.Windows.Forms.ComboBox()
         Me.AnswerLabel = New System.Windows.Forms.Label()
-        Me.AnswerComboBox = New System.Windows.Forms.ComboBox()
+        Me.MultipleChoiceDifficultyComboBox = New System.Windows.Forms.ComboBox()
         Me.MultipleChoiceTitleLabel = New System.Windows.Forms.Label()
         Me.MultipleChoiceGroupBox = New System.Windows.Forms.GroupBox()
         Me.HintFontSizeComboBox = New System.Windows.Forms.ComboBox()
@@ -71,24 +71,24 @@ Partial Class QuestionBankCreationForm
         Me.FirstSectionDeleteButton = New System.Windows.Forms.Button()
         Me.FirstSectionEnabledCheckBox = New System.Windows.Forms.CheckBox()
         Me.ExplanationTextBox = New System.Windows.Forms.TextBox()
-        Me.ChoicesTextBox = New System.Windows.Forms.TextBox()
-        Me.FirstSectionHintTextBox = New System.Windows.Forms.TextBox()
-        Me.FirstSectionQuestionTextBox = New System.Windows.Forms.TextBox()
-        Me.FirstSectionAnswerTextBox = New System.Windows.Forms.TextBox()
-        Me.FirstKeywordTextBox = New System.Windows.Forms.TextBox()
+        Me.AnswerDTextBox = New System.Windows.Forms.TextBox()
+        Me.AnswerCTextBox = New System.Windows.Forms.TextBox()
+        Me.AnswerBTextBox = New System.Windows.Forms.TextBox()
+        Me.AnswerATextBox = New System.Windows.Forms.TextBox()
+        Me.MultipleChoiceQuestionTextBox = New System.Windows.Forms.TextBox()
         Me.FirstSectionLevelComboBox = New System.Windows.Forms.ComboBox()
         Me.HintFontSizeLabel = New System.Windows.Forms.Label()
         Me.TrueFalseGroupBox = New System.Windows.Forms.GroupBox()
         Me.TrueFalseFontSizeComboBox = New System.Windows.Forms.ComboBox()
         Me.TrueFalseModuleComboBox = New System.Windows.Forms.ComboBox()
-        Me.SecondSectionAnswerTextBox = New System.Windows.Forms.TextBox()
+        Me.TrueFalseRemarkTextBox = New System.Windows.Forms.TextBox()
         Me.TrueFalseFontSizeLabel = New System.Windows.Forms.Label()
         Me.SecondSectionDeleteButton = New System.Windows.Forms.Button()
         Me.SecondSectionEnabledCheckBox = New System.Windows.Forms.CheckBox()
         Me.SecondSectionSubjectComboBox = New System.Windows.Forms.ComboBox()
         Me.TrueFalseTitleLabel = New System.Windows.Forms.Label()
         Me.DifficultyLevelLabel2 = New System.Windows.Forms.Label()
-        Me.MatchingTypeComboBox = New System.Windows.Forms.ComboBox()
+        Me.TrueFalseAnswerComboBox = New System.Windows.Forms.ComboBox()
         Me.MatchingTypeLabel = New System.Windows.Forms.Label()
         Me.DifficultyLevelComboBox2 = New System.Windows.Forms.ComboBox()
         Me.SecondSectionQuestionTextBox = New System.Windows.Forms.TextBox()
@@ -115,13 +115,13 @@ Partial Class QuestionBankCreationForm
         Me.MatchingFontSizeComboBox = New System.Windows.Forms.ComboBox()
         Me.MatchingModuleComboBox = New System.Windows.Forms.ComboBox()
         Me.MatchingColumnsTypeComboBox = New System.Windows.Forms.ComboBox()
-        Me.FillInTheBlanksTextBox = New System.Windows.Forms.TextBox()
+        Me.MatchingColumnRemarkTextBox = New System.Windows.Forms.TextBox()
         Me.MatchingFontSizeLabel = New System.Windows.Forms.Label()
         Me.ThirdSectionDeleteButton = New System.Windows.Forms.Button()
-        Me.FillInTheBlanksCheckBox = New System.Windows.Forms.CheckBox()
-        Me.FillInTheBlanksCountComboBox = New System.Windows.Forms.ComboBox()
-        Me.ThirdSectionQuestionTextBox = New System.Windows.Forms.TextBox()
-        Me.ThirdSectionNumberTextBox = New System.Windows.Forms.TextBox()
+        Me.MatchingColumnSelectedInExamCheckBox = New System.Windows.Forms.CheckBox()
+        Me.MatchingColumnUniversityExamComboBox = New System.Windows.Forms.ComboBox()
+        Me.MatchingColumnAnswerTextBox = New System.Windows.Forms.TextBox()
+        Me.MatchingColumnQuestionTextBox = New System.Windows.Forms.TextBox()
         Me.DescriptiveGroupBox = New System.Windows.Forms.GroupBox()
         Me.DescriptiveModuleComboBox = New System.Windows.Forms.ComboBox()
         Me.DescriptiveAnswerTypeComboBox = New System.Windows.Forms.ComboBox()
@@ -133,7 +133,7 @@ Partial Class QuestionBankCreationForm
         Me.DescriptiveTitleLabel = New System.Windows.Forms.Label()
         Me.DescriptiveQuestionButton = New System.Windows.Forms.Button()
         Me.DescriptiveAnswerButton = New System.Windows.Forms.Button()
-        Me.DescriptiveTypeComboBox = New System.Windows.Forms.ComboBox()
+        Me.DescriptiveTypeDifficultyComboBox = New System.Windows.Forms.ComboBox()
         Me.DescriptiveTypeLabel = New System.Windows.Forms.Label()
         Me.DescriptiveAnswerTypeLabel = New System.Windows.Forms.Label()
         Me.QuestionListGroupBox = New System.Windows.Forms.GroupBox()
@@ -160,15 +160,15 @@ Partial Class QuestionBankCreationForm
         CType(Me.FormSizerLight, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'ChapterComboBox
+        'SubjectNameComboBox
         '
-        Me.ChapterComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChapterComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChapterComboBox.FormattingEnabled = True
-        Me.ChapterComboBox.Location = New System.Drawing.Point(121, 72)
-        Me.ChapterComboBox.Name = App.StringTable.ReadString(69289)
-        Me.ChapterComboBox.Size = New System.Drawing.Size(222, 21)
-        Me.ChapterComboBox.TabIndex = 5
+        Me.SubjectNameComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.SubjectNameComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SubjectNameComboBox.FormattingEnabled = True
+        Me.SubjectNameComboBox.Location = New System.Drawing.Point(121, 72)
+        Me.SubjectNameComboBox.Name = App.StringTable.ReadString(69289)
+        Me.SubjectNameComboBox.Size = New System.Drawing.Size(222, 21)
+        Me.SubjectNameComboBox.TabIndex = 5
         '
         'ChapterButton
         '
@@ -199,12 +199,12 @@ Partial Class QuestionBankCreationForm
         Me.SelectionGroupBox.Controls.Add(Me.QuestionTypeLabel)
         Me.SelectionGroupBox.Controls.Add(Me.LessonLabel)
         Me.SelectionGroupBox.Controls.Add(Me.ChapterButton)
-        Me.SelectionGroupBox.Controls.Add(Me.ChapterComboBox)
+        Me.SelectionGroupBox.Controls.Add(Me.SubjectNameComboBox)
         Me.SelectionGroupBox.Controls.Add(Me.SectionButton)
-        Me.SelectionGroupBox.Controls.Add(Me.SectionComboBox)
+        Me.SelectionGroupBox.Controls.Add(Me.CourseNameComboBox)
         Me.SelectionGroupBox.Controls.Add(Me.ChapterLabel)
         Me.SelectionGroupBox.Controls.Add(Me.ChapterButton2)
-        Me.SelectionGroupBox.Controls.Add(Me.ChapterComboBox2)
+        Me.SelectionGroupBox.Controls.Add(Me.UniversityNameComboBox)
         Me.SelectionGroupBox.Controls.Add(Me.SectionLabel)
         Me.SelectionGroupBox.Controls.Add(Me.ChapterLabel2)
         Me.SelectionGroupBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -395,15 +395,15 @@ Partial Class QuestionBankCreationForm
         Me.SectionButton.Text = App.StringTable.ReadString(49985)
         Me.SectionButton.UseVisualStyleBackColor = True
         '
-        'SectionComboBox
+        'CourseNameComboBox
         '
-        Me.SectionComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.SectionComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.SectionComboBox.FormattingEnabled = True
-        Me.SectionComboBox.Location = New System.Drawing.Point(121, 45)
-        Me.SectionComboBox.Name = App.StringTable.ReadString(69010)
-        Me.SectionComboBox.Size = New System.Drawing.Size(222, 21)
-        Me.SectionComboBox.TabIndex = 3
+        Me.CourseNameComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CourseNameComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CourseNameComboBox.FormattingEnabled = True
+        Me.CourseNameComboBox.Location = New System.Drawing.Point(121, 45)
+        Me.CourseNameComboBox.Name = App.StringTable.ReadString(69010)
+        Me.CourseNameComboBox.Size = New System.Drawing.Size(222, 21)
+        Me.CourseNameComboBox.TabIndex = 3
         '
         'ChapterLabel
         '
@@ -425,16 +425,16 @@ Partial Class QuestionBankCreationForm
         Me.ChapterButton2.Text = App.StringTable.ReadString(49985)
         Me.ChapterButton2.UseVisualStyleBackColor = True
         '
-        'ChapterComboBox2
+        'UniversityNameComboBox
         '
-        Me.ChapterComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChapterComboBox2.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChapterComboBox2.FormattingEnabled = True
-        Me.ChapterComboBox2.Items.AddRange(New Object() {App.StringTable.ReadString(102798)})
-        Me.ChapterComboBox2.Location = New System.Drawing.Point(121, 18)
-        Me.ChapterComboBox2.Name = App.StringTable.ReadString(49988)
-        Me.ChapterComboBox2.Size = New System.Drawing.Size(222, 21)
-        Me.ChapterComboBox2.TabIndex = 1
+        Me.UniversityNameComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.UniversityNameComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.UniversityNameComboBox.FormattingEnabled = True
+        Me.UniversityNameComboBox.Items.AddRange(New Object() {App.StringTable.ReadString(102798)})
+        Me.UniversityNameComboBox.Location = New System.Drawing.Point(121, 18)
+        Me.UniversityNameComboBox.Name = App.StringTable.ReadString(49988)
+        Me.UniversityNameComboBox.Size = New System.Drawing.Size(222, 21)
+        Me.UniversityNameComboBox.TabIndex = 1
         '
         'SectionLabel
         '
@@ -645,17 +645,17 @@ Partial Class QuestionBankCreationForm
         Me.DifficultyLabel.TabIndex = 18
         Me.DifficultyLabel.Text = App.StringTable.ReadString(102923)
         '
-        'DifficultyComboBox
+        'MultipleChoiceAnswerComboBox
         '
-        Me.DifficultyComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.DifficultyComboBox.Enabled = False
-        Me.DifficultyComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DifficultyComboBox.FormattingEnabled = True
-        Me.DifficultyComboBox.Items.AddRange(New Object() {App.StringTable.ReadString(61450), App.StringTable.ReadString(61453), App.StringTable.ReadString(61456), App.StringTable.ReadString(61459)})
-        Me.DifficultyComboBox.Location = New System.Drawing.Point(113, 244)
-        Me.DifficultyComboBox.Name = App.StringTable.ReadString(102956)
-        Me.DifficultyComboBox.Size = New System.Drawing.Size(129, 21)
-        Me.DifficultyComboBox.TabIndex = 18
+        Me.MultipleChoiceAnswerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MultipleChoiceAnswerComboBox.Enabled = False
+        Me.MultipleChoiceAnswerComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MultipleChoiceAnswerComboBox.FormattingEnabled = True
+        Me.MultipleChoiceAnswerComboBox.Items.AddRange(New Object() {App.StringTable.ReadString(61450), App.StringTable.ReadString(61453), App.StringTable.ReadString(61456), App.StringTable.ReadString(61459)})
+        Me.MultipleChoiceAnswerComboBox.Location = New System.Drawing.Point(113, 244)
+        Me.MultipleChoiceAnswerComboBox.Name = App.StringTable.ReadString(102956)
+        Me.MultipleChoiceAnswerComboBox.Size = New System.Drawing.Size(129, 21)
+        Me.MultipleChoiceAnswerComboBox.TabIndex = 18
         '
         'AnswerLabel
         '
@@ -667,16 +667,16 @@ Partial Class QuestionBankCreationForm
         Me.AnswerLabel.TabIndex = 20
         Me.AnswerLabel.Text = App.StringTable.ReadString(103007)
         '
-        'AnswerComboBox
+        'MultipleChoiceDifficultyComboBox
         '
-        Me.AnswerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.AnswerComboBox.Enabled = False
-        Me.AnswerComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnswerComboBox.FormattingEnabled = True
-        Me.AnswerComboBox.Location = New System.Drawing.Point(345, 244)
-        Me.AnswerComboBox.Name = App.StringTable.ReadString(103040)
-        Me.AnswerComboBox.Size = New System.Drawing.Size(151, 21)
-        Me.AnswerComboBox.TabIndex = 19
+        Me.MultipleChoiceDifficultyComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MultipleChoiceDifficultyComboBox.Enabled = False
+        Me.MultipleChoiceDifficultyComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MultipleChoiceDifficultyComboBox.FormattingEnabled = True
+        Me.MultipleChoiceDifficultyComboBox.Location = New System.Drawing.Point(345, 244)
+        Me.MultipleChoiceDifficultyComboBox.Name = App.StringTable.ReadString(103040)
+        Me.MultipleChoiceDifficultyComboBox.Size = New System.Drawing.Size(151, 21)
+        Me.MultipleChoiceDifficultyComboBox.TabIndex = 19
         '
         'MultipleChoiceTitleLabel
         '
@@ -699,16 +699,16 @@ Partial Class QuestionBankCreationForm
         Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstSectionDeleteButton)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstSectionEnabledCheckBox)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.ExplanationTextBox)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.ChoicesTextBox)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstSectionHintTextBox)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstSectionQuestionTextBox)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstSectionAnswerTextBox)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstKeywordTextBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.AnswerDTextBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.AnswerCTextBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.AnswerBTextBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.AnswerATextBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.MultipleChoiceQuestionTextBox)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.MultipleChoiceTitleLabel)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.FirstSectionLevelComboBox)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.AnswerComboBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.MultipleChoiceDifficultyComboBox)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.AnswerLabel)
-        Me.MultipleChoiceGroupBox.Controls.Add(Me.DifficultyComboBox)
+        Me.MultipleChoiceGroupBox.Controls.Add(Me.MultipleChoiceAnswerComboBox)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.DifficultyLabel)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.LevelLabel)
         Me.MultipleChoiceGroupBox.Controls.Add(Me.HintFontSizeLabel)
@@ -817,60 +817,60 @@ Partial Class QuestionBankCreationForm
         Me.ExplanationTextBox.Size = New System.Drawing.Size(653, 35)
         Me.ExplanationTextBox.TabIndex = 23
         '
-        'ChoicesTextBox
+        'AnswerDTextBox
         '
-        Me.ChoicesTextBox.Enabled = False
-        Me.ChoicesTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChoicesTextBox.Location = New System.Drawing.Point(249, 203)
-        Me.ChoicesTextBox.MaxLength = 500
-        Me.ChoicesTextBox.Multiline = True
-        Me.ChoicesTextBox.Name = App.StringTable.ReadString(104071)
-        Me.ChoicesTextBox.Size = New System.Drawing.Size(653, 35)
-        Me.ChoicesTextBox.TabIndex = 17
+        Me.AnswerDTextBox.Enabled = False
+        Me.AnswerDTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AnswerDTextBox.Location = New System.Drawing.Point(249, 203)
+        Me.AnswerDTextBox.MaxLength = 500
+        Me.AnswerDTextBox.Multiline = True
+        Me.AnswerDTextBox.Name = App.StringTable.ReadString(104071)
+        Me.AnswerDTextBox.Size = New System.Drawing.Size(653, 35)
+        Me.AnswerDTextBox.TabIndex = 17
         '
-        'FirstSectionHintTextBox
+        'AnswerCTextBox
         '
-        Me.FirstSectionHintTextBox.Enabled = False
-        Me.FirstSectionHintTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FirstSectionHintTextBox.Location = New System.Drawing.Point(249, 164)
-        Me.FirstSectionHintTextBox.MaxLength = 500
-        Me.FirstSectionHintTextBox.Multiline = True
-        Me.FirstSectionHintTextBox.Name = App.StringTable.ReadString(104092)
-        Me.FirstSectionHintTextBox.Size = New System.Drawing.Size(653, 35)
-        Me.FirstSectionHintTextBox.TabIndex = 16
+        Me.AnswerCTextBox.Enabled = False
+        Me.AnswerCTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AnswerCTextBox.Location = New System.Drawing.Point(249, 164)
+        Me.AnswerCTextBox.MaxLength = 500
+        Me.AnswerCTextBox.Multiline = True
+        Me.AnswerCTextBox.Name = App.StringTable.ReadString(104092)
+        Me.AnswerCTextBox.Size = New System.Drawing.Size(653, 35)
+        Me.AnswerCTextBox.TabIndex = 16
         '
-        'FirstSectionQuestionTextBox
+        'AnswerBTextBox
         '
-        Me.FirstSectionQuestionTextBox.Enabled = False
-        Me.FirstSectionQuestionTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FirstSectionQuestionTextBox.Location = New System.Drawing.Point(249, 126)
-        Me.FirstSectionQuestionTextBox.MaxLength = 500
-        Me.FirstSectionQuestionTextBox.Multiline = True
-        Me.FirstSectionQuestionTextBox.Name = App.StringTable.ReadString(104113)
-        Me.FirstSectionQuestionTextBox.Size = New System.Drawing.Size(653, 35)
-        Me.FirstSectionQuestionTextBox.TabIndex = 15
+        Me.AnswerBTextBox.Enabled = False
+        Me.AnswerBTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AnswerBTextBox.Location = New System.Drawing.Point(249, 126)
+        Me.AnswerBTextBox.MaxLength = 500
+        Me.AnswerBTextBox.Multiline = True
+        Me.AnswerBTextBox.Name = App.StringTable.ReadString(104113)
+        Me.AnswerBTextBox.Size = New System.Drawing.Size(653, 35)
+        Me.AnswerBTextBox.TabIndex = 15
         '
-        'FirstSectionAnswerTextBox
+        'AnswerATextBox
         '
-        Me.FirstSectionAnswerTextBox.Enabled = False
-        Me.FirstSectionAnswerTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FirstSectionAnswerTextBox.Location = New System.Drawing.Point(249, 87)
-        Me.FirstSectionAnswerTextBox.MaxLength = 500
-        Me.FirstSectionAnswerTextBox.Multiline = True
-        Me.FirstSectionAnswerTextBox.Name = App.StringTable.ReadString(104134)
-        Me.FirstSectionAnswerTextBox.Size = New System.Drawing.Size(653, 35)
-        Me.FirstSectionAnswerTextBox.TabIndex = 14
+        Me.AnswerATextBox.Enabled = False
+        Me.AnswerATextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AnswerATextBox.Location = New System.Drawing.Point(249, 87)
+        Me.AnswerATextBox.MaxLength = 500
+        Me.AnswerATextBox.Multiline = True
+        Me.AnswerATextBox.Name = App.StringTable.ReadString(104134)
+        Me.AnswerATextBox.Size = New System.Drawing.Size(653, 35)
+        Me.AnswerATextBox.TabIndex = 14
         '
-        'FirstKeywordTextBox
+        'MultipleChoiceQuestionTextBox
         '
-        Me.FirstKeywordTextBox.Enabled = False
-        Me.FirstKeywordTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(104155), 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FirstKeywordTextBox.Location = New System.Drawing.Point(249, 17)
-        Me.FirstKeywordTextBox.MaxLength = 1000
-        Me.FirstKeywordTextBox.Multiline = True
-        Me.FirstKeywordTextBox.Name = App.StringTable.ReadString(104170)
-        Me.FirstKeywordTextBox.Size = New System.Drawing.Size(655, 66)
-        Me.FirstKeywordTextBox.TabIndex = 13
+        Me.MultipleChoiceQuestionTextBox.Enabled = False
+        Me.MultipleChoiceQuestionTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(104155), 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MultipleChoiceQuestionTextBox.Location = New System.Drawing.Point(249, 17)
+        Me.MultipleChoiceQuestionTextBox.MaxLength = 1000
+        Me.MultipleChoiceQuestionTextBox.Multiline = True
+        Me.MultipleChoiceQuestionTextBox.Name = App.StringTable.ReadString(104170)
+        Me.MultipleChoiceQuestionTextBox.Size = New System.Drawing.Size(655, 66)
+        Me.MultipleChoiceQuestionTextBox.TabIndex = 13
         '
         'FirstSectionLevelComboBox
         '
@@ -897,14 +897,14 @@ Partial Class QuestionBankCreationForm
         '
         Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseFontSizeComboBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseModuleComboBox)
-        Me.TrueFalseGroupBox.Controls.Add(Me.SecondSectionAnswerTextBox)
+        Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseRemarkTextBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseFontSizeLabel)
         Me.TrueFalseGroupBox.Controls.Add(Me.SecondSectionDeleteButton)
         Me.TrueFalseGroupBox.Controls.Add(Me.SecondSectionEnabledCheckBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.SecondSectionSubjectComboBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseTitleLabel)
         Me.TrueFalseGroupBox.Controls.Add(Me.DifficultyLevelLabel2)
-        Me.TrueFalseGroupBox.Controls.Add(Me.MatchingTypeComboBox)
+        Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseAnswerComboBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.MatchingTypeLabel)
         Me.TrueFalseGroupBox.Controls.Add(Me.DifficultyLevelComboBox2)
         Me.TrueFalseGroupBox.Controls.Add(Me.SecondSectionQuestionTextBox)
@@ -937,16 +937,16 @@ Partial Class QuestionBankCreationForm
         Me.TrueFalseModuleComboBox.Size = New System.Drawing.Size(143, 21)
         Me.TrueFalseModuleComboBox.TabIndex = 47
         '
-        'SecondSectionAnswerTextBox
+        'TrueFalseRemarkTextBox
         '
-        Me.SecondSectionAnswerTextBox.Enabled = False
-        Me.SecondSectionAnswerTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.SecondSectionAnswerTextBox.Location = New System.Drawing.Point(259, 255)
-        Me.SecondSectionAnswerTextBox.MaxLength = 1000
-        Me.SecondSectionAnswerTextBox.Multiline = True
-        Me.SecondSectionAnswerTextBox.Name = App.StringTable.ReadString(104494)
-        Me.SecondSectionAnswerTextBox.Size = New System.Drawing.Size(643, 24)
-        Me.SecondSectionAnswerTextBox.TabIndex = 19
+        Me.TrueFalseRemarkTextBox.Enabled = False
+        Me.TrueFalseRemarkTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TrueFalseRemarkTextBox.Location = New System.Drawing.Point(259, 255)
+        Me.TrueFalseRemarkTextBox.MaxLength = 1000
+        Me.TrueFalseRemarkTextBox.Multiline = True
+        Me.TrueFalseRemarkTextBox.Name = App.StringTable.ReadString(104494)
+        Me.TrueFalseRemarkTextBox.Size = New System.Drawing.Size(643, 24)
+        Me.TrueFalseRemarkTextBox.TabIndex = 19
         '
         'TrueFalseFontSizeLabel
         '
@@ -1012,17 +1012,17 @@ Partial Class QuestionBankCreationForm
         Me.DifficultyLevelLabel2.TabIndex = 20
         Me.DifficultyLevelLabel2.Text = App.StringTable.ReadString(103007)
         '
-        'MatchingTypeComboBox
+        'TrueFalseAnswerComboBox
         '
-        Me.MatchingTypeComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.MatchingTypeComboBox.Enabled = False
-        Me.MatchingTypeComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MatchingTypeComboBox.FormattingEnabled = True
-        Me.MatchingTypeComboBox.Items.AddRange(New Object() {App.StringTable.ReadString(104784), App.StringTable.ReadString(104793)})
-        Me.MatchingTypeComboBox.Location = New System.Drawing.Point(99, 232)
-        Me.MatchingTypeComboBox.Name = App.StringTable.ReadString(104804)
-        Me.MatchingTypeComboBox.Size = New System.Drawing.Size(143, 21)
-        Me.MatchingTypeComboBox.TabIndex = 14
+        Me.TrueFalseAnswerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.TrueFalseAnswerComboBox.Enabled = False
+        Me.TrueFalseAnswerComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TrueFalseAnswerComboBox.FormattingEnabled = True
+        Me.TrueFalseAnswerComboBox.Items.AddRange(New Object() {App.StringTable.ReadString(104784), App.StringTable.ReadString(104793)})
+        Me.TrueFalseAnswerComboBox.Location = New System.Drawing.Point(99, 232)
+        Me.TrueFalseAnswerComboBox.Name = App.StringTable.ReadString(104804)
+        Me.TrueFalseAnswerComboBox.Size = New System.Drawing.Size(143, 21)
+        Me.TrueFalseAnswerComboBox.TabIndex = 14
         '
         'MatchingTypeLabel
         '
@@ -1275,17 +1275,17 @@ Partial Class QuestionBankCreationForm
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingFontSizeComboBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingModuleComboBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnsTypeComboBox)
-        Me.MatchingColumnsGroupBox.Controls.Add(Me.FillInTheBlanksTextBox)
+        Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnRemarkTextBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingFontSizeLabel)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.ThirdSectionDeleteButton)
-        Me.MatchingColumnsGroupBox.Controls.Add(Me.FillInTheBlanksCheckBox)
-        Me.MatchingColumnsGroupBox.Controls.Add(Me.FillInTheBlanksCountComboBox)
-        Me.MatchingColumnsGroupBox.Controls.Add(Me.ThirdSectionQuestionTextBox)
+        Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnSelectedInExamCheckBox)
+        Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnUniversityExamComboBox)
+        Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnAnswerTextBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingTitleLabel)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.DifficultyLevelComboBox4)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.DifficultyLevelLabel4)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnsTypeLabel)
-        Me.MatchingColumnsGroupBox.Controls.Add(Me.ThirdSectionNumberTextBox)
+        Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnQuestionTextBox)
         Me.MatchingColumnsGroupBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MatchingColumnsGroupBox.Location = New System.Drawing.Point(37, 260)
         Me.MatchingColumnsGroupBox.Name = App.StringTable.ReadString(106093)
@@ -1326,16 +1326,16 @@ Partial Class QuestionBankCreationForm
         Me.MatchingColumnsTypeComboBox.Size = New System.Drawing.Size(143, 21)
         Me.MatchingColumnsTypeComboBox.TabIndex = 49
         '
-        'FillInTheBlanksTextBox
+        'MatchingColumnRemarkTextBox
         '
-        Me.FillInTheBlanksTextBox.Enabled = False
-        Me.FillInTheBlanksTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FillInTheBlanksTextBox.Location = New System.Drawing.Point(242, 256)
-        Me.FillInTheBlanksTextBox.MaxLength = 1000
-        Me.FillInTheBlanksTextBox.Multiline = True
-        Me.FillInTheBlanksTextBox.Name = App.StringTable.ReadString(106402)
-        Me.FillInTheBlanksTextBox.Size = New System.Drawing.Size(653, 24)
-        Me.FillInTheBlanksTextBox.TabIndex = 19
+        Me.MatchingColumnRemarkTextBox.Enabled = False
+        Me.MatchingColumnRemarkTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MatchingColumnRemarkTextBox.Location = New System.Drawing.Point(242, 256)
+        Me.MatchingColumnRemarkTextBox.MaxLength = 1000
+        Me.MatchingColumnRemarkTextBox.Multiline = True
+        Me.MatchingColumnRemarkTextBox.Name = App.StringTable.ReadString(106402)
+        Me.MatchingColumnRemarkTextBox.Size = New System.Drawing.Size(653, 24)
+        Me.MatchingColumnRemarkTextBox.TabIndex = 19
         '
         'MatchingFontSizeLabel
         '
@@ -1357,51 +1357,51 @@ Partial Class QuestionBankCreationForm
         Me.ThirdSectionDeleteButton.Text = App.StringTable.ReadString(49985)
         Me.ThirdSectionDeleteButton.UseVisualStyleBackColor = True
         '
-        'FillInTheBlanksCheckBox
+        'MatchingColumnSelectedInExamCheckBox
         '
-        Me.FillInTheBlanksCheckBox.AutoSize = True
-        Me.FillInTheBlanksCheckBox.Enabled = False
-        Me.FillInTheBlanksCheckBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FillInTheBlanksCheckBox.Location = New System.Drawing.Point(462, 234)
-        Me.FillInTheBlanksCheckBox.Name = App.StringTable.ReadString(106537)
-        Me.FillInTheBlanksCheckBox.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-        Me.FillInTheBlanksCheckBox.Size = New System.Drawing.Size(183, 17)
-        Me.FillInTheBlanksCheckBox.TabIndex = 16
-        Me.FillInTheBlanksCheckBox.Text = App.StringTable.ReadString(105522)
-        Me.FillInTheBlanksCheckBox.UseVisualStyleBackColor = True
+        Me.MatchingColumnSelectedInExamCheckBox.AutoSize = True
+        Me.MatchingColumnSelectedInExamCheckBox.Enabled = False
+        Me.MatchingColumnSelectedInExamCheckBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MatchingColumnSelectedInExamCheckBox.Location = New System.Drawing.Point(462, 234)
+        Me.MatchingColumnSelectedInExamCheckBox.Name = App.StringTable.ReadString(106537)
+        Me.MatchingColumnSelectedInExamCheckBox.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.MatchingColumnSelectedInExamCheckBox.Size = New System.Drawing.Size(183, 17)
+        Me.MatchingColumnSelectedInExamCheckBox.TabIndex = 16
+        Me.MatchingColumnSelectedInExamCheckBox.Text = App.StringTable.ReadString(105522)
+        Me.MatchingColumnSelectedInExamCheckBox.UseVisualStyleBackColor = True
         '
-        'FillInTheBlanksCountComboBox
+        'MatchingColumnUniversityExamComboBox
         '
-        Me.FillInTheBlanksCountComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.FillInTheBlanksCountComboBox.Enabled = False
-        Me.FillInTheBlanksCountComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FillInTheBlanksCountComboBox.FormattingEnabled = True
-        Me.FillInTheBlanksCountComboBox.Location = New System.Drawing.Point(651, 231)
-        Me.FillInTheBlanksCountComboBox.Name = App.StringTable.ReadString(106620)
-        Me.FillInTheBlanksCountComboBox.Size = New System.Drawing.Size(213, 21)
-        Me.FillInTheBlanksCountComboBox.TabIndex = 17
+        Me.MatchingColumnUniversityExamComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MatchingColumnUniversityExamComboBox.Enabled = False
+        Me.MatchingColumnUniversityExamComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MatchingColumnUniversityExamComboBox.FormattingEnabled = True
+        Me.MatchingColumnUniversityExamComboBox.Location = New System.Drawing.Point(651, 231)
+        Me.MatchingColumnUniversityExamComboBox.Name = App.StringTable.ReadString(106620)
+        Me.MatchingColumnUniversityExamComboBox.Size = New System.Drawing.Size(213, 21)
+        Me.MatchingColumnUniversityExamComboBox.TabIndex = 17
         '
-        'ThirdSectionQuestionTextBox
+        'MatchingColumnAnswerTextBox
         '
-        Me.ThirdSectionQuestionTextBox.Enabled = False
-        Me.ThirdSectionQuestionTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ThirdSectionQuestionTextBox.Location = New System.Drawing.Point(245, 131)
-        Me.ThirdSectionQuestionTextBox.MaxLength = 1000
-        Me.ThirdSectionQuestionTextBox.Multiline = True
-        Me.ThirdSectionQuestionTextBox.Name = App.StringTable.ReadString(106687)
-        Me.ThirdSectionQuestionTextBox.Size = New System.Drawing.Size(657, 95)
-        Me.ThirdSectionQuestionTextBox.TabIndex = 14
+        Me.MatchingColumnAnswerTextBox.Enabled = False
+        Me.MatchingColumnAnswerTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MatchingColumnAnswerTextBox.Location = New System.Drawing.Point(245, 131)
+        Me.MatchingColumnAnswerTextBox.MaxLength = 1000
+        Me.MatchingColumnAnswerTextBox.Multiline = True
+        Me.MatchingColumnAnswerTextBox.Name = App.StringTable.ReadString(106687)
+        Me.MatchingColumnAnswerTextBox.Size = New System.Drawing.Size(657, 95)
+        Me.MatchingColumnAnswerTextBox.TabIndex = 14
         '
-        'ThirdSectionNumberTextBox
+        'MatchingColumnQuestionTextBox
         '
-        Me.ThirdSectionNumberTextBox.Enabled = False
-        Me.ThirdSectionNumberTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ThirdSectionNumberTextBox.Location = New System.Drawing.Point(245, 21)
-        Me.ThirdSectionNumberTextBox.MaxLength = 1000
-        Me.ThirdSectionNumberTextBox.Multiline = True
-        Me.ThirdSectionNumberTextBox.Name = App.StringTable.ReadString(106734)
-        Me.ThirdSectionNumberTextBox.Size = New System.Drawing.Size(657, 105)
-        Me.ThirdSectionNumberTextBox.TabIndex = 13
+        Me.MatchingColumnQuestionTextBox.Enabled = False
+        Me.MatchingColumnQuestionTextBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MatchingColumnQuestionTextBox.Location = New System.Drawing.Point(245, 21)
+        Me.MatchingColumnQuestionTextBox.MaxLength = 1000
+        Me.MatchingColumnQuestionTextBox.Multiline = True
+        Me.MatchingColumnQuestionTextBox.Name = App.StringTable.ReadString(106734)
+        Me.MatchingColumnQuestionTextBox.Size = New System.Drawing.Size(657, 105)
+        Me.MatchingColumnQuestionTextBox.TabIndex = 13
         '
         'DescriptiveGroupBox
         '
@@ -1415,7 +1415,7 @@ Partial Class QuestionBankCreationForm
         Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveTitleLabel)
         Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveQuestionButton)
         Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveAnswerButton)
-        Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveTypeComboBox)
+        Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveTypeDifficultyComboBox)
         Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveTypeLabel)
         Me.DescriptiveGroupBox.Controls.Add(Me.DescriptiveAnswerTypeLabel)
         Me.DescriptiveGroupBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1534,16 +1534,16 @@ Partial Class QuestionBankCreationForm
         Me.DescriptiveAnswerButton.UseVisualStyleBackColor = True
         Me.DescriptiveAnswerButton.Visible = False
         '
-        'DescriptiveTypeComboBox
+        'DescriptiveTypeDifficultyComboBox
         '
-        Me.DescriptiveTypeComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.DescriptiveTypeComboBox.Enabled = False
-        Me.DescriptiveTypeComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DescriptiveTypeComboBox.FormattingEnabled = True
-        Me.DescriptiveTypeComboBox.Location = New System.Drawing.Point(246, 246)
-        Me.DescriptiveTypeComboBox.Name = App.StringTable.ReadString(107502)
-        Me.DescriptiveTypeComboBox.Size = New System.Drawing.Size(183, 24)
-        Me.DescriptiveTypeComboBox.TabIndex = 15
+        Me.DescriptiveTypeDifficultyComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.DescriptiveTypeDifficultyComboBox.Enabled = False
+        Me.DescriptiveTypeDifficultyComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DescriptiveTypeDifficultyComboBox.FormattingEnabled = True
+        Me.DescriptiveTypeDifficultyComboBox.Location = New System.Drawing.Point(246, 246)
+        Me.DescriptiveTypeDifficultyComboBox.Name = App.StringTable.ReadString(107502)
+        Me.DescriptiveTypeDifficultyComboBox.Size = New System.Drawing.Size(183, 24)
+        Me.DescriptiveTypeDifficultyComboBox.TabIndex = 15
         '
         'DescriptiveTypeLabel
         '

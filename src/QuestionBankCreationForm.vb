@@ -31,14 +31,14 @@ Partial Public Class QuestionBankCreationForm
     ''' therefore changes which object raises the form's events. Friend scope lets other code in the
     ''' same assembly reach the controls directly.
     ''' </summary>
-    Friend WithEvents _subjectNameComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents SubjectNameComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _addSubjectButton As System.Windows.Forms.Button
     Friend WithEvents _group1 As System.Windows.Forms.GroupBox
     Friend WithEvents _addCourseButton As System.Windows.Forms.Button
-    Friend WithEvents _courseNameComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents CourseNameComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label4 As System.Windows.Forms.Label
     Friend WithEvents _addUniversityButton As System.Windows.Forms.Button
-    Friend WithEvents _universityNameComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents UniversityNameComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label3 As System.Windows.Forms.Label
     Friend WithEvents _label1 As System.Windows.Forms.Label
     Friend WithEvents _addLessonButton As System.Windows.Forms.Button
@@ -59,14 +59,14 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _label11 As System.Windows.Forms.Label
     Friend WithEvents _label10 As System.Windows.Forms.Label
     Friend WithEvents _label2 As System.Windows.Forms.Label
-    Friend WithEvents _multipleChoiceAnswerComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MultipleChoiceAnswerComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label5 As System.Windows.Forms.Label
-    Friend WithEvents _multipleChoiceDifficultyComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MultipleChoiceDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _multipleChoiceQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _trueFalseQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _trueFalseDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label15 As System.Windows.Forms.Label
-    Friend WithEvents _trueFalseAnswerComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents TrueFalseAnswerComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label16 As System.Windows.Forms.Label
     Friend WithEvents _fillInTheBlanksQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _fillInTheBlanksDifficultyComboBox As System.Windows.Forms.ComboBox
@@ -81,17 +81,17 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _descriptiveTypeQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _button42 As System.Windows.Forms.Button
     Friend WithEvents _button50 As System.Windows.Forms.Button
-    Friend WithEvents _descriptiveTypeDifficultyComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents DescriptiveTypeDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label25 As System.Windows.Forms.Label
     Friend WithEvents _label26 As System.Windows.Forms.Label
-    Friend WithEvents _answerBTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _answerATextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _multipleChoiceQuestionTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _answerDTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _answerCTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerBTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerATextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MultipleChoiceQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerDTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerCTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _trueFalseQuestionTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _matchingColumnAnswerTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _matchingColumnQuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MatchingColumnAnswerTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MatchingColumnQuestionTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _fillInTheBlanksQuestionTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _fillInTheBlanksAnswerTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _descriptiveTypeAnswerTextBox As System.Windows.Forms.TextBox
@@ -99,8 +99,8 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _multipleChoiceSelectedInExamCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents _trueFalseSelectedInExamCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents _trueFalseUniversityExamComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _matchingColumnSelectedInExamCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _matchingColumnUniversityExamComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MatchingColumnSelectedInExamCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents MatchingColumnUniversityExamComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _fillInTheBlanksSelectedInExamCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents _fillInTheBlanksUniversityExamComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _descriptiveTypeSelectedInExamCheckBox As System.Windows.Forms.CheckBox
@@ -113,9 +113,9 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents _addDescriptiveTypeUniversityExamButton As System.Windows.Forms.Button
     Friend WithEvents _multipleChoiceRemarkTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _label12 As System.Windows.Forms.Label
-    Friend WithEvents _trueFalseRemarkTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TrueFalseRemarkTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _label13 As System.Windows.Forms.Label
-    Friend WithEvents _matchingColumnRemarkTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MatchingColumnRemarkTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _label14 As System.Windows.Forms.Label
     Friend WithEvents _fillInTheBlanksRemarkTextBox As System.Windows.Forms.TextBox
     Friend WithEvents _label17 As System.Windows.Forms.Label

@@ -68,11 +68,11 @@ Public Class QuestionBankTests
         subjects.Columns.Add("SubjectID", GetType(Integer))
         subjects.Columns.Add("SubjectName")
         subjects.Rows.Add(77, "Subject")
-        form.ChapterComboBox.DisplayMember = "SubjectName"
-        form.ChapterComboBox.ValueMember = "SubjectID"
-        form.ChapterComboBox.DataSource = subjects
+        form.SubjectNameComboBox.DisplayMember = "SubjectName"
+        form.SubjectNameComboBox.ValueMember = "SubjectID"
+        form.SubjectNameComboBox.DataSource = subjects
         ' The lessons are listed; the question types that are bound next stop at their hidden table.
-        Dim picked = Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ChapterComboBox, {EventArgs.Empty})
+        Dim picked = Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.SubjectNameComboBox, {EventArgs.Empty})
         Assert.That(picked, Throws.InnerException.With.Property("StackTrace").Contains("BindQuestionTypes"))
         Assert.That(form.LessonComboBox.Items.Cast(Of DataRowView).Select(Function(r) r("LessonName")), Iz.EqualTo({"First", "Second"}))
         form.Close()
