@@ -103,7 +103,7 @@ Partial Public Class QuestionBankCreationForm
     ''' The index is set to a fixed negative value, not 0, before the load call. No 0-based position
     ''' is negative, so it cannot match a real question.
     ''' </summary>
-    Private Sub ResetQuestionIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles MoveLastButton.Click
+    Private Sub MoveLastButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MoveLastButton.Click
         _currentIndex = -111
         ValidateAndLoadNextQuestion()
 
@@ -129,7 +129,7 @@ Partial Public Class QuestionBankCreationForm
     ''' The difficulty list is rebound every time the field gains focus, then opened so a choice can
     ''' be made without the mouse.
     ''' </summary>
-    Private Sub OnMultipleChoiceTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox2.Enter
+    Private Sub DifficultyLevelComboBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox2.Enter
         BindDifficultyLevels2()
         DifficultyLevelComboBox2.DroppedDown = True
 
@@ -139,25 +139,25 @@ Partial Public Class QuestionBankCreationForm
     ''' My.Forms.MDIParentFormNew creates the default instance if none exists yet. Activating it happens
     ''' before the list is bound and opened.
     ''' </summary>
-    Private Sub OnMultipleChoiceOptionsEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MultipleChoiceDifficultyComboBox.Enter
+    Private Sub MultipleChoiceDifficultyComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MultipleChoiceDifficultyComboBox.Enter
         My.Forms.MDIParentFormNew.Activate()
         BindDifficultyLevels()
         MultipleChoiceDifficultyComboBox.DroppedDown = True
 
     End Sub
 
-    Private Sub OnTrueFalseTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox3.Enter
+    Private Sub DifficultyLevelComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox3.Enter
         BindDifficultyLevels3()
         DifficultyLevelComboBox3.DroppedDown = True
 
     End Sub
 
-    Private Sub OnFillInTheBlanksTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox4.Enter
+    Private Sub DifficultyLevelComboBox4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox4.Enter
         BindDifficultyLevels4()
         DifficultyLevelComboBox4.DroppedDown = True
     End Sub
 
-    Private Sub OnDescriptiveTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveTypeDifficultyComboBox.Enter
+    Private Sub DescriptiveTypeDifficultyComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveTypeDifficultyComboBox.Enter
         BindDifficultyLevels5()
         DescriptiveTypeDifficultyComboBox.DroppedDown = True
     End Sub
@@ -166,7 +166,7 @@ Partial Public Class QuestionBankCreationForm
     ''' Enter moves to the next field and Space opens a list. e.Handled is not set, so the key still
     ''' reaches the control that raised the event.
     ''' </summary>
-    Private Sub OnMultipleChoiceCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MultipleChoiceDifficultyComboBox.KeyDown
+    Private Sub MultipleChoiceDifficultyComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MultipleChoiceDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FirstSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -174,7 +174,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnTrueFalseCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox2.KeyDown
+    Private Sub DifficultyLevelComboBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
             SecondSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -182,7 +182,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnFillInTheBlanksCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox3.KeyDown
+    Private Sub DifficultyLevelComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             FourthSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -190,7 +190,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingColumnsCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox4.KeyDown
+    Private Sub DifficultyLevelComboBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
             MatchingColumnSelectedInExamCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -198,7 +198,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnDescriptiveCheckKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveTypeDifficultyComboBox.KeyDown
+    Private Sub DescriptiveTypeDifficultyComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveTypeDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             DescriptiveCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -206,11 +206,11 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingTypeEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrueFalseAnswerComboBox.Enter
+    Private Sub TrueFalseAnswerComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrueFalseAnswerComboBox.Enter
         TrueFalseAnswerComboBox.DroppedDown = True
     End Sub
 
-    Private Sub OnMultipleChoiceTypeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TrueFalseAnswerComboBox.KeyDown
+    Private Sub TrueFalseAnswerComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TrueFalseAnswerComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             DifficultyLevelComboBox2.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -256,7 +256,7 @@ Partial Public Class QuestionBankCreationForm
         BindUniversityExams()
     End Sub
 
-    Private Sub OnMultipleChoiceCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirstSectionLevelComboBox.KeyDown
+    Private Sub FirstSectionLevelComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirstSectionLevelComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             ExplanationTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -269,7 +269,7 @@ Partial Public Class QuestionBankCreationForm
     ''' OnMultipleChoiceCheckChanged keeps that combo disabled then, and a disabled control cannot
     ''' take focus.
     ''' </summary>
-    Private Sub OnMultipleChoiceAnswerKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirstSectionEnabledCheckBox.KeyDown
+    Private Sub FirstSectionEnabledCheckBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FirstSectionEnabledCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If FirstSectionEnabledCheckBox.Checked = True Then
                     FirstSectionLevelComboBox.Focus()
@@ -282,7 +282,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' Rebinding after the modal dialog shows any edits made in it.
     ''' </summary>
-    Private Sub OnEditQuestionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdSectionDeleteButton.Click
+    Private Sub ThirdSectionDeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdSectionDeleteButton.Click
         My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
@@ -290,7 +290,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' The exam list is rebound whether or not a question was added.
     ''' </summary>
-    Private Sub OnAddQuestionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthSectionDeleteButton.Click
+    Private Sub FourthSectionDeleteButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthSectionDeleteButton.Click
         Dim dr As DialogResult = My.Forms.ExamNameMasterForm.ShowDialog()
         BindUniversityExams()
     End Sub
@@ -306,7 +306,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' The same skip rule applies: the subject combo is disabled while its checkbox is unchecked.
     ''' </summary>
-    Private Sub OnTrueFalseCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SecondSectionEnabledCheckBox.KeyDown
+    Private Sub SecondSectionEnabledCheckBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SecondSectionEnabledCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If SecondSectionEnabledCheckBox.Checked = True Then
                     SecondSectionSubjectComboBox.Focus()
@@ -321,7 +321,7 @@ Partial Public Class QuestionBankCreationForm
         BindUniversityExams()
     End Sub
 
-    Private Sub OnFillInTheBlanksKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnSelectedInExamCheckBox.KeyDown
+    Private Sub MatchingColumnSelectedInExamCheckBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnSelectedInExamCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If MatchingColumnSelectedInExamCheckBox.Checked = True Then
                     MatchingColumnUniversityExamComboBox.Focus()
@@ -331,7 +331,7 @@ Partial Public Class QuestionBankCreationForm
             End If
     End Sub
 
-    Private Sub OnFillInTheBlanksTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnUniversityExamComboBox.KeyDown
+    Private Sub MatchingColumnUniversityExamComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnUniversityExamComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             MatchingColumnRemarkTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -339,7 +339,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingColumnsKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FourthSectionLevelComboBox.KeyDown
+    Private Sub FourthSectionLevelComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FourthSectionLevelComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FourthSectionHintTextBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
@@ -347,7 +347,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnMatchingColumnsCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthSectionEnabledCheckBox.CheckedChanged
+    Private Sub FourthSectionEnabledCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthSectionEnabledCheckBox.CheckedChanged
         If FourthSectionEnabledCheckBox.Checked = True Then
             FourthSectionLevelComboBox.Enabled = True
         Else
@@ -358,7 +358,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' The same skip rule applies to the fourth section's level combo.
     ''' </summary>
-    Private Sub OnMatchingColumnsCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FourthSectionEnabledCheckBox.KeyDown
+    Private Sub FourthSectionEnabledCheckBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FourthSectionEnabledCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If FourthSectionEnabledCheckBox.Checked = True Then
                     FourthSectionLevelComboBox.Focus()
@@ -376,7 +376,7 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub OnFillInTheBlanksCheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchingColumnSelectedInExamCheckBox.CheckedChanged
+    Private Sub MatchingColumnSelectedInExamCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchingColumnSelectedInExamCheckBox.CheckedChanged
         If MatchingColumnSelectedInExamCheckBox.Checked = True Then
             MatchingColumnUniversityExamComboBox.Enabled = True
         Else
@@ -395,7 +395,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' When the checkbox is unchecked, Enter goes straight to the Create button.
     ''' </summary>
-    Private Sub OnDescriptiveCountKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveCheckBox.KeyDown
+    Private Sub DescriptiveCheckBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescriptiveCheckBox.KeyDown
             If e.KeyCode = Keys.Enter Then
                 If DescriptiveCheckBox.Checked = True Then
                     DescriptiveCountComboBox.Focus()

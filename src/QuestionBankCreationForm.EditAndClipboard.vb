@@ -133,7 +133,7 @@ Partial Public Class QuestionBankCreationForm
 
     End Sub
 
-    Private Sub LoadQuestionsForLesson2(sender As System.Object, e As System.EventArgs) Handles ShowAllQuestionsButton.Click
+    Private Sub ShowAllQuestionsButton_Click(sender As System.Object, e As System.EventArgs) Handles ShowAllQuestionsButton.Click
         ShowSelectedQuestionGroup()
         ' The lesson ID must be set before the select calls, because those calls load by the
         ' current lesson.

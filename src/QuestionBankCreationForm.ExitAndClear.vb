@@ -27,7 +27,7 @@ Partial Public Class QuestionBankCreationForm
     ''' <summary>
     ''' Closing the form also ends this screen's entry session. No save happens on this path.
     ''' </summary>
-    Private Sub OnCancelClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
+    Private Sub ExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
         Me.Close()
     End Sub
     ''' <summary>
