@@ -194,7 +194,7 @@ nononono:
         End If
     End Sub
 
-    Private Sub ExamNameMasterForm_KeyDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub ExamNameMasterForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If (e.KeyCode = Windows.Forms.Keys.Escape) Then
             BtnCancel.PerformClick()
         End If
@@ -203,7 +203,7 @@ nononono:
     ''' <summary>
     ''' Enter saves and Escape cancels without leaving the box.
     ''' </summary>
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _txtExamName.KeyDown
+    Private Sub TxtExamName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _txtExamName.KeyDown
         If e.KeyCode = Keys.Enter Then
             BtnSave.PerformClick()
         ElseIf e.KeyCode = Keys.Escape Then

@@ -123,7 +123,7 @@ Public Class LoginForm
         Application.Exit()
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpLabel.Click
+    Private Sub HelpLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpLabel.Click
         Dim result As DialogResult = ForgotPasswordFrm.ShowDialog
     End Sub
 

@@ -129,9 +129,9 @@ Partial Public Class QuestionBankCreationForm
     ''' The difficulty list is rebound every time the field gains focus, then opened so a choice can
     ''' be made without the mouse.
     ''' </summary>
-    Private Sub DifficultyLevelComboBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox2.Enter
-        BindDifficultyLevels2()
-        DifficultyLevelComboBox2.DroppedDown = True
+    Private Sub TrueFalseDifficultyComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrueFalseDifficultyComboBox.Enter
+        BindTrueFalseDifficultyLevels()
+        TrueFalseDifficultyComboBox.DroppedDown = True
 
     End Sub
 
@@ -146,19 +146,19 @@ Partial Public Class QuestionBankCreationForm
 
     End Sub
 
-    Private Sub DifficultyLevelComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox3.Enter
-        BindDifficultyLevels3()
-        DifficultyLevelComboBox3.DroppedDown = True
+    Private Sub FillInTheBlanksDifficultyComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles FillInTheBlanksDifficultyComboBox.Enter
+        BindFillInTheBlanksDifficultyLevels()
+        FillInTheBlanksDifficultyComboBox.DroppedDown = True
 
     End Sub
 
-    Private Sub DifficultyLevelComboBox4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DifficultyLevelComboBox4.Enter
-        BindDifficultyLevels4()
-        DifficultyLevelComboBox4.DroppedDown = True
+    Private Sub MatchingColumnDifficultyComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MatchingColumnDifficultyComboBox.Enter
+        BindMatchingColumnDifficultyLevels()
+        MatchingColumnDifficultyComboBox.DroppedDown = True
     End Sub
 
     Private Sub DescriptiveTypeDifficultyComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescriptiveTypeDifficultyComboBox.Enter
-        BindDifficultyLevels5()
+        BindDescriptiveTypeDifficultyLevels()
         DescriptiveTypeDifficultyComboBox.DroppedDown = True
     End Sub
 
@@ -174,27 +174,27 @@ Partial Public Class QuestionBankCreationForm
         End If
     End Sub
 
-    Private Sub DifficultyLevelComboBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox2.KeyDown
+    Private Sub TrueFalseDifficultyComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TrueFalseDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             SecondSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            DifficultyLevelComboBox2.DroppedDown = True
+            TrueFalseDifficultyComboBox.DroppedDown = True
         End If
     End Sub
 
-    Private Sub DifficultyLevelComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox3.KeyDown
+    Private Sub FillInTheBlanksDifficultyComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FillInTheBlanksDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             FourthSectionEnabledCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            DifficultyLevelComboBox3.DroppedDown = True
+            FillInTheBlanksDifficultyComboBox.DroppedDown = True
         End If
     End Sub
 
-    Private Sub DifficultyLevelComboBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DifficultyLevelComboBox4.KeyDown
+    Private Sub MatchingColumnDifficultyComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MatchingColumnDifficultyComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             MatchingColumnSelectedInExamCheckBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
-            DifficultyLevelComboBox4.DroppedDown = True
+            MatchingColumnDifficultyComboBox.DroppedDown = True
         End If
     End Sub
 
@@ -212,7 +212,7 @@ Partial Public Class QuestionBankCreationForm
 
     Private Sub TrueFalseAnswerComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TrueFalseAnswerComboBox.KeyDown
         If e.KeyCode = Keys.Enter Then
-            DifficultyLevelComboBox2.Focus()
+            TrueFalseDifficultyComboBox.Focus()
         ElseIf e.KeyCode = Keys.Space Then
             TrueFalseAnswerComboBox.DroppedDown = True
         End If

@@ -61,7 +61,7 @@ Partial Public Class QuestionBankCreationForm
             App.Database.EnableControl(SecondSectionQuestionTextBox)
             App.Database.EnableControl(TrueFalseAnswerComboBox)
             App.Database.EnableControl(TrueFalseRemarkTextBox)
-            App.Database.EnableControl(DifficultyLevelComboBox2)
+            App.Database.EnableControl(TrueFalseDifficultyComboBox)
 
             SecondSectionEnabledCheckBox.Enabled = True
             SecondSectionDeleteButton.Enabled = True
@@ -76,7 +76,7 @@ Partial Public Class QuestionBankCreationForm
             App.Database.EnableControl(FourthSectionQuestionTextBox)
             App.Database.EnableControl(FourthSectionAnswerTextBox)
             App.Database.EnableControl(FourthSectionHintTextBox)
-            App.Database.EnableControl(DifficultyLevelComboBox3)
+            App.Database.EnableControl(FillInTheBlanksDifficultyComboBox)
 
             FourthSectionEnabledCheckBox.Enabled = True
 
@@ -93,7 +93,7 @@ Partial Public Class QuestionBankCreationForm
             App.Database.EnableControl(MatchingColumnQuestionTextBox)
             App.Database.EnableControl(MatchingColumnAnswerTextBox)
             App.Database.EnableControl(MatchingColumnRemarkTextBox)
-            App.Database.EnableControl(DifficultyLevelComboBox4)
+            App.Database.EnableControl(MatchingColumnDifficultyComboBox)
 
             MatchingColumnSelectedInExamCheckBox.Enabled = True
             ThirdSectionDeleteButton.Enabled = True

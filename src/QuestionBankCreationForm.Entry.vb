@@ -20,7 +20,7 @@ Partial Public Class QuestionBankCreationForm
     ''' Copies the open section's question, answers, remark, languages, difficulty, university exam and
     ''' lesson into the data class before it is inserted or updated.
     ''' </summary>
-    Private Sub pictureButtonHandlerOnNext()
+    Private Sub CopyEntryToQuestionBank()
         _questionBank.propLessonID = ValueOf(LessonComboBox)
         Dim kind As String = QuestionTypeComboBox.Text.Trim
         If kind = StringTable.ReadString(73811) Then
@@ -45,7 +45,7 @@ Partial Public Class QuestionBankCreationForm
             _questionBank.propRemark = TrueFalseRemarkTextBox.Text.Trim
             _questionBank.propQuestionLanguageID = ValueOf(TrueFalseModuleComboBox)
             _questionBank.propRemarkLanguageID = ValueOf(TrueFalseFontSizeComboBox)
-            _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox2)
+            _questionBank.propDifficultyLevel = ValueOf(TrueFalseDifficultyComboBox)
             _questionBank.propUniversityExamID = ExamOf(SecondSectionEnabledCheckBox, SecondSectionSubjectComboBox)
         ElseIf kind = StringTable.ReadString(107933) Then
             _questionBank.propFillInTheBlankQuestion = FourthSectionQuestionTextBox.Text.Trim
@@ -54,7 +54,7 @@ Partial Public Class QuestionBankCreationForm
             _questionBank.propQuestionLanguageID = ValueOf(FillInTheBlanksModuleComboBox)
             _questionBank.propBlankAnswerLanguageID = ValueOf(FillInTheBlanksTypeComboBox)
             _questionBank.propRemarkLanguageID = ValueOf(FillInTheBlanksFontSizeComboBox)
-            _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox3)
+            _questionBank.propDifficultyLevel = ValueOf(FillInTheBlanksDifficultyComboBox)
             _questionBank.propUniversityExamID = ExamOf(FourthSectionEnabledCheckBox, FourthSectionLevelComboBox)
         ElseIf kind = StringTable.ReadString(73863) Then
             _questionBank.propMatchingColumnQuestion = MatchingColumnQuestionTextBox.Text.Trim
@@ -63,7 +63,7 @@ Partial Public Class QuestionBankCreationForm
             _questionBank.propQuestionLanguageID = ValueOf(MatchingModuleComboBox)
             _questionBank.propMatchingAnswerLanguageID = ValueOf(MatchingColumnsTypeComboBox)
             _questionBank.propRemarkLanguageID = ValueOf(MatchingFontSizeComboBox)
-            _questionBank.propDifficultyLevel = ValueOf(DifficultyLevelComboBox4)
+            _questionBank.propDifficultyLevel = ValueOf(MatchingColumnDifficultyComboBox)
             _questionBank.propUniversityExamID = ExamOf(MatchingColumnSelectedInExamCheckBox, MatchingColumnUniversityExamComboBox)
         ElseIf kind = StringTable.ReadString(73929) Then
             _questionBank.propDescriptiveQuestion = FifthSectionQuestionTextBox.Text.Trim

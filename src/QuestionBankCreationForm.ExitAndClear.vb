@@ -57,32 +57,32 @@ Partial Public Class QuestionBankCreationForm
         ' Second section follows the same pattern as the first: clear, untick and disable, then
         ' lock.
         SecondSectionQuestionTextBox.Text = Nothing : TrueFalseAnswerComboBox.SelectedIndex = -1
-        TrueFalseRemarkTextBox.Text = Nothing : DifficultyLevelComboBox2.SelectedIndex = -1
+        TrueFalseRemarkTextBox.Text = Nothing : TrueFalseDifficultyComboBox.SelectedIndex = -1
         SecondSectionEnabledCheckBox.Enabled = False : SecondSectionEnabledCheckBox.Checked = False
         SecondSectionDeleteButton.Enabled = False
 
         Call App.Database.DisableControl(SecondSectionQuestionTextBox) : Call App.Database.DisableControl(TrueFalseAnswerComboBox)
-        Call App.Database.DisableControl(TrueFalseRemarkTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox2)
+        Call App.Database.DisableControl(TrueFalseRemarkTextBox) : Call App.Database.DisableControl(TrueFalseDifficultyComboBox)
         Call App.Database.DisableControl(SecondSectionSubjectComboBox)
 
         ' Third section follows the same pattern.
         MatchingColumnQuestionTextBox.Text = Nothing : MatchingColumnAnswerTextBox.Text = Nothing
-        MatchingColumnRemarkTextBox.Text = Nothing : DifficultyLevelComboBox4.SelectedIndex = -1
+        MatchingColumnRemarkTextBox.Text = Nothing : MatchingColumnDifficultyComboBox.SelectedIndex = -1
         MatchingColumnSelectedInExamCheckBox.Enabled = False : MatchingColumnSelectedInExamCheckBox.Checked = False
         ThirdSectionDeleteButton.Enabled = False
 
         Call App.Database.DisableControl(MatchingColumnQuestionTextBox) : Call App.Database.DisableControl(MatchingColumnAnswerTextBox)
-        Call App.Database.DisableControl(MatchingColumnRemarkTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox4)
+        Call App.Database.DisableControl(MatchingColumnRemarkTextBox) : Call App.Database.DisableControl(MatchingColumnDifficultyComboBox)
         Call App.Database.DisableControl(MatchingColumnUniversityExamComboBox)
 
         ' Fourth section follows the same pattern.
         FourthSectionQuestionTextBox.Text = Nothing : FourthSectionAnswerTextBox.Text = Nothing
-        FourthSectionHintTextBox.Text = Nothing : DifficultyLevelComboBox3.SelectedIndex = -1
+        FourthSectionHintTextBox.Text = Nothing : FillInTheBlanksDifficultyComboBox.SelectedIndex = -1
         FourthSectionEnabledCheckBox.Enabled = False : FourthSectionEnabledCheckBox.Checked = False
         FourthSectionDeleteButton.Enabled = False
 
         Call App.Database.DisableControl(FourthSectionQuestionTextBox) : Call App.Database.DisableControl(FourthSectionAnswerTextBox)
-        Call App.Database.DisableControl(FourthSectionHintTextBox) : Call App.Database.DisableControl(DifficultyLevelComboBox3)
+        Call App.Database.DisableControl(FourthSectionHintTextBox) : Call App.Database.DisableControl(FillInTheBlanksDifficultyComboBox)
         Call App.Database.DisableControl(FourthSectionLevelComboBox)
 
         ' Fifth section follows the same pattern. It has no hint field, so only the question,

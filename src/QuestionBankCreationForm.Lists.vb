@@ -6,9 +6,6 @@ Partial Public Class QuestionBankCreationForm
 
     Friend WithEvents QuestionTypeComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents LessonComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents DifficultyLevelComboBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents DifficultyLevelComboBox3 As System.Windows.Forms.ComboBox
-    Friend WithEvents DifficultyLevelComboBox4 As System.Windows.Forms.ComboBox
     Friend WithEvents FirstSectionLevelComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents SecondSectionSubjectComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents FourthSectionLevelComboBox As System.Windows.Forms.ComboBox
@@ -113,30 +110,30 @@ Partial Public Class QuestionBankCreationForm
         MultipleChoiceDifficultyComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
 
     End Sub
-    Private Sub BindDifficultyLevels2()
+    Private Sub BindTrueFalseDifficultyLevels()
 
         Dim result As Boolean
         result = _difficultyLevelMaster.selectDifficultyLevels()
-        DifficultyLevelComboBox2.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
-        DifficultyLevelComboBox2.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
-        DifficultyLevelComboBox2.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
+        TrueFalseDifficultyComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
+        TrueFalseDifficultyComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
+        TrueFalseDifficultyComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
 
     End Sub
-    Private Sub BindDifficultyLevels3()
+    Private Sub BindFillInTheBlanksDifficultyLevels()
         Dim result As Boolean
         result = _difficultyLevelMaster.selectDifficultyLevels()
-        DifficultyLevelComboBox3.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
-        DifficultyLevelComboBox3.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
-        DifficultyLevelComboBox3.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
+        FillInTheBlanksDifficultyComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
+        FillInTheBlanksDifficultyComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
+        FillInTheBlanksDifficultyComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
     End Sub
-    Private Sub BindDifficultyLevels4()
+    Private Sub BindMatchingColumnDifficultyLevels()
         Dim result As Boolean
         result = _difficultyLevelMaster.selectDifficultyLevels()
-        DifficultyLevelComboBox4.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
-        DifficultyLevelComboBox4.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
-        DifficultyLevelComboBox4.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
+        MatchingColumnDifficultyComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim
+        MatchingColumnDifficultyComboBox.ValueMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(0).ToString
+        MatchingColumnDifficultyComboBox.DataSource = App.Database.DataSet.Tables(App.StringTable.ReadString(4515))
     End Sub
-    Private Sub BindDifficultyLevels5()
+    Private Sub BindDescriptiveTypeDifficultyLevels()
         Dim result As Boolean
         result = _difficultyLevelMaster.selectDifficultyLevels()
         DescriptiveTypeDifficultyComboBox.DisplayMember = App.Database.DataSet.Tables(App.StringTable.ReadString(4515)).Columns(1).ToString.Trim

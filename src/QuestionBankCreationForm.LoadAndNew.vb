@@ -83,7 +83,7 @@ Partial Public Class QuestionBankCreationForm
             Database.EnableControl(SecondSectionQuestionTextBox)
             Database.EnableControl(TrueFalseAnswerComboBox)
             Database.EnableControl(TrueFalseRemarkTextBox)
-            Database.EnableControl(DifficultyLevelComboBox2)
+            Database.EnableControl(TrueFalseDifficultyComboBox)
             SecondSectionEnabledCheckBox.Enabled = True
             SecondSectionDeleteButton.Enabled = True
             SecondSectionQuestionTextBox.ReadOnly = False
@@ -95,7 +95,7 @@ Partial Public Class QuestionBankCreationForm
             Database.EnableControl(FourthSectionQuestionTextBox)
             Database.EnableControl(FourthSectionAnswerTextBox)
             Database.EnableControl(FourthSectionHintTextBox)
-            Database.EnableControl(DifficultyLevelComboBox3)
+            Database.EnableControl(FillInTheBlanksDifficultyComboBox)
             FourthSectionEnabledCheckBox.Enabled = True
             FourthSectionQuestionTextBox.ReadOnly = False
             FourthSectionAnswerTextBox.ReadOnly = False
@@ -109,7 +109,7 @@ Partial Public Class QuestionBankCreationForm
             Database.EnableControl(MatchingColumnQuestionTextBox)
             Database.EnableControl(MatchingColumnAnswerTextBox)
             Database.EnableControl(MatchingColumnRemarkTextBox)
-            Database.EnableControl(DifficultyLevelComboBox4)
+            Database.EnableControl(MatchingColumnDifficultyComboBox)
             MatchingColumnSelectedInExamCheckBox.Enabled = True
             ThirdSectionDeleteButton.Enabled = True
             MatchingColumnQuestionTextBox.ReadOnly = False

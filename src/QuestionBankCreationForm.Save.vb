@@ -68,7 +68,7 @@ Partial Public Class QuestionBankCreationForm
 
                 ' Runs only after every check for this kind has passed, and always before the save
                 ' below.
-                pictureButtonHandlerOnNext()
+                CopyEntryToQuestionBank()
             End If
 
 
@@ -86,13 +86,13 @@ Partial Public Class QuestionBankCreationForm
                     TrueFalseAnswerComboBox.Focus()
                     Exit Sub
                 End If
-                If DifficultyLevelComboBox2.SelectedIndex < 0 Then
+                If TrueFalseDifficultyComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    DifficultyLevelComboBox2.Focus()
+                    TrueFalseDifficultyComboBox.Focus()
                     Exit Sub
                 End If
 
-                pictureButtonHandlerOnNext()
+                CopyEntryToQuestionBank()
             End If
 
             ' The hint is optional for this kind. The question, the answer and the difficulty are
@@ -110,13 +110,13 @@ Partial Public Class QuestionBankCreationForm
                     FourthSectionAnswerTextBox.Focus()
                     Exit Sub
                 End If
-                If DifficultyLevelComboBox3.SelectedIndex < 0 Then
+                If FillInTheBlanksDifficultyComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    DifficultyLevelComboBox3.Focus()
+                    FillInTheBlanksDifficultyComboBox.Focus()
                     Exit Sub
                 End If
 
-                pictureButtonHandlerOnNext()
+                CopyEntryToQuestionBank()
             End If
 
             If QuestionTypeComboBox.Text.Trim = StringTable.ReadString(73863) Then
@@ -131,13 +131,13 @@ Partial Public Class QuestionBankCreationForm
                     MatchingColumnAnswerTextBox.Focus()
                     Exit Sub
                 End If
-                If DifficultyLevelComboBox4.SelectedIndex < 0 Then
+                If MatchingColumnDifficultyComboBox.SelectedIndex < 0 Then
                     MsgBox(StringTable.ReadString(108821), MsgBoxStyle.Exclamation, Database.DialogTitle)
-                    DifficultyLevelComboBox4.Focus()
+                    MatchingColumnDifficultyComboBox.Focus()
                     Exit Sub
                 End If
 
-                pictureButtonHandlerOnNext()
+                CopyEntryToQuestionBank()
             End If
 
 
@@ -157,7 +157,7 @@ Partial Public Class QuestionBankCreationForm
                     Exit Sub
                 End If
 
-                pictureButtonHandlerOnNext()
+                CopyEntryToQuestionBank()
             End If
 
         Else
@@ -279,12 +279,12 @@ Partial Public Class QuestionBankCreationForm
                 SecondSectionQuestionTextBox.Text = Nothing
                 TrueFalseRemarkTextBox.Text = Nothing
                 TrueFalseAnswerComboBox.SelectedIndex = -1
-                DifficultyLevelComboBox2.SelectedIndex = -1
+                TrueFalseDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(SecondSectionQuestionTextBox)
                 Database.DisableControl(TrueFalseRemarkTextBox)
                 Database.DisableControl(TrueFalseAnswerComboBox)
-                Database.DisableControl(DifficultyLevelComboBox2)
+                Database.DisableControl(TrueFalseDifficultyComboBox)
 
                 SecondSectionEnabledCheckBox.Enabled = False
                 SecondSectionEnabledCheckBox.Checked = False
@@ -310,12 +310,12 @@ Partial Public Class QuestionBankCreationForm
                 FourthSectionQuestionTextBox.Text = Nothing
                 FourthSectionAnswerTextBox.Text = Nothing
                 FourthSectionHintTextBox.Text = Nothing
-                DifficultyLevelComboBox3.SelectedIndex = -1
+                FillInTheBlanksDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(FourthSectionQuestionTextBox)
                 Database.DisableControl(FourthSectionAnswerTextBox)
                 Database.DisableControl(FourthSectionHintTextBox)
-                Database.DisableControl(DifficultyLevelComboBox3)
+                Database.DisableControl(FillInTheBlanksDifficultyComboBox)
 
                 FourthSectionEnabledCheckBox.Enabled = False
                 FourthSectionEnabledCheckBox.Checked = False
@@ -340,12 +340,12 @@ Partial Public Class QuestionBankCreationForm
                 MatchingColumnQuestionTextBox.Text = Nothing
                 MatchingColumnAnswerTextBox.Text = Nothing
                 MatchingColumnRemarkTextBox.Text = Nothing
-                DifficultyLevelComboBox4.SelectedIndex = -1
+                MatchingColumnDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(MatchingColumnQuestionTextBox)
                 Database.DisableControl(MatchingColumnAnswerTextBox)
                 Database.DisableControl(MatchingColumnRemarkTextBox)
-                Database.DisableControl(DifficultyLevelComboBox4)
+                Database.DisableControl(MatchingColumnDifficultyComboBox)
 
                 MatchingColumnSelectedInExamCheckBox.Enabled = False
                 MatchingColumnSelectedInExamCheckBox.Checked = False
@@ -436,12 +436,12 @@ Partial Public Class QuestionBankCreationForm
                 SecondSectionQuestionTextBox.Text = Nothing
                 TrueFalseRemarkTextBox.Text = Nothing
                 TrueFalseAnswerComboBox.SelectedIndex = -1
-                DifficultyLevelComboBox2.SelectedIndex = -1
+                TrueFalseDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(SecondSectionQuestionTextBox)
                 Database.DisableControl(TrueFalseRemarkTextBox)
                 Database.DisableControl(TrueFalseAnswerComboBox)
-                Database.DisableControl(DifficultyLevelComboBox2)
+                Database.DisableControl(TrueFalseDifficultyComboBox)
 
                 'enable the add button so that the next question can be added
                 AddButton.Enabled = True
@@ -461,12 +461,12 @@ Partial Public Class QuestionBankCreationForm
                 FourthSectionQuestionTextBox.Text = Nothing
                 FourthSectionAnswerTextBox.Text = Nothing
                 FourthSectionHintTextBox.Text = Nothing
-                DifficultyLevelComboBox3.SelectedIndex = -1
+                FillInTheBlanksDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(FourthSectionQuestionTextBox)
                 Database.DisableControl(FourthSectionAnswerTextBox)
                 Database.DisableControl(FourthSectionHintTextBox)
-                Database.DisableControl(DifficultyLevelComboBox3)
+                Database.DisableControl(FillInTheBlanksDifficultyComboBox)
 
                 'enable the add button so that the next question can be added
                 AddButton.Enabled = True
@@ -487,12 +487,12 @@ Partial Public Class QuestionBankCreationForm
                 MatchingColumnQuestionTextBox.Text = Nothing
                 MatchingColumnAnswerTextBox.Text = Nothing
                 MatchingColumnRemarkTextBox.Text = Nothing
-                DifficultyLevelComboBox4.SelectedIndex = -1
+                MatchingColumnDifficultyComboBox.SelectedIndex = -1
 
                 Database.DisableControl(MatchingColumnQuestionTextBox)
                 Database.DisableControl(MatchingColumnAnswerTextBox)
                 Database.DisableControl(MatchingColumnRemarkTextBox)
-                Database.DisableControl(DifficultyLevelComboBox4)
+                Database.DisableControl(MatchingColumnDifficultyComboBox)
 
                 'enable the add button so that the next question can be added
                 AddButton.Enabled = True

@@ -109,7 +109,7 @@ Partial Public Class QuestionBankCreationForm
                     SecondSectionQuestionTextBox.ReadOnly = True
                     TrueFalseRemarkTextBox.ReadOnly = True
                     Database.DisableControl(TrueFalseAnswerComboBox)
-                    Database.DisableControl(DifficultyLevelComboBox2)
+                    Database.DisableControl(TrueFalseDifficultyComboBox)
                     SecondSectionQuestionTextBox.Text = Nothing
                     TrueFalseRemarkTextBox.Text = Nothing
                     RecordNumberTextBox.Text = CStr(_currentIndex + 1)
@@ -125,8 +125,8 @@ Partial Public Class QuestionBankCreationForm
                     Else
                         TrueFalseAnswerComboBox.SelectedIndex = 1
                     End If
-                    Call BindDifficultyLevels2()
-                    DifficultyLevelComboBox2.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    Call BindTrueFalseDifficultyLevels()
+                    TrueFalseDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     TrueFalseModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(46448))
                     TrueFalseFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23111)).Rows(_currentIndex)(StringTable.ReadString(54164))
                     AddButton.Enabled = True
@@ -152,7 +152,7 @@ Partial Public Class QuestionBankCreationForm
                     FourthSectionQuestionTextBox.ReadOnly = True
                     FourthSectionAnswerTextBox.ReadOnly = True
                     FourthSectionHintTextBox.ReadOnly = True
-                    Database.DisableControl(DifficultyLevelComboBox3)
+                    Database.DisableControl(FillInTheBlanksDifficultyComboBox)
                     FourthSectionQuestionTextBox.Text = Nothing
                     FourthSectionAnswerTextBox.Text = Nothing
                     FourthSectionHintTextBox.Text = Nothing
@@ -163,8 +163,8 @@ Partial Public Class QuestionBankCreationForm
                     ' branch fills the answer box.
                     FourthSectionAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
                     FourthSectionHintTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
-                    Call BindDifficultyLevels3()
-                    DifficultyLevelComboBox3.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    Call BindFillInTheBlanksDifficultyLevels()
+                    FillInTheBlanksDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     FillInTheBlanksModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(46448))
                     FillInTheBlanksTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(109461))
                     FillInTheBlanksFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23297)).Rows(_currentIndex)(StringTable.ReadString(54164))
@@ -191,7 +191,7 @@ Partial Public Class QuestionBankCreationForm
                     MatchingColumnQuestionTextBox.ReadOnly = True
                     MatchingColumnAnswerTextBox.ReadOnly = True
                     MatchingColumnRemarkTextBox.ReadOnly = True
-                    Database.DisableControl(DifficultyLevelComboBox4)
+                    Database.DisableControl(MatchingColumnDifficultyComboBox)
                     MatchingColumnQuestionTextBox.Text = Nothing
                     MatchingColumnAnswerTextBox.Text = Nothing
                     MatchingColumnRemarkTextBox.Text = Nothing
@@ -200,8 +200,8 @@ Partial Public Class QuestionBankCreationForm
                     MatchingColumnQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
                     MatchingColumnAnswerTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(72991)).ToString.Trim
                     MatchingColumnRemarkTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54151)).ToString.Trim
-                    Call BindDifficultyLevels4()
-                    DifficultyLevelComboBox4.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(51911))
+                    Call BindMatchingColumnDifficultyLevels()
+                    MatchingColumnDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     MatchingModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(46448))
                     MatchingColumnsTypeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(109461))
                     MatchingFontSizeComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(23495)).Rows(_currentIndex)(StringTable.ReadString(54164))
@@ -235,7 +235,7 @@ Partial Public Class QuestionBankCreationForm
                     ' Only the question is read for this type. The answer box stays empty after
                     ' the clear above.
                     FifthSectionQuestionTextBox.Text = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46431)).ToString.Trim
-                    Call BindDifficultyLevels5()
+                    Call BindDescriptiveTypeDifficultyLevels()
                     ' This takes the column the other branches put into their difficulty combo.
                     DescriptiveTypeDifficultyComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(51911))
                     DescriptiveModuleComboBox.SelectedValue = Database.DataSet.Tables(StringTable.ReadString(24070)).Rows(_currentIndex)(StringTable.ReadString(46448))

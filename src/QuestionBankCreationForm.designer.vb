@@ -90,7 +90,7 @@ Partial Class QuestionBankCreationForm
         Me.DifficultyLevelLabel2 = New System.Windows.Forms.Label()
         Me.TrueFalseAnswerComboBox = New System.Windows.Forms.ComboBox()
         Me.MatchingTypeLabel = New System.Windows.Forms.Label()
-        Me.DifficultyLevelComboBox2 = New System.Windows.Forms.ComboBox()
+        Me.TrueFalseDifficultyComboBox = New System.Windows.Forms.ComboBox()
         Me.SecondSectionQuestionTextBox = New System.Windows.Forms.TextBox()
         Me.FillInTheBlanksGroupBox = New System.Windows.Forms.GroupBox()
         Me.FillInTheBlanksFontSizeComboBox = New System.Windows.Forms.ComboBox()
@@ -104,12 +104,12 @@ Partial Class QuestionBankCreationForm
         Me.FourthSectionAnswerTextBox = New System.Windows.Forms.TextBox()
         Me.FourthSectionQuestionTextBox = New System.Windows.Forms.TextBox()
         Me.FillInTheBlanksTitleLabel = New System.Windows.Forms.Label()
-        Me.DifficultyLevelComboBox3 = New System.Windows.Forms.ComboBox()
+        Me.FillInTheBlanksDifficultyComboBox = New System.Windows.Forms.ComboBox()
         Me.DifficultyLevelLabel3 = New System.Windows.Forms.Label()
         Me.FillInTheBlanksTypeLabel = New System.Windows.Forms.Label()
         Me.MatchingColumnsTypeLabel = New System.Windows.Forms.Label()
         Me.DifficultyLevelLabel4 = New System.Windows.Forms.Label()
-        Me.DifficultyLevelComboBox4 = New System.Windows.Forms.ComboBox()
+        Me.MatchingColumnDifficultyComboBox = New System.Windows.Forms.ComboBox()
         Me.MatchingTitleLabel = New System.Windows.Forms.Label()
         Me.MatchingColumnsGroupBox = New System.Windows.Forms.GroupBox()
         Me.MatchingFontSizeComboBox = New System.Windows.Forms.ComboBox()
@@ -906,7 +906,7 @@ Partial Class QuestionBankCreationForm
         Me.TrueFalseGroupBox.Controls.Add(Me.DifficultyLevelLabel2)
         Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseAnswerComboBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.MatchingTypeLabel)
-        Me.TrueFalseGroupBox.Controls.Add(Me.DifficultyLevelComboBox2)
+        Me.TrueFalseGroupBox.Controls.Add(Me.TrueFalseDifficultyComboBox)
         Me.TrueFalseGroupBox.Controls.Add(Me.SecondSectionQuestionTextBox)
         Me.TrueFalseGroupBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TrueFalseGroupBox.Location = New System.Drawing.Point(7, 410)
@@ -1034,16 +1034,16 @@ Partial Class QuestionBankCreationForm
         Me.MatchingTypeLabel.TabIndex = 18
         Me.MatchingTypeLabel.Text = App.StringTable.ReadString(104860)
         '
-        'DifficultyLevelComboBox2
+        'TrueFalseDifficultyComboBox
         '
-        Me.DifficultyLevelComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.DifficultyLevelComboBox2.Enabled = False
-        Me.DifficultyLevelComboBox2.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DifficultyLevelComboBox2.FormattingEnabled = True
-        Me.DifficultyLevelComboBox2.Location = New System.Drawing.Point(356, 230)
-        Me.DifficultyLevelComboBox2.Name = App.StringTable.ReadString(104877)
-        Me.DifficultyLevelComboBox2.Size = New System.Drawing.Size(151, 21)
-        Me.DifficultyLevelComboBox2.TabIndex = 15
+        Me.TrueFalseDifficultyComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.TrueFalseDifficultyComboBox.Enabled = False
+        Me.TrueFalseDifficultyComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TrueFalseDifficultyComboBox.FormattingEnabled = True
+        Me.TrueFalseDifficultyComboBox.Location = New System.Drawing.Point(356, 230)
+        Me.TrueFalseDifficultyComboBox.Name = App.StringTable.ReadString(104877)
+        Me.TrueFalseDifficultyComboBox.Size = New System.Drawing.Size(151, 21)
+        Me.TrueFalseDifficultyComboBox.TabIndex = 15
         '
         'SecondSectionQuestionTextBox
         '
@@ -1069,7 +1069,7 @@ Partial Class QuestionBankCreationForm
         Me.FillInTheBlanksGroupBox.Controls.Add(Me.FourthSectionAnswerTextBox)
         Me.FillInTheBlanksGroupBox.Controls.Add(Me.FourthSectionQuestionTextBox)
         Me.FillInTheBlanksGroupBox.Controls.Add(Me.FillInTheBlanksTitleLabel)
-        Me.FillInTheBlanksGroupBox.Controls.Add(Me.DifficultyLevelComboBox3)
+        Me.FillInTheBlanksGroupBox.Controls.Add(Me.FillInTheBlanksDifficultyComboBox)
         Me.FillInTheBlanksGroupBox.Controls.Add(Me.DifficultyLevelLabel3)
         Me.FillInTheBlanksGroupBox.Controls.Add(Me.FillInTheBlanksTypeLabel)
         Me.FillInTheBlanksGroupBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1198,16 +1198,16 @@ Partial Class QuestionBankCreationForm
         Me.FillInTheBlanksTitleLabel.Text = App.StringTable.ReadString(103164)
         Me.FillInTheBlanksTitleLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        'DifficultyLevelComboBox3
+        'FillInTheBlanksDifficultyComboBox
         '
-        Me.DifficultyLevelComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.DifficultyLevelComboBox3.Enabled = False
-        Me.DifficultyLevelComboBox3.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DifficultyLevelComboBox3.FormattingEnabled = True
-        Me.DifficultyLevelComboBox3.Location = New System.Drawing.Point(277, 231)
-        Me.DifficultyLevelComboBox3.Name = App.StringTable.ReadString(105803)
-        Me.DifficultyLevelComboBox3.Size = New System.Drawing.Size(188, 21)
-        Me.DifficultyLevelComboBox3.TabIndex = 15
+        Me.FillInTheBlanksDifficultyComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FillInTheBlanksDifficultyComboBox.Enabled = False
+        Me.FillInTheBlanksDifficultyComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FillInTheBlanksDifficultyComboBox.FormattingEnabled = True
+        Me.FillInTheBlanksDifficultyComboBox.Location = New System.Drawing.Point(277, 231)
+        Me.FillInTheBlanksDifficultyComboBox.Name = App.StringTable.ReadString(105803)
+        Me.FillInTheBlanksDifficultyComboBox.Size = New System.Drawing.Size(188, 21)
+        Me.FillInTheBlanksDifficultyComboBox.TabIndex = 15
         '
         'DifficultyLevelLabel3
         '
@@ -1249,16 +1249,16 @@ Partial Class QuestionBankCreationForm
         Me.DifficultyLevelLabel4.TabIndex = 15
         Me.DifficultyLevelLabel4.Text = App.StringTable.ReadString(103007)
         '
-        'DifficultyLevelComboBox4
+        'MatchingColumnDifficultyComboBox
         '
-        Me.DifficultyLevelComboBox4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.DifficultyLevelComboBox4.Enabled = False
-        Me.DifficultyLevelComboBox4.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DifficultyLevelComboBox4.FormattingEnabled = True
-        Me.DifficultyLevelComboBox4.Location = New System.Drawing.Point(245, 231)
-        Me.DifficultyLevelComboBox4.Name = App.StringTable.ReadString(105969)
-        Me.DifficultyLevelComboBox4.Size = New System.Drawing.Size(211, 21)
-        Me.DifficultyLevelComboBox4.TabIndex = 15
+        Me.MatchingColumnDifficultyComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MatchingColumnDifficultyComboBox.Enabled = False
+        Me.MatchingColumnDifficultyComboBox.Font = New System.Drawing.Font(App.StringTable.ReadString(42135), 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MatchingColumnDifficultyComboBox.FormattingEnabled = True
+        Me.MatchingColumnDifficultyComboBox.Location = New System.Drawing.Point(245, 231)
+        Me.MatchingColumnDifficultyComboBox.Name = App.StringTable.ReadString(105969)
+        Me.MatchingColumnDifficultyComboBox.Size = New System.Drawing.Size(211, 21)
+        Me.MatchingColumnDifficultyComboBox.TabIndex = 15
         '
         'MatchingTitleLabel
         '
@@ -1282,7 +1282,7 @@ Partial Class QuestionBankCreationForm
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnUniversityExamComboBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnAnswerTextBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingTitleLabel)
-        Me.MatchingColumnsGroupBox.Controls.Add(Me.DifficultyLevelComboBox4)
+        Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnDifficultyComboBox)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.DifficultyLevelLabel4)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnsTypeLabel)
         Me.MatchingColumnsGroupBox.Controls.Add(Me.MatchingColumnQuestionTextBox)

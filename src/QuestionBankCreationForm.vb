@@ -64,17 +64,17 @@ Partial Public Class QuestionBankCreationForm
     Friend WithEvents MultipleChoiceDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _multipleChoiceQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _trueFalseQuestionNoLabel As System.Windows.Forms.Label
-    Friend WithEvents _trueFalseDifficultyComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents TrueFalseDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label15 As System.Windows.Forms.Label
     Friend WithEvents TrueFalseAnswerComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label16 As System.Windows.Forms.Label
     Friend WithEvents _fillInTheBlanksQuestionNoLabel As System.Windows.Forms.Label
-    Friend WithEvents _fillInTheBlanksDifficultyComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents FillInTheBlanksDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label19 As System.Windows.Forms.Label
     Friend WithEvents _label20 As System.Windows.Forms.Label
     Friend WithEvents _label22 As System.Windows.Forms.Label
     Friend WithEvents _label21 As System.Windows.Forms.Label
-    Friend WithEvents _matchingColumnDifficultyComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MatchingColumnDifficultyComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _matchingColumnQuestionNoLabel As System.Windows.Forms.Label
     Friend WithEvents _matchingColumnGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _descriptiveTypeGroupBox As System.Windows.Forms.GroupBox
